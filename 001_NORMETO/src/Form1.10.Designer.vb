@@ -1,0 +1,50 @@
+Partial Class Form1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ContextP As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents ContextP_Sort00 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextP_Sort01 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextP_Sort02 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextP_Sort03 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextP_Sort04 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextP_Sort05 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextP_Sort06 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextP_Sort07 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextP_Sort08 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextP_Sort09 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextP_Sort10 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextP_Sort11 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextP_SortT1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextP_SortT2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextG As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents ContextG_New As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextG_Sep1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ContextG_GRP_New As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextG_GRP_Rename As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextG_GRP_Move As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextG_GRP_Delete As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextG_GRP_Color As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextG_GRP_Violett As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextG_GRP_Orange As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextG_GRP_Green As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextG_GRP_Red As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextG_GRP_Neutral As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextG_Sep2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ContextG_TreeClose As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextG_TreeOpen As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextG_Sep3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ContextG_Sep4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ContextG_View As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextG_View_Icon As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextG_View_Details As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextG_Sort As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextG_Sort00 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextG_Sort01 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextG_Sort02 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextG_Sort03 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextG_Sort04 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextG_Sort05 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextG_Sort06 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextG_Sort07 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextG_Sort08 As System.Windows.Forms.ToolStripMenuItem
+End Class

@@ -1,0 +1,50 @@
+Partial Class Form1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ContextG_Sort09 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextG_Sort10 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextG_Sort11 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextG_SortT1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextG_SortT2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextG_Foto As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextG_Foto_096 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextG_Foto_128 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextG_Foto_192 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextG_Foto_256 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextG_Empty As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents BMenu_GoFolder As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents GSP As System.Windows.Forms.PictureBox
+    Friend WithEvents InfoBox As System.Windows.Forms.RichTextBox
+    Friend WithEvents RtfCSV As System.Windows.Forms.RichTextBox
+    Friend WithEvents Split2 As System.Windows.Forms.SplitContainer
+    Friend WithEvents MarkBem As System.Windows.Forms.PictureBox
+    Friend WithEvents BMenu_Ordner As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PictureSTA As System.Windows.Forms.PictureBox
+    Friend WithEvents BMenu_Edit As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextS As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents ContextS_Null As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextS_Red As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextS_Yellow As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextS_Green As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextS_Violett As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextS_Orange As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents XMenu_All As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextG_All As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextP_Sort12 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextG_Sort12 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextG_GRP_Yellow As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ColorDia As System.Windows.Forms.ColorDialog
+    Friend WithEvents BMenu_CopyFormat As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Menu_Wartung As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Menu_Restore As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TimerNet As System.Windows.Forms.Timer
+    Friend WithEvents Menu_Save As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Menu_Settings As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuSep13 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents Status1_FileDate As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents Status1_File As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents Status1_Sep2 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents Status1_Sep3 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents BMenu_CopyText As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuSep21 As System.Windows.Forms.ToolStripSeparator
+End Class

@@ -1,0 +1,54 @@
+Partial Class Form1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Kurz7 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents Kurz8 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents Kurz9 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents PanelCal As System.Windows.Forms.Panel
+    Friend WithEvents SymbolCal As System.Windows.Forms.ToolStrip
+    Friend WithEvents Cal1 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents Cal2 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents Cal3 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents CalSplitter As System.Windows.Forms.Label
+    Friend WithEvents Col4 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ListCal As System.Windows.Forms.ListView
+    Friend WithEvents ImageListCal As System.Windows.Forms.ImageList
+    Friend WithEvents ContextC As ContextMenuStrip
+    Friend WithEvents ContextC_Geburt As ToolStripMenuItem
+    Friend WithEvents ContextC_CalSet As ToolStripMenuItem
+    Friend WithEvents ContextC_CalTerNew As ToolStripMenuItem
+    Friend WithEvents ContextC_CalTerEdit As ToolStripMenuItem
+    Friend WithEvents ContextS_CalSep1 As ToolStripSeparator
+    Friend WithEvents ContextC_ShowGebData As ToolStripMenuItem
+    Friend WithEvents ContextC_CalSep2 As ToolStripSeparator
+    Friend WithEvents ContextS_CalSep3 As ToolStripSeparator
+    Friend WithEvents ContextC_CalOff As ToolStripMenuItem
+    Friend WithEvents SymbolCalNew As ToolStripButton
+    Friend WithEvents SymbolCalEdit As ToolStripButton
+    Friend WithEvents SymbolCalHeute As ToolStripButton
+    Friend WithEvents ContextCCal As ContextMenuStrip
+    Friend WithEvents ContextCCal_Heute As ToolStripMenuItem
+    Friend WithEvents ContextCCal_Sep1 As ToolStripSeparator
+    Friend WithEvents ContextCCal_01 As ToolStripMenuItem
+    Friend WithEvents ContextCCal_02 As ToolStripMenuItem
+    Friend WithEvents ContextCCal_03 As ToolStripMenuItem
+    Friend WithEvents ContextCCal_04 As ToolStripMenuItem
+    Friend WithEvents ContextCCal_05 As ToolStripMenuItem
+    Friend WithEvents ContextCCal_06 As ToolStripMenuItem
+    Friend WithEvents ContextCCal_07 As ToolStripMenuItem
+    Friend WithEvents ContextCCal_08 As ToolStripMenuItem
+    Friend WithEvents ContextCCal_09 As ToolStripMenuItem
+    Friend WithEvents ContextCCal_10 As ToolStripMenuItem
+    Friend WithEvents ContextCCal_11 As ToolStripMenuItem
+    Friend WithEvents ContextCCal_12 As ToolStripMenuItem
+    Friend WithEvents SymbolCal_T As ToolStripButton
+    Friend WithEvents SymbolCal_G As ToolStripButton
+    Friend WithEvents SymbolCal_F As ToolStripButton
+    Friend WithEvents Menu_GRP As ToolStripMenuItem
+    Friend WithEvents Menu_GRP_New As ToolStripMenuItem
+    Friend WithEvents Menu_GRP_Rename As ToolStripMenuItem
+    Friend WithEvents Menu_GRP_Move As ToolStripMenuItem
+    Friend WithEvents Menu_GRP_Delete As ToolStripMenuItem
+    Friend WithEvents Menu_Key As ToolStripMenuItem
+    Friend WithEvents Menu_KeyReg As ToolStripMenuItem
+End Class

@@ -1,0 +1,50 @@
+Partial Class Form1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ContextS_Eisblau As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextS_Beige As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextG_STA_Color As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextG_STA_Neutral As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextG_STA_Red As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextG_STA_Yellow As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextG_STA_Green As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextG_STA_Orange As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextG_STA_Violett As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextG_STA_Blau As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextG_STA_Eisblau As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextG_STA_Beige As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextC_CalTerDeleteOld As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents LabCalNameTop As System.Windows.Forms.Label
+    Friend WithEvents ContextG_STA_ColorSep As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents LabCalNameTopSize As System.Windows.Forms.Label
+    Friend WithEvents CalSplitterPic As System.Windows.Forms.Panel
+    Friend WithEvents TimerForm6Close As System.Windows.Forms.Timer
+    Friend WithEvents XMenu_Delete_Trash As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextG_GRP_Delete_Trash As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Status1_iNet As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents Status1_Sep30 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents TimerConnect As System.Windows.Forms.Timer
+    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Status1_Sep31 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents KurzLnk As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ContextLnk As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents ContextLnk_Close As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextLnk_Open As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SymbolBlatt_GoLast As System.Windows.Forms.ToolStripButton
+    Friend WithEvents SymbolBlatt_SepT7 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents SymbolBlatt_SepT6 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents Timer_NormetoStart As System.Windows.Forms.Timer
+    Friend WithEvents SymbolBlatt_Bem As System.Windows.Forms.ToolStripButton
+    Friend WithEvents Menu_Replace As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Menu_Data As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Menu_Back As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Menu_Flip As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Menu_Modus As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuSep26 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents Menu_KeyGreate As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Menu_Login_Top As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Menu_Website_Donate As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents LabelNet As System.Windows.Forms.Label
+    Friend WithEvents PanelWriteOnly As System.Windows.Forms.Panel
+    Friend WithEvents Status1_chkUpdate As System.Windows.Forms.ToolStripStatusLabel
+End Class

@@ -1,0 +1,54 @@
+Partial Class Form2
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents PicZB As System.Windows.Forms.PictureBox
+    Friend WithEvents PicZC As System.Windows.Forms.PictureBox
+    Friend WithEvents Lab_Office As System.Windows.Forms.Label
+    Friend WithEvents Lab_Privat As System.Windows.Forms.Label
+    Friend WithEvents Lab_Post As System.Windows.Forms.Label
+    Friend WithEvents Lab_Lnk As System.Windows.Forms.Label
+    Friend WithEvents Lab_ZA As System.Windows.Forms.Label
+    Friend WithEvents Lab_ZB As System.Windows.Forms.Label
+    Friend WithEvents Lab_ZC As System.Windows.Forms.Label
+    Friend WithEvents ListFeld As System.Windows.Forms.ListView
+    Friend WithEvents Fe2 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents Lab_Other2 As System.Windows.Forms.Label
+    Friend WithEvents PanelReg As System.Windows.Forms.Label
+    Friend WithEvents But_TFolder As System.Windows.Forms.Button
+    Friend WithEvents FileTextLab As System.Windows.Forms.Label
+    Friend WithEvents LabCopyright As System.Windows.Forms.Label
+    Friend WithEvents Pic_IBAN_Go As System.Windows.Forms.PictureBox
+    Friend WithEvents IconMobilG As PictureBox
+    Friend WithEvents IconMobilP As PictureBox
+    Friend WithEvents IconTelefonP As PictureBox
+    Friend WithEvents IconTelefonG As PictureBox
+    Friend WithEvents IconFaxP As PictureBox
+    Friend WithEvents IconFaxG As PictureBox
+    Friend WithEvents Text64 As Label
+    Friend WithEvents Label15 As Label
+    Friend WithEvents But_Del4 As Button
+    Friend WithEvents TimerStart As Timer
+    Friend WithEvents Label16 As Label
+    Friend WithEvents Text48 As TextBox
+    Friend WithEvents Label14 As Label
+    Friend WithEvents Text47 As TextBox
+    Friend WithEvents ContextS As ContextMenuStrip
+    Friend WithEvents ContextS_Null As ToolStripMenuItem
+    Friend WithEvents ContextS_Red As ToolStripMenuItem
+    Friend WithEvents ContextS_Yellow As ToolStripMenuItem
+    Friend WithEvents ContextS_Green As ToolStripMenuItem
+    Friend WithEvents ContextS_Violett As ToolStripMenuItem
+    Friend WithEvents ContextS_Orange As ToolStripMenuItem
+    Friend WithEvents PicBez60 As PictureBox
+    Friend WithEvents PictureBox1 As PictureBox
+    Friend WithEvents Text45 As TextBox
+    Friend WithEvents Label17 As Label
+    Friend WithEvents EditText1 As TextBox
+    Friend WithEvents EditText2 As TextBox
+    Friend WithEvents LabBez60 As Label
+    Friend WithEvents BezPX As Label
+    Friend WithEvents Bez092 As Label
+    Friend WithEvents PanelReg3b As Label
+    Friend WithEvents DateTimePicker1 As DateTimePicker
+    Friend WithEvents DateTimePicker4 As DateTimePicker
+End Class

@@ -1,0 +1,52 @@
+Partial Class Form7
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents TabControl7 As System.Windows.Forms.TabControl
+    Friend WithEvents TabDefault As System.Windows.Forms.TabPage
+    Friend WithEvents TabPass As System.Windows.Forms.TabPage
+    Friend WithEvents But_OK As System.Windows.Forms.Button
+    Friend WithEvents But_ESC As System.Windows.Forms.Button
+    Friend WithEvents GruppenImages As System.Windows.Forms.ImageList
+    Friend WithEvents Bez71 As System.Windows.Forms.Label
+    Friend WithEvents Bez70 As System.Windows.Forms.Label
+    Friend WithEvents Text71 As System.Windows.Forms.TextBox
+    Friend WithEvents Text70 As System.Windows.Forms.TextBox
+    Friend WithEvents Bez72 As System.Windows.Forms.Label
+    Friend WithEvents ListView2 As System.Windows.Forms.ListView
+    Friend WithEvents But_Unten As System.Windows.Forms.Button
+    Friend WithEvents But_Oben As System.Windows.Forms.Button
+    Friend WithEvents TabZA As System.Windows.Forms.TabPage
+    Friend WithEvents Text54 As System.Windows.Forms.TextBox
+    Friend WithEvents Text53 As System.Windows.Forms.TextBox
+    Friend WithEvents Text52 As System.Windows.Forms.TextBox
+    Friend WithEvents Text51 As System.Windows.Forms.TextBox
+    Friend WithEvents Text50 As System.Windows.Forms.TextBox
+    Friend WithEvents RegisterImages As System.Windows.Forms.ImageList
+    Friend WithEvents FolderDialog As System.Windows.Forms.FolderBrowserDialog
+    Friend WithEvents CheckTrash As System.Windows.Forms.CheckBox
+    Friend WithEvents ToolTippN As System.Windows.Forms.ToolTip
+    Friend WithEvents CheckInfo As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckGeburt As System.Windows.Forms.CheckBox
+    Friend WithEvents Bez49 As System.Windows.Forms.Label
+    Friend WithEvents CheckTask As System.Windows.Forms.CheckBox
+    Friend WithEvents OpenDialog As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents CheckDirekt As System.Windows.Forms.CheckBox
+    Friend WithEvents But_Standard As System.Windows.Forms.Button
+    Friend WithEvents CheckNoInfo As System.Windows.Forms.CheckBox
+    Friend WithEvents TabList As System.Windows.Forms.TabPage
+    Friend WithEvents ListBox1 As System.Windows.Forms.ListBox
+    Friend WithEvents ComboB1 As System.Windows.Forms.ComboBox
+    Friend WithEvents Bez40 As System.Windows.Forms.Label
+    Friend WithEvents But_Save As System.Windows.Forms.Button
+    Friend WithEvents TextEdit As System.Windows.Forms.TextBox
+    Friend WithEvents But_Delete As System.Windows.Forms.Button
+    Friend WithEvents But_Add As System.Windows.Forms.Button
+    Friend WithEvents Bez41 As System.Windows.Forms.Label
+    Friend WithEvents CheckMaske As System.Windows.Forms.CheckBox
+    Friend WithEvents PanelInfo As System.Windows.Forms.Panel
+    Friend WithEvents BezInfo As System.Windows.Forms.Label
+    Friend WithEvents TabView As System.Windows.Forms.TabPage
+    Friend WithEvents Bez10 As System.Windows.Forms.Label
+    Friend WithEvents CheckSymbol As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckMenu As System.Windows.Forms.CheckBox
+End Class

@@ -1,0 +1,56 @@
+Partial Class Form7
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Bez206 As System.Windows.Forms.Label
+    Friend WithEvents Bez205 As System.Windows.Forms.Label
+    Friend WithEvents Bez204 As System.Windows.Forms.Label
+    Friend WithEvents Bez211 As System.Windows.Forms.Label
+    Friend WithEvents Panel202 As System.Windows.Forms.Panel
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents CoFeld6 As System.Windows.Forms.ComboBox
+    Friend WithEvents CoArt6 As System.Windows.Forms.ComboBox
+    Friend WithEvents CoFeld5 As System.Windows.Forms.ComboBox
+    Friend WithEvents CoArt5 As System.Windows.Forms.ComboBox
+    Friend WithEvents CoFeld4 As System.Windows.Forms.ComboBox
+    Friend WithEvents CoArt4 As System.Windows.Forms.ComboBox
+    Friend WithEvents CheckCol8 As System.Windows.Forms.CheckBox
+    Friend WithEvents Bez210 As System.Windows.Forms.Label
+    Friend WithEvents Bez12 As System.Windows.Forms.Label
+    Friend WithEvents CheckZufall As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckClip As System.Windows.Forms.CheckBox
+    Friend WithEvents TabExt As System.Windows.Forms.TabPage
+    Friend WithEvents TextExt402 As System.Windows.Forms.TextBox
+    Friend WithEvents Bez402 As System.Windows.Forms.Label
+    Friend WithEvents Bez401 As System.Windows.Forms.Label
+    Friend WithEvents Picture401 As System.Windows.Forms.PictureBox
+    Friend WithEvents Picture402 As System.Windows.Forms.PictureBox
+    Friend WithEvents Bez403 As System.Windows.Forms.Label
+    Friend WithEvents Picture403 As System.Windows.Forms.PictureBox
+    Friend WithEvents TextExt403 As System.Windows.Forms.TextBox
+    Friend WithEvents CheckStern As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckDragDrop As System.Windows.Forms.CheckBox
+    Friend WithEvents Bez56 As System.Windows.Forms.Label
+    Friend WithEvents CheckLastFile As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckPaste As System.Windows.Forms.CheckBox
+    Friend WithEvents But_View As System.Windows.Forms.Button
+    Friend WithEvents Bez73 As System.Windows.Forms.Label
+    Friend WithEvents CheckUpper As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckSuspend As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckGS As System.Windows.Forms.CheckBox
+    Friend WithEvents Bez400 As System.Windows.Forms.Label
+    Friend WithEvents Picture400 As System.Windows.Forms.PictureBox
+    Friend WithEvents TextExt400 As System.Windows.Forms.TextBox
+    Friend WithEvents ColumnHeader4 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents CheckStatus As System.Windows.Forms.CheckBox
+    Friend WithEvents RegBez1 As System.Windows.Forms.Label
+    Friend WithEvents RegName1 As System.Windows.Forms.TextBox
+    Friend WithEvents CheckCol12 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckColorReg As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckFastMouse As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckNetInfo As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckAge As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckUrlShort As System.Windows.Forms.CheckBox
+    Friend WithEvents But_Ext As System.Windows.Forms.Button
+    Friend WithEvents LabCopyright As System.Windows.Forms.Label
+    Friend WithEvents CheckTrashNO As System.Windows.Forms.CheckBox
+End Class

@@ -1,0 +1,54 @@
+Partial Class Form7
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents But_PassGen As System.Windows.Forms.Button
+    Friend WithEvents LabPass As System.Windows.Forms.Label
+    Friend WithEvents But_PassCopy As System.Windows.Forms.Button
+    Friend WithEvents TabReg As System.Windows.Forms.TabPage
+    Friend WithEvents ViewLab50 As System.Windows.Forms.Label
+    Friend WithEvents LabMaxList As System.Windows.Forms.Label
+    Friend WithEvents But_Delete_All As System.Windows.Forms.Button
+    Friend WithEvents CheckBackNO As System.Windows.Forms.CheckBox
+    Friend WithEvents LabBackNO As System.Windows.Forms.Label
+    Friend WithEvents But_OK_Settings As System.Windows.Forms.Button
+    Friend WithEvents CheckMarkExplorer As System.Windows.Forms.CheckBox
+    Friend WithEvents SaveDialog As System.Windows.Forms.SaveFileDialog
+    Friend WithEvents LabLegNR5 As System.Windows.Forms.Label
+    Friend WithEvents LabLeg5 As System.Windows.Forms.Label
+    Friend WithEvents But_USBFile As System.Windows.Forms.Button
+    Friend WithEvents CheckWriteOff As System.Windows.Forms.CheckBox
+    Friend WithEvents But_USBDEL As System.Windows.Forms.Button
+    Friend WithEvents Lab_ButUSB As System.Windows.Forms.Button
+    Friend WithEvents LabSafeStateColor As System.Windows.Forms.Label
+    Friend WithEvents LabBorder As System.Windows.Forms.Label
+    Friend WithEvents CheckSafeAll As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckStartAni As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckDeathYear As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckFotoAni As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckRgbBar As System.Windows.Forms.CheckBox
+    Friend WithEvents BezSafe As System.Windows.Forms.Label
+    Friend WithEvents Mad1 As System.Windows.Forms.Label
+    Friend WithEvents Mad2 As System.Windows.Forms.Label
+    Friend WithEvents Mad3 As System.Windows.Forms.Label
+    Friend WithEvents Mad4 As System.Windows.Forms.Label
+    Friend WithEvents Mad5 As System.Windows.Forms.Label
+    Friend WithEvents Mad6 As System.Windows.Forms.Label
+    Friend WithEvents Mad7 As System.Windows.Forms.Label
+    Friend WithEvents Mad8 As System.Windows.Forms.Label
+    Friend WithEvents Mad9 As System.Windows.Forms.Label
+    Friend WithEvents PanelT_White As System.Windows.Forms.Panel
+    Friend WithEvents MadPoint20 As System.Windows.Forms.Label
+    Friend WithEvents LabF1 As System.Windows.Forms.Label
+    Friend WithEvents LabF2 As System.Windows.Forms.Label
+    Friend WithEvents LabF3 As System.Windows.Forms.Label
+    Friend WithEvents LabF4 As System.Windows.Forms.Label
+    Friend WithEvents LabF5 As System.Windows.Forms.Label
+    Friend WithEvents LabF6 As System.Windows.Forms.Label
+    Friend WithEvents LabF7 As System.Windows.Forms.Label
+    Friend WithEvents LabF8 As System.Windows.Forms.Label
+    Friend WithEvents LabF9 As System.Windows.Forms.Label
+    Friend WithEvents MenuF As System.Windows.Forms.MenuStrip
+    Friend WithEvents MenuF_Start As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuF_F1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuF_F2 As System.Windows.Forms.ToolStripMenuItem
+End Class
