@@ -723,7 +723,7 @@ Partial Public Class Form1
 
         'verschluesseln von zipFile => saveFile
 
-        If Database_Crypt(EncryptionVersion, DefaultAESPass, ZIP_DataBaseBO, FileZip, FileSave) = True Then
+        If Database_Crypt(AES_Setting, DefaultAESPass, True, FileZip, FileSave) = True Then
             ' Only replaces setSave when encryption reported success and the encrypted output
             ' exists. A failed encryption leaves the user's existing settings file untouched.
             If File.Exists(FileSave) Then

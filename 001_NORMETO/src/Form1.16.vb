@@ -5,57 +5,6 @@ Imports Microsoft.VisualBasic.FileIO
 Partial Public Class Form1
     Inherits Form
 
-    Private FeldBez2 As String
-    Private FeldBez3 As String
-    Private FeldBez4 As String
-    Private FeldBez5 As String
-    Private FeldBez6 As String
-    Private FeldBez7 As String
-    Private FeldBez8 As String
-    Private FeldBez9 As String
-    Private FeldBez10 As String
-    Private FeldBez11 As String
-    Private FeldBez12 As String
-    Private FeldBez13 As String
-    Private FeldBez14 As String
-    Private FeldBez15 As String
-    Private FeldBez16 As String
-    Private FeldBez17 As String
-    Private FeldBez18 As String
-    Private FeldInd2 As Integer
-    Private FeldInd3 As Integer
-    Private FeldInd4 As Integer
-    Private FeldInd5 As Integer
-    Private FeldInd6 As Integer
-    Private FeldInd7 As Integer
-    Private FeldInd8 As Integer
-    Private FeldInd9 As Integer
-    Private FeldInd10 As Integer
-    Private FeldInd11 As Integer
-    Private FeldInd12 As Integer
-    Private FeldInd13 As Integer
-    Private FeldInd14 As Integer
-    Private FeldInd15 As Integer
-    Private FeldInd16 As Integer
-    Private FeldInd17 As Integer
-    Private FeldInd18 As Integer
-    Private FeldPos2 As Integer
-    Private FeldPos3 As Integer
-    Private FeldPos4 As Integer
-    Private FeldPos5 As Integer
-    Private FeldPos6 As Integer
-    Private FeldPos7 As Integer
-    Private FeldPos8 As Integer
-    Private FeldPos9 As Integer
-    Private FeldPos10 As Integer
-    Private FeldPos11 As Integer
-    Private FeldPos12 As Integer
-    Private FeldPos13 As Integer
-    Private FeldPos14 As Integer
-    Private FeldPos15 As Integer
-    Private FeldPos16 As Integer
-    Private FeldPos17 As Integer
-    Private FeldPos18 As Integer
 
     Private Function ImportAlrx_File(sOpen As String) As Boolean
         ' Under Resume Next a failed statement is skipped and the next one runs, so a bad read

@@ -99,13 +99,13 @@ Partial Public Class Form1
 
                 ' Only entries from the import folder get a new 14-digit yyyyMMddHHmmss stamp.
                 ' ImportZZ counts only these, not every merged entry.
-                If IMPO(i).GRA.StartsWith(ASet.f2_ImpoPath) Then
+                If IMPO(i).GRA.StartsWith("#Importiert\") Then
                     IMPO(i).DAT = Format(Now(), "yyyyMMddHHmmss")
                     ImportZZ += 1 'Anzahl der importierten Eintraege
                 End If
 
                 ' Merging anything from the trash folder turns this setting off.
-                If IMPO(i).GRA.Contains(ASet.Ordner5) Then
+                If IMPO(i).GRA.Contains("Papierkorb\") Then
                     '--- Papierkorb nicht wieder rausholen ... 
                     ASet.f7_chkTrashNO = False
                 End If

@@ -9,7 +9,7 @@ Partial Class Form1
     Friend WithEvents SymbolSep2 As System.Windows.Forms.ToolStripSeparator
 
     Friend WithEvents SymbolGeb As System.Windows.Forms.ToolStripButton
-    Friend WithEvents Schrott As System.Windows.Forms.ToolStripButton
+    Friend WithEvents Schrott As System.Windows.Forms.ToolStripLabel
     Friend WithEvents Symbol_A As System.Windows.Forms.ToolStripButton
     Friend WithEvents Symbol_B As System.Windows.Forms.ToolStripButton
 
@@ -21,7 +21,7 @@ Partial Class Form1
     Friend WithEvents KurzHeader2 As System.Windows.Forms.ColumnHeader
     Friend WithEvents DataImages As System.Windows.Forms.ImageList
     Friend WithEvents PanelTaste As System.Windows.Forms.Label
-    Friend WithEvents PanelSplitKurz As System.Windows.Forms.Panel
+    Friend WithEvents PanelSplitKurz As System.Windows.Forms.Label
 
     Friend WithEvents PanelLogo As System.Windows.Forms.Panel
     Friend WithEvents PanelLogo_Pic As System.Windows.Forms.PictureBox
@@ -49,8 +49,8 @@ Partial Class Form1
     Friend WithEvents ToolV_BezFilter As System.Windows.Forms.ToolStripLabel
     Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents ToolStripLabel2 As System.Windows.Forms.ToolStripLabel
-    Friend WithEvents LineBottom As System.Windows.Forms.Panel
-    Friend WithEvents LineTop As System.Windows.Forms.Panel
+    Friend WithEvents LineBottom As System.Windows.Forms.Label
+    Friend WithEvents LineTop As System.Windows.Forms.Label
     Friend WithEvents LineLeft As System.Windows.Forms.Panel
 
     Friend WithEvents ProPanel As System.Windows.Forms.Panel

@@ -6,17 +6,6 @@ Imports System.Windows.Forms
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    Private DatsFeld2 As String
-    Private DatsFeld3 As String
-    Private DatsFeld4 As String
-    Private DatsFeld5 As String
-    Private DatsFeld6 As String
-    Private DatsFeld7 As String
-    Private DatsFeld8 As String
-    Private Datsfeld9 As String
-    Private Datsfeld10 As String
-    Private Datsfeld11 As String
-    Private Datsfeld12 As String
 
 #Region "L1_MainListGroup"
 

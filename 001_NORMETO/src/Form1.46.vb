@@ -1,7 +1,6 @@
 Partial Public Class Form1
   Inherits System.Windows.Forms.Form
 
-  Private Const PHYSICALOFFSETX As Integer = &H70 'Logical offset of printable area on page in printer device units (along the horizontal axis).
   Private Const LOGPIXELSX As Integer = 88
 
   ''' <summary>

@@ -367,11 +367,11 @@ ALLES:
         End If
         '############################################################
         'Nachtrag V6.4.0 automatisches Backup
-        DataBase_Backup()
+        DataBase_Backup(False, False)
         '############################################################
         Status_Set()
         Status_PanelInfo_Off()
-        Form1_WindowTitle()
+        Form1_WindowTitle(0)
     End Sub
 
     Private Sub Intern_Details_Base()

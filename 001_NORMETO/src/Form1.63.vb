@@ -11,7 +11,6 @@ Imports System.Timers
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    Const OpenResult_OPENDB As Int32 = 30
 
 #Region "ListKurz"
 
@@ -43,7 +42,7 @@ Partial Public Class Form1
                 If SearchLetter = True Then
                     ' An empty name gives an empty first character and never matches.
                     If Mid(DATA(i).BEZ, 1, 1).ToUpper = SearchString.ToUpper Then
-                        Dim li As New ListViewItem(New String() {DATA(i).BEZ}, DATA(i).ART) With {.Tag = i}
+                        li = New ListViewItem(New String() {DATA(i).BEZ}, DATA(i).ART) With {.Tag = i}
                         Dim litem As ListViewItem() = {li}
                         ListKurz.Items.AddRange(litem)
                     End If
@@ -51,7 +50,7 @@ Partial Public Class Form1
                     ' CompareMethod.Text makes this substring test case-insensitive. InStr returns
                     ' 0 when there is no match.
                     If InStr(DATA(i).BEZ, SearchString, CompareMethod.Text) > 0 Then
-                        Dim li As New ListViewItem(New String() {DATA(i).BEZ, ""}, DATA(i).ART) With {.Tag = i}
+                        li = New ListViewItem(New String() {DATA(i).BEZ, ""}, DATA(i).ART) With {.Tag = i}
                         Dim litem As ListViewItem() = {li}
                         ListKurz.Items.AddRange(litem)
                     End If

@@ -212,6 +212,7 @@ Partial Public Class Form1
     ''' iColor is Nothing until ReDim, like every unbounded array in this class.
     ''' </summary>
     Private iColor() As Grund.RRRR
+    Private tVergleich() As Grund.RRRR
 
 #End Region
 

@@ -90,7 +90,7 @@ Public Class Form14
             LabMaxList.BackColor = Me.BackColor
             LabMaxList.ForeColor = ASet.f7_Color1
             '
-            ContextE.Renderer = New TSRendererD(AddressOf SetContextDColor)
+            ContextE.Renderer = New TSRendererD(SetContextDColor)
             '
             But_OK.FlatAppearance.BorderColor = Color.FromArgb(120, 120, 120)
             But_ESC.FlatAppearance.BorderColor = Color.FromArgb(120, 120, 120)
@@ -105,7 +105,7 @@ Public Class Form14
             But_View.ForeColor = Color.White
             '
         Else
-            ContextE.Renderer = New TSRendererD(AddressOf SetContextBColor)
+            ContextE.Renderer = New TSRendererD(SetContextBColor)
         End If
         ' The menu colours are set in both modes, after the renderer is chosen.
         ContextE.BackColor = ASet.f7_Color0

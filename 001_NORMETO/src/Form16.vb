@@ -171,7 +171,7 @@ Public Class Form16
                     Dim HString As String = ASet.f16_Color.Replace(" ", "")
                     Dim FgColor() As String = Split(HString, ";")
                     Dim MainImage As Image = My.Resources.all_color
-                    Dim SelBitMap As Bitmap
+                    Dim SelBitMap As Bitmap, FindC As Boolean
                     If UBound(FgColor) = 2 Then
                         SetColor = Color.FromArgb(FgColor(0), FgColor(1), FgColor(2))
                         Dim CI16R As Integer = SetColor.R
@@ -191,7 +191,7 @@ Public Class Form16
                         Dim MaxColumns As Integer = 18 '18 sind normal
                         Dim Rows As Integer = 8
                         Dim CountRows As Integer
-                        Dim Reset, FindC As Boolean
+                        Dim Reset As Boolean
                         Dim h, w As Integer
                         For h = 1 To Rows 'Rows
                             ColumnsPosRow = 0

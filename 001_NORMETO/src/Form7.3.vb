@@ -3,7 +3,12 @@ Imports System.Reflection
 Partial Public Class Form7
     Inherits System.Windows.Forms.Form
 
-    Private Sub Form7_Load(sender As Object, e As EventArgs)
+    Private Form7_select_Label As Boolean
+    Private Form7_select_Label_mem As Label
+    Private Form7_select_Label_color As Color
+    Private ReadOnly ErrColor As Color = Color.Red
+
+    Private Sub Form7_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Debug.Print("           ")
         Debug.Print(" |" & MethodBase.GetCurrentMethod().Name)
         On Error Resume Next
@@ -115,13 +120,13 @@ Partial Public Class Form7
 
     End Sub
 
-    Private Sub Form7_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub Form7_KeyDown(sender As Object, e As KeyEventArgs) Handles MyBase.KeyDown
         If e.KeyCode = Keys.Escape And But_Start Then
             Me.Close()
         End If
     End Sub
 
-    Private Sub Form7_FormClosing(sender As Object, e As FormClosingEventArgs)
+    Private Sub Form7_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
 
         InWork = False
 

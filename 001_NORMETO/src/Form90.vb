@@ -385,7 +385,7 @@ Public Class Form90
 
                 If Grund.Url_Version25 <> "" And Grund.DataPortable = False Then
 
-                    Dim x As Integer = Grund.MSG_SHOW(Me, 3, ComctlIcons.Fragezeichen, 3, "Es ist ein neues Update verfügbar. Möchten Sie dieses Update jetzt herunterladen und installieren?", "")
+                    Dim x As Integer = Grund.MSG_SHOW(Me, 3, 2, 3, "Es ist ein neues Update verfügbar. Möchten Sie dieses Update jetzt herunterladen und installieren?", "")
 
                     Select Case x
                         Case Grund.JA

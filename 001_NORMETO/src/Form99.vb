@@ -40,13 +40,6 @@ Partial Public Class Form99
     Private ReadOnly FormMinWidth As Integer = 404
     Private OldLocation As Point
     '
-    Private Structure FFFP
-        ''' <summary>
-        ''' As a structure field, this list is Nothing in every new FFFP until it is assigned, so it
-        ''' must be created before items are added.
-        ''' </summary>
-        Public AT As List(Of String)
-    End Structure
     ''' <summary>
     ''' The array is Nothing until it is dimensioned, so reading it before then throws.
     ''' </summary>
