@@ -406,6 +406,8 @@ Partial Public Class Form1
         '
         Dim x As Integer
         Dim Aes As Boolean
+        ' Form60 puts the file's passphrase into SecurePP; the database's is put back once read.
+        Dim DbPP = SecurePP
         ' geändert am 28.06.2014
         If Database_Crypt_IsAESFile(2, AlrxFile) = True Then
             Aes = True
@@ -428,7 +430,9 @@ Partial Public Class Form1
             uName = ""
             ImportFirstItem = ""
             '
-            If ImportAlrx_File(AlrxFile) Then
+            Dim FileRead = ImportAlrx_File(AlrxFile)
+            SecurePP = DbPP
+            If FileRead Then
                 ' A zero count means nothing was read, so the database is left unchanged.
                 If IMPOAnz <= 0 Then
                     MSG_SHOW(Me, 1, 3, 1, "Der Import ist fehlgeschlagen. Ihre Datenbank wurde nicht geändert.", "")

@@ -48,10 +48,6 @@ Partial Public Class Form1
                         TempDB = TempDes
                     End If
                 End If
-                ' The passphrase is disposed after every import, whether or not it was used, so it
-                ' has to be supplied again before the next import.
-                If SecurePP IsNot Nothing Then SecurePP.Dispose()
-
                 ' If decryption produced no output file, nothing is parsed. The result stays as
                 ' set by the decryption check.
                 If System.IO.File.Exists(TempDB) Then
@@ -156,12 +152,11 @@ Partial Public Class Form1
                                     x2 = OpenID_STR()
                                     x2 = OpenID_STR()
 
+                                    x2 = OpenID_BOL()
+                                    x2 = OpenID_INT()
                                     ' Says whether a files section follows the contacts;
                                     ' ImportAlrx_WithFiles reads that section later.
                                     AlrxWithFiles = OpenID_BOL()
-
-                                    x2 = OpenID_INT()
-                                    x2 = OpenID_INT()
                                     x2 = OpenID_INT()
                                 End If
 

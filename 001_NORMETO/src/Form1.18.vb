@@ -498,9 +498,10 @@ Partial Public Class Form1
                 End If
             End If
 
-            ' The password is disposed after this single use and must not be read after this
-            ' point.
+            ' The password is disposed after this single use, and the next export without Form61
+            ' goes without it.
             If Form61Pass IsNot Nothing Then Form61Pass.Dispose()
+            Form61PassOK = False
 
             Status_Set()
             Status_PanelInfo_Off(0, False)
