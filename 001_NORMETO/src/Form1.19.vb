@@ -31,6 +31,8 @@ Partial Public Class Form1
             ' ANSI code page.
             Dim fileStreamCSV As New IO.FileStream(tPathFile, IO.FileMode.Create)
             Dim myStreamWriterCSVTelefon As New IO.StreamWriter(fileStreamCSV, System.Text.Encoding.Default)
+            ' The CSV import (Form41) splits rows at CR, so rows end in CR LF on every system.
+            myStreamWriterCSVTelefon.NewLine = vbCrLf
 
             ' The header and the data rows below must list the columns in the same order. A column
             ' added or moved in one place must be changed in the other too.
