@@ -852,8 +852,8 @@ Partial Public Class Form1
                                 End Select
 
                                 ' The slot just filled by the generic store is overwritten with
-                                ' the text after ":" marked "--0--". The raised flag then marks
-                                ' the following lines as note text until the run ends.
+                                ' the text after ":" marked "--0--". A header ending in "=0D=0A=" raises
+                                ' the flag, which marks the following lines as note text until the run ends.
                                 If sin.StartsWith("NOTE") Then
                                     ' ANMERKUNG
                                     ' NOTE;CHARSET=UTF-8;ENCODING=QUOTED-PRINTABLE:...=0D=0A=
@@ -871,7 +871,7 @@ Partial Public Class Form1
                                     If ymz > 2 Then
                                         STrange = ymz
                                         vcLine(vcAnz) = "--0--" & zeile.Substring(ymz, sin.Length - ymz).Trim()
-                                        vcNichtEndenderZeile = True
+                                        vcNichtEndenderZeile = zeile.EndsWith("=0D=0A=")
                                     End If
                                 End If
 
