@@ -80,6 +80,7 @@ Partial Class Form1
     ''' Mirrors the Win32 SHFILEOPSTRUCT passed to SHFileOperation, so field order and types must
     ''' not change. pFrom and pTo must end with two null characters.
     ''' </summary>
+    <Runtime.InteropServices.StructLayout(Runtime.InteropServices.LayoutKind.Sequential, CharSet:=Runtime.InteropServices.CharSet.Unicode)>
     Private Structure SHFILEOPSTRUCT
         Public hwnd As IntPtr
         Public wFunc As Integer

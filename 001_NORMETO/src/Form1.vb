@@ -471,12 +471,12 @@ Partial Public Class Form1
 #End Region
 
     ''' <summary>
-    ''' The "A" alias and Ansi marshal every string as ANSI in the system code page. A path with
-    ''' characters outside that code page cannot pass through unchanged. Each path list in
+    ''' The "W" alias and Unicode (with the structure's CharSet) marshal every string as UTF-16, so
+    ''' any path and the nulls inside a path list pass through unchanged. Each path list in
     ''' SHFILEOPSTRUCT must end with two null characters. The function reports failure through a
     ''' nonzero return value, not an exception, so the result has to be checked. ByRef lets the call
     ''' write fields back into the structure.
     ''' </summary>
-    Private Declare Ansi Function SHFileOperation Lib "shell32.dll" Alias "SHFileOperationA" (ByRef lpFileOp As SHFILEOPSTRUCT) As Integer
+    Private Declare Unicode Function SHFileOperation Lib "shell32.dll" Alias "SHFileOperationW" (ByRef lpFileOp As SHFILEOPSTRUCT) As Integer
 
 End Class

@@ -1775,6 +1775,8 @@ Module Grund
             End With
             Process.Start(psiDoc)
         End If
+        ' Mono's Process.Start does not hand a document to the desktop's opener; xdg-open is asked here.
+        If Err.Number <> 0 Then Process.Start("xdg-open", ANF & DocumentFile & ANF)
         On Error GoTo 0
     End Sub
 
@@ -1909,6 +1911,7 @@ Module Grund
         If sSubject.Length > 0 Then Email_Parameter(sParams, "subject=" & sSubject)
         If sBody.Length > 0 Then Email_Parameter(sParams, "body=" & sBody.Replace(vbLf, "%0a").Replace(vbCr, "%0d"))
         Process.Start("mailto: " & sRecipient & sParams)
+        If Err.Number <> 0 Then Process.Start("xdg-open", ANF & "mailto: " & sRecipient & sParams & ANF)
         On Error GoTo 0
     End Sub
 
