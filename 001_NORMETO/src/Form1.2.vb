@@ -76,6 +76,7 @@ Partial Public Class Form1
         If Not Directory.Exists(WinFotoFolder) Then WinFotoFolder = AddBackS(Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory))
 
         WinStartupFolder = AddBackS(Environment.GetFolderPath(Environment.SpecialFolder.Startup))
+        If WinStartupFolder = "" Then WinStartupFolder = AddBackS(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData)) & "autostart\" : Directory.CreateDirectory(WinStartupFolder)
 
         ExeFolder = AddBackS(My.Application.Info.DirectoryPath)
         ExeFile = "normeto.exe"
