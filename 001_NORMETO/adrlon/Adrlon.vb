@@ -12,7 +12,9 @@ Module Adrlon
             Threading.Thread.Sleep(100)
             i += 1
         Loop
-        Process.Start(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "normeto.exe"), Command())
+        ' The callers name this file with "\" before it, which is no folder separator under Mono.
+        Dim sSelf As String = Reflection.Assembly.GetEntryAssembly().Location.Replace("\"c, IO.Path.DirectorySeparatorChar)
+        Process.Start(IO.Path.Combine(IO.Path.GetDirectoryName(sSelf), "normeto.exe"), Command())
     End Sub
 
     Private Function ParentCommand() As String

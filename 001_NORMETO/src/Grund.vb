@@ -1776,7 +1776,7 @@ Module Grund
             Process.Start(psiDoc)
         End If
         ' Mono's Process.Start does not hand a document to the desktop's opener; xdg-open is asked here.
-        If Err.Number <> 0 Then Process.Start("xdg-open", ANF & DocumentFile & ANF)
+        If Err.Number <> 0 Then Process.Start("xdg-open", ANF & DocumentFile.Replace("\", "/") & ANF)
         On Error GoTo 0
     End Sub
 

@@ -31,11 +31,11 @@ int SendMessage(void *hwnd, int msg, int wParam, int lParam)
     return before;
 }
 
-/* gdi32: the page of the default CUPS printer, from its PPD (libcups). */
+/* gdi32: the page of the default CUPS printer (else the first, as Mono takes), from its PPD. */
 typedef struct { int marked; char name[41]; float width, length, left, bottom, right, top; } ppd_size_t;
 typedef struct { char name[41], spec[41], text[81]; char *value; } ppd_attr_t;
 typedef struct { char *name, *instance; int is_default, num_options; void *options; } cups_dest_t;
-cups_dest_t *cupsGetNamedDest(void *http, const char *name, const char *instance);
+int cupsGetDests(cups_dest_t **dests);
 void cupsFreeDests(int num_dests, cups_dest_t *dests);
 const char *cupsGetPPD(const char *name);
 void *ppdOpenFile(const char *file);
@@ -46,13 +46,16 @@ void ppdClose(void *ppd);
 
 int GetDeviceCaps(void *hdc, int index)
 {
-    cups_dest_t *dest = cupsGetNamedDest(NULL, NULL, NULL);
-    const char *file = dest ? cupsGetPPD(dest->name) : NULL;
-    void *ppd = file ? ppdOpenFile(file) : NULL;
+    cups_dest_t *dests, *dest = NULL;
+    int i, n = cupsGetDests(&dests), dpi, answer = 0;
+    const char *file;
+    void *ppd;
     ppd_size_t *size;
     ppd_attr_t *res;
-    int dpi, answer = 0;
-    if (dest) cupsFreeDests(1, dest);
+    for (i = 0; i < n; i++) if (!dest || dests[i].is_default) dest = &dests[i];
+    file = dest ? cupsGetPPD(dest->name) : NULL;
+    ppd = file ? ppdOpenFile(file) : NULL;
+    cupsFreeDests(n, dests);
     if (file) unlink(file);
     if (!ppd) return 0;
     ppdMarkDefaults(ppd);
