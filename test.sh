@@ -6,6 +6,6 @@ SUDO=""; [ "$(id -u)" -ne 0 ] && SUDO=sudo
 if ! command -v mono >/dev/null || ! command -v xvfb-run >/dev/null || ! command -v xauth >/dev/null; then
   $SUDO apt-get update && $SUDO apt-get install -y mono-complete xvfb xauth
 fi
-rm -rf /tmp/normeto-tests && mkdir -p /tmp/normeto-tests/home /tmp/normeto-tests/tmp
+rm -rf tests/NORMETO.Tests/bin/home
 dotnet build 001_NORMETO/src/NORMETO.vbproj
 xvfb-run -a -s "-screen 0 1280x1024x24" dotnet test tests/NORMETO.Tests
