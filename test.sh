@@ -3,8 +3,8 @@
 set -euo pipefail
 cd "$(dirname "$0")"
 SUDO=""; [ "$(id -u)" -ne 0 ] && SUDO=sudo
-if ! command -v mono >/dev/null || ! command -v xvfb-run >/dev/null || ! command -v xauth >/dev/null; then
-  $SUDO apt-get update && $SUDO apt-get install -y mono-complete xvfb xauth
+if ! command -v mono >/dev/null || ! command -v xvfb-run >/dev/null || ! command -v xauth >/dev/null || ! command -v gcc >/dev/null || ! ldconfig -p | grep -q libcups.so.2; then
+  $SUDO apt-get update && $SUDO apt-get install -y mono-complete xvfb xauth gcc libcups2
 fi
 rm -rf tests/NORMETO.Tests/bin/home
 dotnet build 001_NORMETO/src/NORMETO.vbproj
