@@ -204,6 +204,9 @@ Partial Public Class Form1
         ' The chosen printer is stored in the settings so it is preselected next time.
         ASet.f1_Printer = ToolPrintCO_Printer.Text
 
+        ' The preview can leave its own controller on the document (Mono does), so the printer's
+        ' is set again.
+        PrintDoc.PrintController = New PrintControllerWithStatusDialog(New StandardPrintController)
         PrintDoc.Print()
 
         Print_Close()
