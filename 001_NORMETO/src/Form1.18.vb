@@ -558,7 +558,8 @@ Partial Public Class Form1
                         ' replaces the earlier.
                         Dim tPath As String = AddBackS(tFolder) & FileExactName(DATA(i).BEZ) & ".jpg"
                         If File.Exists(tPath) Then File.Delete(tPath)
-                        Image1.Save(tPath, System.Drawing.Imaging.ImageFormat.Jpeg)
+                        ' GDI+ takes the path as it is, so the separator is the system's own.
+                        Image1.Save(tPath.Replace("\", IO.Path.DirectorySeparatorChar), System.Drawing.Imaging.ImageFormat.Jpeg)
                         File.SetAttributes(tPath, FileAttributes.Archive)
                     End If
                     ' The first error stops the loop, and files already saved stay in the folder.

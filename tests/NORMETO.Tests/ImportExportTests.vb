@@ -15,7 +15,7 @@ Public Class ImportExportTests
 
     ''' <summary>The next showing of dlg (a file or folder dialog) gets target and OK.</summary>
     Friend Shared Sub AnswerFile(dlg As CommonDialog, target As String)
-        UI(Sub()
+        Dim arm = Sub()
                Dim t As New Timer With {.Interval = 100}
                AddHandler t.Tick, Sub()
                                       Dim fm = CType(Flag("CommonDialog.form").GetValue(dlg), Form)
@@ -30,7 +30,8 @@ Public Class ImportExportTests
                                       End If
                                   End Sub
                t.Start()
-           End Sub)
+           End Sub
+        If TypeOf Threading.SynchronizationContext.Current Is WindowsFormsSynchronizationContext Then arm() Else UI(arm)
     End Sub
 
     ''' <summary>Form4 gets act once its list is filled (after the harness tick, so act may open dialogs).</summary>
