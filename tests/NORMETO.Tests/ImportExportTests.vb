@@ -244,4 +244,87 @@ Public Class ImportExportTests
         Assert.Equal("Grüße", NORMETO.Grund.DATA(1).Bemerkung)
         Assert.NotNull(NORMETO.Grund.DATA(1).FotoBytes)
     End Sub
+
+    Private Shared Function Jpg(f As String) As Boolean
+        Using img = Image.FromFile(f)
+            Return img.RawFormat.Equals(Imaging.ImageFormat.Jpeg)
+        End Using
+    End Function
+
+    <Fact>
+    Public Sub PhotosOfTheSelectionAreSavedAsJpg()
+        Dim f = WithTwoRecords()
+        Dim png As Byte()
+        Using b As New Bitmap(4, 4), ms As New MemoryStream
+            b.Save(ms, Imaging.ImageFormat.Png) : png = ms.ToArray()
+        End Using
+        UI(Sub() NORMETO.Grund.DATA(1).FotoBytes = png)
+        Dim fotos = Directory.CreateDirectory(Path.Combine(Dir, "fotos")).FullName
+        AnswerForm4(Sub(d) d.But_SET.PerformClick())
+        AnswerFile(f.FolderDialog, fotos)
+        UI(Sub() Invoke(f, "Intern_Export", 8))
+        Assert.True(Jpg(Path.Combine(fotos, "Beispiel - Jürgen.jpg")))
+        Assert.Single(Directory.GetFiles(fotos))
+        AnswerFile(f.SaveDialog, Path.Combine(Dir, "eins.jpg"))
+        UI(Sub()
+               NORMETO.Grund.DataIndex = 1
+               f.BMenu_FotoSave.PerformClick()
+           End Sub)
+        Assert.True(Jpg(Path.Combine(Dir, "eins.jpg")))
+    End Sub
+
+    <Fact>
+    Public Sub RecordSheetScreenshotIsSaved()
+        Dim f = WithTwoRecords()
+        AnswerFile(f.SaveDialog, Path.Combine(Dir, "blatt.jpg"))
+        UI(Sub() f.BMenu_Screenshot.PerformClick())
+        Assert.True(Jpg(Path.Combine(Dir, "blatt.jpg")))
+    End Sub
+
+    <Fact>
+    Public Sub CalendarIsExportedAsCsv()
+        Dim f = WithTwoRecords()
+        UI(Sub()
+               NORMETO.Grund.TPAnz = 1
+               ReDim NORMETO.Grund.TER(1)
+               NORMETO.Grund.TER(1).Name = "Zahnarzt"
+               NORMETO.Grund.TER(1).Datum = Now.AddDays(3).ToString("dd.MM.yyyy")
+               NORMETO.Grund.TER(1).Time = "10:00"
+           End Sub)
+        Messages(NORMETO.Grund.NEIN)
+        AnswerFile(f.SaveDialog, Path.Combine(Dir, "termine.csv"))
+        UI(Sub() f.ContextC_ExportCSV.PerformClick())
+        Assert.Contains("1;Zahnarzt;" & Now.AddDays(3).ToString("dd.MM.yyyy") & ";10:00;Nein;Nein;", File.ReadAllText(Path.Combine(Dir, "termine.csv")))
+    End Sub
+
+    <Fact>
+    Public Sub BirthdaysDueAreSavedFromForm5()
+        Dim f = WithTwoRecords()
+        Dim tag = Now.AddDays(2).ToString("dd.MM.1980")
+        UI(Sub() NORMETO.Grund.DATA(1).Geburtstag = tag)
+        Answer(Of NORMETO.Form5)(Sub(d)
+                                     AnswerFile(d.SaveDialog, Path.Combine(Dir, "geb.csv"))
+                                     d.BeginInvoke(Sub()
+                                                       d.But_SAVE.PerformClick()
+                                                       d.Close()
+                                                   End Sub)
+                                 End Sub)
+        UI(Sub() Invoke(f, "Birthday_ShowTime", False))
+        Assert.Contains("Beispiel - Jürgen;Jürgen;Beispiel;" & tag & ";", File.ReadAllText(Path.Combine(Dir, "geb.csv")))
+    End Sub
+
+    <Fact>
+    Public Sub BirthdayListIsSavedFromForm51()
+        Dim f = WithTwoRecords()
+        UI(Sub() NORMETO.Grund.DATA(1).Geburtstag = "03.04.1980")
+        Answer(Of NORMETO.Form51)(Sub(d)
+                                      AnswerFile(d.SaveDialog, Path.Combine(Dir, "liste.csv"))
+                                      d.BeginInvoke(Sub()
+                                                        d.ConM_Save.PerformClick()
+                                                        d.Close()
+                                                    End Sub)
+                                  End Sub)
+        UI(Sub() Invoke(f, "Intern_GebView"))
+        Assert.Contains("Beispiel - Jürgen;Jürgen;Beispiel;03.04.1980;4;", File.ReadAllText(Path.Combine(Dir, "liste.csv")))
+    End Sub
 End Class
