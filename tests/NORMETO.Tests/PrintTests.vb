@@ -34,4 +34,22 @@ Public Class PrintTests
         Assert.DoesNotContain("Jürgen", text)
         Assert.False(UI(Function() f.PanelPrint.Visible))
     End Sub
+
+    <Fact>
+    Public Sub SearchHitsArePrintedFromForm99()
+        Dim f = ImportExportTests.WithTwoRecords()
+        UI(Sub() NORMETO.Grund.ASet.f1_Printer = "PDF")
+        Dim text = Printed(f, Sub()
+                                  Invoke(f, "Intern_Replace")
+                                  Dim s = NORMETO.My.MyProject.Forms.Form99
+                                  s.CheckDB.Checked = True
+                                  For Each it As ListViewItem In s.ListFeld.Items : it.Checked = True : Next
+                                  s.ComboS.Text = "Muster"
+                                  s.ButS.PerformClick()
+                                  s.ToolS_Print.PerformClick()
+                              End Sub)
+        UI(Sub() NORMETO.My.MyProject.Forms.Form99.Close())
+        Assert.Contains("Muster - Max", text)
+        Assert.DoesNotContain("Jürgen", text)
+    End Sub
 End Class
