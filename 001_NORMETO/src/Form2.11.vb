@@ -299,7 +299,7 @@ Partial Public Class Form2
         Combo_Save_Gesammelt()
         Combo_Save_Land()
         Combo_Save_Links()
-        Call Database_SetLnk(DataIndex) ' String in Verschlüsselte LNK Datei schreiben
+        Call Database_SetLnk(ID) ' String in Verschlüsselte LNK Datei schreiben
         '
         If DATA(ID).BEZ.Trim = "" Then DATA(ID).BEZ = "Unbekannt Nr.:" & ID
         ' Marks the record as edited and makes it the current record.

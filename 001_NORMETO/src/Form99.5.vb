@@ -166,7 +166,7 @@ Partial Public Class Form99
                         If i11 > 0 Then
                             For i12 = 1 To DATA(T1).gTANZ
                                 If i12 = i11 Then
-                                    DATA(T1).gGEmail(i12).Whois = Replace_TXT(DATA(T1).gGEmail(i12).Whois, STXT, ETXT)
+                                    DATA(T1).gGTelefon(i12).Whois = Replace_TXT(DATA(T1).gGTelefon(i12).Whois, STXT, ETXT)
                                 End If
                             Next
                         End If
@@ -191,7 +191,7 @@ Partial Public Class Form99
                         End If
                     Case "gWebsite"
                         If i11 > 0 Then
-                            For i12 = 1 To DATA(T1).pWANZ
+                            For i12 = 1 To DATA(T1).gWANZ
                                 DATA(T1).gGWEB(i12).Whois = Replace_TXT(DATA(T1).gGWEB(i12).Whois, STXT, ETXT)
                             Next
                         End If
