@@ -42,7 +42,264 @@ Public Module Rec
     Public Sub Pick(m As Form1, bez As String)
         UI(Sub() m.TreeView1.SelectedNode = Invoke(m, "GetNode", DATA(Idx(bez)).GRA & bez & "\"))
     End Sub
+    ''' <summary>Selects the group with path gra (as "Freunde\") in the tree; its records fill the group list.</summary>
+    Public Sub PickGroup(m As Form1, gra As String)
+        UI(Sub() m.TreeView1.SelectedNode = Invoke(m, "GetNode", gra))
+    End Sub
+
+    ''' <summary>Pumps the UI thread for ms milliseconds (for the program's delayed jobs).</summary>
+    Public Sub Pump(ms As Integer)
+        UI(Sub()
+               Dim t = Now.AddMilliseconds(ms)
+               Do While Now < t
+                   Application.DoEvents()
+               Loop
+           End Sub)
+    End Sub
+
+    ''' <summary>The next Form19 moves into a new group name under the root.</summary>
+    Public Sub AnswerMoveTo(name As String)
+        Answer(Of Form19)(Sub(f)
+                              f.TreeView1.SelectedNode = f.TreeView1.Nodes(0)
+                              f.TextGRP.Text = name
+                              f.But_SET.PerformClick()
+                          End Sub)
+    End Sub
 End Module
 
 Public Class RecordTests
+    <Fact>
+    Public Sub NewRecordIsSavedAndShownInTheTree()
+        Dim m = Start()
+        Answer(Of Form2)(Sub(f)
+                             Do Until CBool(Field(f, "isStartFull")) : Application.DoEvents() : Loop
+                             f.Text01.Text = "Anna"
+                             f.Text02.Text = "Muster"
+                             f.Text07.Text = "Bonn"
+                             f.But_SET.PerformClick()
+                         End Sub)
+        UI(Sub() m.Menu_New.PerformClick())
+        Assert.Equal(1, DataSumme)
+        Assert.Equal("Muster - Anna", DATA(1).BEZ)
+        Assert.Equal("Bonn", DATA(1).Wohnort)
+        Assert.Equal("Muster - Anna", UI(Function() m.TreeView1.SelectedNode.Text))
+    End Sub
+
+    <Fact>
+    Public Sub CancelledNewRecordLeavesNoRecord()
+        Dim m = Start()
+        NewRec(m, "Anna")
+        ASet.f7_chkNoInfo = True
+        Editor(Sub() m.XMenu_New.PerformClick(), Sub(f) f.Text02.Text = "Bernd", save:=False)
+        Assert.Equal(1, DataSumme)
+    End Sub
+
+    <Fact>
+    Public Sub CopyMakesAKopieOnceAndOpensItForEditing()
+        Dim m = Start()
+        NewRec(m, "Anna")
+        Editor(Sub() m.Menu_Copy.PerformClick(), Sub(f) f.Text07.Text = "Köln")
+        Assert.Equal("Köln", DATA(Idx("Anna (Kopie)")).Wohnort)
+        Pick(m, "Anna")
+        AnswerMsg(OK)
+        UI(Sub() m.Menu_Copy.PerformClick())
+        Assert.Equal(2, DataSumme)
+    End Sub
+
+    <Fact>
+    Public Sub EditSavesTheChangedField()
+        Dim m = Start()
+        NewRec(m, "Anna")
+        Editor(Sub() m.XMenu_Edit.PerformClick(), Sub(f) f.Text07.Text = "Bonn")
+        Assert.Equal("Bonn", DATA(1).Wohnort)
+    End Sub
+
+    <Fact>
+    Public Sub RenameCarriesTheNewNameIntoLinksOfOtherRecords()
+        Dim m = Start()
+        NewRec(m, "Anna")
+        NewRec(m, "Bernd")
+        DATA(Idx("Bernd")).iLNK = 1
+        ReDim DATA(Idx("Bernd")).ILINK(1)
+        DATA(Idx("Bernd")).ILINK(1).Name = "Anna"
+        Pick(m, "Anna")
+        Editor(Sub() m.Menu_Rename.PerformClick(), Sub(f) f.FileText.Text = "Anna B")
+        Assert.Equal(0, Idx("Anna"))
+        Assert.Equal("Anna B", DATA(Idx("Bernd")).ILINK(1).Name)
+    End Sub
+
+    <Fact>
+    Public Sub LabelEditInTheTreeRenamesTheRecord()
+        Dim m = Start()
+        NewRec(m, "Anna")
+        ASet.f7_RenameNode = True
+        UI(Sub()
+               SetField(m, "WorkLabelEdit_Node", True)
+               Invoke(m, "TreeView1_AfterLabelEdit", m.TreeView1, New NodeLabelEditEventArgs(m.TreeView1.SelectedNode, "Anna B"))
+           End Sub)
+        Pump(1000)
+        Assert.Equal("Anna B", DATA(1).BEZ)
+    End Sub
+
+    <Fact>
+    Public Sub LabelEditInTheGroupListRefusesATakenName()
+        Dim m = Start()
+        NewRec(m, "Anna")
+        NewRec(m, "Bernd")
+        ASet.f7_RenameNode = True
+        Dim e As New LabelEditEventArgs(0, "Anna")
+        UI(Sub() Invoke(m, "ListGrpAll_AfterLabelEdit", m.ListGrpAll, e))
+        Pump(1000)
+        Assert.True(e.CancelEdit)
+        Assert.NotEqual(0, Idx("Bernd"))
+    End Sub
+
+    <Fact>
+    Public Sub MoveTakesTheRecordIntoANewGroup()
+        Dim m = Start()
+        NewRec(m, "Anna")
+        AnswerMoveTo("Freunde")
+        UI(Sub() m.Menu_Move.PerformClick())
+        Assert.Equal("Freunde\", DATA(1).GRA)
+        Assert.Equal("Freunde", DATA(1).GRP)
+    End Sub
+
+    <Fact>
+    Public Sub MoveTakesEverySelectedRecordOfTheGroupList()
+        Dim m = Start()
+        NewRec(m, "Anna")
+        NewRec(m, "Bernd")
+        NewRec(m, "Carl")
+        PickGroup(m, "#Neu\")
+        UI(Sub()
+               m.ListGrpAll.Items(0).Selected = True
+               m.ListGrpAll.Items(2).Selected = True
+           End Sub)
+        AnswerMoveTo("Freunde")
+        UI(Sub() m.XMenu_Move.PerformClick())
+        Assert.Equal("Freunde\", DATA(Idx("Anna")).GRA)
+        Assert.Equal("#Neu\", DATA(Idx("Bernd")).GRA)
+        Assert.Equal("Freunde\", DATA(Idx("Carl")).GRA)
+    End Sub
+
+    <Fact>
+    Public Sub DraggingARecordOntoAGroupMovesIt()
+        Dim m = Start()
+        NewRec(m, "Anna")
+        AnswerMoveTo("Freunde")
+        UI(Sub() m.Menu_Move.PerformClick())
+        NewRec(m, "Bernd")
+        ASet.f7_chkDragDrop = True
+        UI(Sub()
+               Dim node As TreeNode = m.TreeView1.SelectedNode
+               m.TreeView1.SelectedNode = Invoke(m, "GetNode", "Freunde\")
+               Invoke(m, "TreeView1_DragDrop", m.TreeView1, New DragEventArgs(New DataObject(node), 0, 0, 0, DragDropEffects.Move, DragDropEffects.Move))
+           End Sub)
+        Assert.Equal("Freunde\", DATA(Idx("Bernd")).GRA)
+    End Sub
+
+    <Fact>
+    Public Sub DeleteMovesTheRecordIntoTheTrash()
+        Dim m = Start()
+        NewRec(m, "Anna")
+        UI(Sub() m.Menu_Delete.PerformClick())
+        Assert.Equal(1, DataSumme)
+        Assert.Equal("Papierkorb\", DATA(1).GRA)
+    End Sub
+
+    <Fact>
+    Public Sub DeleteForGoodAsksAndRemovesTheRecord()
+        Dim m = Start()
+        NewRec(m, "Anna")
+        NewRec(m, "Bernd")
+        AnswerMsg(NEIN)
+        UI(Sub() m.XMenu_Delete.PerformClick())
+        Assert.Equal(2, DataSumme)
+        AnswerMsg(JA)
+        UI(Sub() m.XMenu_Delete.PerformClick())
+        Assert.Equal(1, DataSumme)
+        Assert.Equal("Anna", DATA(1).BEZ)
+    End Sub
+
+    <Fact>
+    Public Sub EmptyingTheTrashRemovesOnlyTrashedRecords()
+        Dim m = Start()
+        NewRec(m, "Anna")
+        NewRec(m, "Bernd")
+        UI(Sub() m.Menu_Delete.PerformClick())
+        AnswerMsg(JA)
+        UI(Sub() m.Menu_Empty.PerformClick())
+        Assert.Equal(1, DataSumme)
+        Assert.Equal("Anna", DATA(1).BEZ)
+    End Sub
+
+    <Fact>
+    Public Sub BackNextAndLastVisitedWalkTheVisitedRecords()
+        Dim m = Start()
+        NewRec(m, "Anna")
+        NewRec(m, "Bernd")
+        NewRec(m, "Carl")
+        UI(Sub() m.Menu_BackID.PerformClick())
+        Assert.Equal("Bernd", DATA(DataIndex).BEZ)
+        UI(Sub() m.Menu_NextID.PerformClick())
+        Assert.Equal("Carl", DATA(DataIndex).BEZ)
+        UI(Sub() Invoke(m, "SymbolBlatt_GoLast_Click", Nothing, EventArgs.Empty))
+        Assert.Equal("Bernd", DATA(DataIndex).BEZ)
+    End Sub
+
+    <Fact>
+    Public Sub GoFolderShowsTheRecordSelectedInTheGroupList()
+        Dim m = Start()
+        NewRec(m, "Anna")
+        NewRec(m, "Bernd")
+        UI(Sub() Invoke(m, "SymbolBlatt_GoFolder_Click", Nothing, EventArgs.Empty))
+        Assert.Equal("#Neu", UI(Function() m.TreeView1.SelectedNode.Text))
+        Assert.Equal("Bernd", UI(Function() m.ListGrpAll.SelectedItems(0).Text))
+    End Sub
+
+    <Fact>
+    Public Sub DetailsShowTheRecord()
+        Dim m = Start()
+        NewRec(m, "Anna")
+        Dim shown As String = Nothing
+        Answer(Of Form21)(Sub(f)
+                              shown = f.LabAdress.Text
+                              f.Close()
+                          End Sub)
+        UI(Sub() m.Menu_Details.PerformClick())
+        Assert.Equal("#Neu\Anna", shown)
+    End Sub
+
+    <Fact>
+    Public Sub StatusColourAndItsLabelsAreSet()
+        Dim m = Start()
+        NewRec(m, "Anna")
+        UI(Sub() m.ContextS_Red.PerformClick())
+        Assert.Equal("Rot", DATA(1).STA)
+        Answer(Of Form74)(Sub(f)
+                              f.ListSet.Items(1).Selected = True
+                              Invoke(f, "ListSet_AfterLabelEdit", f.ListSet, New LabelEditEventArgs(1, "Dringend"))
+                              f.ListSet.Items(1).Text = "Dringend"
+                              f.But_OK.PerformClick()
+                          End Sub)
+        UI(Sub() m.ContextS_Rename.PerformClick())
+        Assert.Equal("Dringend", UI(Function() m.ContextS_Red.Text))
+    End Sub
+
+    <Fact>
+    Public Sub CopiesToTheClipboardHoldTheAddress()
+        Dim m = Start()
+        NewRec(m, "Muster", Sub(f)
+                                f.Text01.Text = "Anna"
+                                f.Text07.Text = "Bonn"
+                            End Sub)
+        UI(Sub() m.Menu_CopyZ.PerformClick())
+        Assert.Contains("Bonn", UI(Function() Clipboard.GetText()))
+        UI(Sub()
+               Clipboard.Clear()
+               SetField(m, "WhatCopyToClipBoard", 1)
+               Invoke(m, "CopyClipboard", False, True)
+           End Sub)
+        Assert.Equal(UI(Function() m.TextAdress.Text), UI(Function() Clipboard.GetText()))
+    End Sub
 End Class
