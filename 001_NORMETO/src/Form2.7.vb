@@ -259,9 +259,9 @@ Partial Public Class Form2
                         Exit For
                     End If
                 Next MKnz
-                ' The record being edited is never offered as a link to itself; matching is by
+                ' When editing, the record itself is never offered as a link to itself; matching is by
                 ' BEZ, so every record sharing that name is also left out.
-                If DATA(DSNr).BEZ = DATA(DataIndex).BEZ Then IndexVergl = 1
+                If Form2View And DATA(DSNr).BEZ = DATA(DataIndex).BEZ Then IndexVergl = 1
 
                 If IndexVergl = 0 Then
                     Dim DIR As ListViewItem = New ListViewItem(New String() {DATA(DSNr).BEZ}, CInt(DATA(DSNr).ART))

@@ -12,14 +12,23 @@ Public Module Rec
 
     ''' <summary>Runs job on the main window; the next Form2 gets fill once it has started, then saves (or cancels).</summary>
     Public Sub Editor(job As Action, fill As Action(Of Form2), Optional save As Boolean = True)
-        Answer(Of Form2)(Sub(f)
-                             Do Until CBool(Field(f, "isStartFull"))
-                                 Application.DoEvents()
-                             Loop
-                             fill(f)
-                             If save Then f.But_SET.PerformClick() Else f.But_ESC.PerformClick()
-                         End Sub)
+        ' Posted, so that dialogs opened by fill are answered too; a failing fill cancels the editor.
+        Dim err As Exception = Nothing
+        Answer(Of Form2)(Sub(f) f.BeginInvoke(Sub()
+                                                  Do Until CBool(Field(f, "isStartFull"))
+                                                      Application.DoEvents()
+                                                  Loop
+                                                  Try
+                                                      fill(f)
+                                                  Catch ex As Exception
+                                                      err = ex
+                                                      save = False
+                                                  End Try
+                                                  If save Then f.But_SET.PerformClick() Else f.But_ESC.PerformClick()
+                                                  If f.Visible Then f.Close()
+                                              End Sub))
         UI(job)
+        If err IsNot Nothing Then Throw New Exception("Form2 fill failed", err)
     End Sub
 
     ''' <summary>A new record through Intern_New; its last name (which a new record needs) and so its name are name.</summary>
@@ -301,5 +310,186 @@ Public Class RecordTests
                Invoke(m, "CopyClipboard", False, True)
            End Sub)
         Assert.Equal(UI(Function() m.TextAdress.Text), UI(Function() Clipboard.GetText()))
+    End Sub
+End Class
+
+' Jobs in the record editor Form2.
+Public Class EditorTests
+    Private Shared Sub Click(f As Form, handler As String, Optional sender As Object = Nothing)
+        Invoke(f, handler, sender, EventArgs.Empty)
+    End Sub
+
+    <Fact>
+    Public Sub LinksOfANewRecordGetTheirBackLinksOnSave()
+        Dim m = Start()
+        NewRec(m, "Anna")
+        NewRec(m, "Carl", Sub(f)
+                              f.TabControl1.SelectedTab = f.TabLnk
+                              Application.DoEvents()
+                              f.ListData.Items.Cast(Of ListViewItem).First(Function(i) i.Text = "Anna").Selected = True
+                              f.But_LnkAdd.PerformClick()
+                          End Sub)
+        Assert.Equal("Anna", DATA(Idx("Carl")).ILINK(1).Name)
+        Assert.Equal("Carl", DATA(Idx("Anna")).ILINK(1).Name)
+    End Sub
+
+    <Fact>
+    Public Sub LinksAreRenamedReorderedAndRemoved()
+        Dim m = Start()
+        NewRec(m, "Anna")
+        NewRec(m, "Bernd")
+        NewRec(m, "Carl", Sub(f)
+                              f.TabControl1.SelectedTab = f.TabLnk
+                              Application.DoEvents()
+                              For Each n In {"Anna", "Bernd"}
+                                  f.ListData.Items.Cast(Of ListViewItem).First(Function(i) i.Text = n).Selected = True
+                                  f.But_LnkAdd.PerformClick()
+                              Next
+                          End Sub)
+        Editor(Sub() m.Menu_Edit.PerformClick(), Sub(f)
+                                                     f.TabControl1.SelectedTab = f.TabLnk
+                              Application.DoEvents()
+                                                     f.ListLnk.Items(0).Selected = True
+                                                     Invoke(f, "ListLnk_BeforeLabelEdit", f.ListLnk, New LabelEditEventArgs(0))
+                                                     Invoke(f, "ListLnk_AfterLabelEdit", f.ListLnk, New LabelEditEventArgs(0, "Schwester"))
+                                                     f.ListLnk.Items(0).Text = "Schwester"
+                                                     f.But_Unten.PerformClick()
+                                                     f.ListLnk.Items(0).Selected = True
+                                                     f.But_LnkDel.PerformClick()
+                                                 End Sub)
+        Dim c = DATA(Idx("Carl"))
+        Assert.Equal(1, c.iLNK)
+        Assert.Equal("Anna", c.ILINK(1).Name)
+        Assert.Equal("Schwester", c.ILINK(1).Whois)
+        Assert.Equal(0, DATA(Idx("Bernd")).iLNK)
+    End Sub
+
+    <Fact>
+    Public Sub ContactListEditedInForm20IsSaved()
+        Dim m = Start()
+        NewRec(m, "Anna")
+        Answer(Of Form20)(Sub(f)
+                              f.TextEdit.Text = "0228 123"
+                              f.But_Add.PerformClick()
+                              f.But_OK.PerformClick()
+                          End Sub)
+        Editor(Sub() m.Menu_Edit.PerformClick(), Sub(f)
+                                                     f.TabControl1.SelectedTab = f.TabPrivat
+                                                     f.But_PTelefon.PerformClick()
+                                                 End Sub)
+        Assert.Equal(1, DATA(1).pTANZ)
+        Assert.Equal("0228 123", DATA(1).pPTelefon(1).Whois)
+    End Sub
+
+    <Fact>
+    Public Sub IbanFillsBankCodeAccountAndBankFromTheBicList()
+        Dim m = Start()
+        NewRec(m, "Anna", Sub(f)
+                              f.Text71.Text = "DE89 3704 0044 0532 0130 00"
+                              Invoke(f, "IBAN_CHECK")
+                          End Sub)
+        Assert.Equal("37040044", SecureToString(DATA(1).BLZ, 0))
+        Assert.Equal("0532013000", SecureToString(DATA(1).Konto, 0))
+        Assert.Equal("COBADEFFXXX", SecureToString(DATA(1).BIC, 0))
+        Assert.Equal("Commerzbank Köln", DATA(1).Bank)
+    End Sub
+
+    <Fact>
+    Public Sub SwapExchangesFirstAndLastName()
+        Dim m = Start()
+        NewRec(m, "Muster", Sub(f)
+                                f.Text01.Text = "Anna"
+                                f.But_Taf.PerformClick()
+                            End Sub)
+        Assert.Equal("Anna", DATA(1).Nachname)
+        Assert.Equal("Muster", DATA(1).Vorname)
+        Assert.Equal("Anna - Muster", DATA(1).BEZ)
+    End Sub
+
+    <Fact>
+    Public Sub NotesAreFormattedBoldAndColoured()
+        Dim m = Start()
+        Dim picked As Color
+        Answer(Of Form16)(Sub(f)
+                              picked = DirectCast(f.PicColor.Image, Bitmap).GetPixel(5, 5)
+                              Invoke(f, "PicColor_MouseDown", f.PicColor, New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
+                          End Sub)
+        Dim bold As Boolean, colour As Color
+        NewRec(m, "Anna", Sub(f)
+                              f.TabControl1.SelectedTab = f.TabOther
+                              f.RtfBox.Text = "Hallo Welt"
+                              f.RtfBox.Select(0, 5)
+                              Click(f, "ButF_Click")
+                              Invoke(f, "ButC_MouseDown", f.ButC, New MouseEventArgs(MouseButtons.Left, 1, 1, 1, 0))
+                              f.RtfBox.Select(0, 5)
+                              bold = f.RtfBox.SelectionFont.Bold
+                              colour = f.RtfBox.SelectionColor
+                          End Sub)
+        Assert.True(bold)
+        Assert.Equal(picked.ToArgb(), colour.ToArgb())
+        Assert.Contains("\b", DATA(1).Bemerkung)
+    End Sub
+
+    <Fact>
+    Public Sub TimeFromForm25IsAddedToTheDate()
+        Dim m = Start()
+        Answer(Of Form25)(Sub(f)
+                              Invoke(f, "BezS01_MouseDown", f.BezS01, New MouseEventArgs(MouseButtons.Left, 1, 1, 1, 0))
+                              f.But_OK.PerformClick()
+                          End Sub)
+        NewRec(m, "Anna", Sub(f)
+                              f.EditText3.Text = "01.02.2024"
+                              Click(f, "But_Uhr1_Click")
+                          End Sub)
+        Assert.Matches("^01\.02\.2024 - \d\d:\d\d$", DATA(1).Feld3)
+    End Sub
+
+    <Fact>
+    Public Sub TagsPickedFromTheListAreJoined()
+        Dim m = Start()
+        NewRec(m, "Anna", Sub(f)
+                              f.ComboBoxTags.Items.AddRange({"Sport", "Musik"})
+                              f.ComboBoxTags.SelectedItem = "Sport"
+                              f.ComboBoxTags.SelectedItem = "Musik"
+                          End Sub)
+        Assert.Equal("Sport-Musik", DATA(1).TAGS)
+    End Sub
+
+    <Fact>
+    Public Sub DocumentFolderDroppedOnItsFieldIsSaved()
+        Dim m = Start()
+        Dim dir = Path.Combine(Home, "Akten")
+        Directory.CreateDirectory(dir)
+        NewRec(m, "Anna", Sub(f) Invoke(f, "Text63_DragDrop", f.Text63, New DragEventArgs(New DataObject(DataFormats.FileDrop, {dir}), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy)))
+        Assert.Equal(dir, DATA(1).DatOrdner)
+    End Sub
+
+    <Fact>
+    Public Sub PhotoIsAddedRotatedBrightenedAndRemoved()
+        Dim m = Start()
+        Dim file = Path.Combine(Home, "foto.png")
+        Using b As New Bitmap(300, 200)
+            b.Save(file, Drawing.Imaging.ImageFormat.Png)
+        End Using
+        Answer(Of Form28)(Sub(f) f.BeginInvoke(Sub()
+                                                   f.But_Rotate.PerformClick()
+                                                   f.But_Gamma.PerformClick()
+                                                   f.But_OK.PerformClick()
+                                               End Sub))
+        Answer(Of Form29)(Sub(f)
+                              f.HScrollBar1.Value = 50
+                              Invoke(f, "HScrollBar1_Scroll", f.HScrollBar1, New ScrollEventArgs(ScrollEventType.EndScroll, 50))
+                              f.ButOK.PerformClick()
+                          End Sub)
+        NewRec(m, "Anna", Sub(f) Invoke(f, "FotoBox_DragDrop", f.FotoBox, New DragEventArgs(New DataObject(DataFormats.FileDrop, {file}), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy)))
+        Using img = Image.FromStream(New MemoryStream(DATA(1).FotoBytes))
+            Assert.True(img.Height > img.Width)
+            Assert.NotEqual(Color.FromArgb(0, 0, 0, 0).ToArgb(), DirectCast(img, Bitmap).GetPixel(10, 10).ToArgb())
+        End Using
+        Editor(Sub() m.Menu_Edit.PerformClick(), Sub(f)
+                                                     f.TabControl1.SelectedTab = f.TabFoto
+                                                     Click(f, "But_Pic_No_Click")
+                                                 End Sub)
+        Assert.Null(DATA(1).FotoBytes)
     End Sub
 End Class

@@ -9,82 +9,61 @@ Public Class Scratch
     Sub Dump(t As String)
         Console.WriteLine("== " & t & ": n=" & DataSumme & " idx=" & DataIndex & " unanswered=" & String.Join(";", Unanswered))
         For i = 1 To DataSumme
-            Console.WriteLine("  " & i & ": " & DATA(i).BEZ & " | " & DATA(i).GRA & " | lnk=" & DATA(i).iLNK & " sta=" & DATA(i).STA)
+            Console.WriteLine("  " & i & ": " & DATA(i).BEZ & " | " & DATA(i).GRA & " | lnk=" & DATA(i).iLNK & If(DATA(i).iLNK > 0, "(" & DATA(i).ILINK(1).Name & ")", "") & " tel=" & DATA(i).pTANZ & " bank=" & DATA(i).Bank & " " & SecureToString(DATA(i).BIC, 0) & " tags=" & DATA(i).TAGS & " f3=" & DATA(i).Feld3 & " ord=" & DATA(i).DatOrdner & " foto=" & If(DATA(i).FotoBytes Is Nothing, 0, DATA(i).FotoBytes.Length) & " vn=" & DATA(i).Vorname & " nn=" & DATA(i).Nachname)
         Next
         Unanswered.Clear()
     End Sub
     <Fact>
     Public Sub Explore()
         Dim m = Start()
-        NewRec(m, "Anna", Sub(f) f.Text01.Text = "Anna")
+        NewRec(m, "Anna")
         NewRec(m, "Bernd")
-        NewRec(m, "Carl")
-        Dump("3 new")
-        Pick(m, "Anna - Anna") : Pick(m, "Bernd") : Pick(m, "Carl")
-        Console.WriteLine("TNav=" & CStr(Field(m, "TNav")) & " TnAnz=" & CStr(Field(m, "TnAnz")) & " Z01=" & m.ContextZ01.Text & " Z02=" & m.ContextZ02.Text & " Z03=" & m.ContextZ03.Text)
-        UI(Sub() m.Menu_BackID.PerformClick())
-        Console.WriteLine("back -> " & DATA(DataIndex).BEZ)
-        UI(Sub() m.Menu_NextID.PerformClick())
-        Console.WriteLine("next -> " & DATA(DataIndex).BEZ)
-        UI(Sub() Invoke(m, "SymbolBlatt_GoLast_Click", Nothing, EventArgs.Empty))
-        Console.WriteLine("last -> " & DATA(DataIndex).BEZ & " Z01=" & m.ContextZ01.Text & " Z02=" & m.ContextZ02.Text)
-        UI(Sub() Invoke(m, "Intern_GoFolder"))
-        Console.WriteLine("gofolder -> sel=" & m.TreeView1.SelectedNode.FullPath & " list=" & m.ListGrpAll.Items.Count & " selItems=" & m.ListGrpAll.SelectedItems.Count & " vis=" & m.ListGrpAll.Visible)
-        UI(Sub() Invoke(m, "ContextS_Set", 1))
-        Dump("status red")
-        Answer(Of Form74)(Sub(f)
-                              Try
-                              Shot("74")
-                              f.ListSet.Items(1).Text = "Dringend"
-                              f.But_OK.PerformClick()
-                              Catch ex As Exception
-                              Console.WriteLine(ex.ToString())
-                              End Try
+        NewRec(m, "Carl", Sub(f)
+                              f.TabControl1.SelectedTab = f.TabLnk
+                              Application.DoEvents()
+                              f.ListData.Items.Cast(Of ListViewItem).First(Function(i) i.Text = "Anna").Selected = True
+                              f.But_LnkAdd.PerformClick()
+                              Console.WriteLine("lnk items " & f.ListLnk.Items.Count)
                           End Sub)
-        UI(Sub() m.ContextS_Rename.PerformClick())
-        Console.WriteLine("status label: " & ASet.f7_Status1 & " / " & m.ContextS_Red.Text)
-        Pick(m, "Anna - Anna")
-        UI(Sub() Invoke(m, "CopyAllClipboard"))
-        Console.WriteLine("clip all: [" & UI(Function() Clipboard.GetText()) & "]")
-        UI(Sub() SetField(m, "WhatCopyToClipBoard", 1))
-        UI(Sub() Invoke(m, "CopyClipboard", False, True))
-        Console.WriteLine("clip addr: [" & UI(Function() Clipboard.GetText()) & "]")
-        Answer(Of Form21)(Sub(f)
-                              Shot("21-details")
-                              f.Close()
-                          End Sub)
-        UI(Sub() Invoke(m, "Intern_Details_File"))
-        Dump("details")
-        ASet.f7_RenameNode = True
-        UI(Sub()
-               Dim n = m.TreeView1.SelectedNode
-               SetField(m, "WorkLabelEdit_Node", True)
-               Invoke(m, "TreeView1_AfterLabelEdit", m.TreeView1, New NodeLabelEditEventArgs(n, "Anna Neu"))
-           End Sub)
-        Threading.Thread.Sleep(1500) : UI(Sub() Application.DoEvents())
-        Dump("label edit tree")
+        Dump("link on new")
         Pick(m, "Bernd")
-        UI(Sub() Invoke(m, "ListGrpAll_AfterLabelEdit", m.ListGrpAll, New LabelEditEventArgs(0, "Bernd Neu")))
-        Threading.Thread.Sleep(1500) : UI(Sub() Application.DoEvents())
-        Dump("label edit list")
-        ' drag Carl onto a new group
-        Answer(Of Form22)(Sub(f)
-                              f.TextGRP.Text = "Arbeit"
-                              f.But_SET.PerformClick()
+        Answer(Of Form20)(Sub(f)
+                              f.TextEdit.Text = "0228 123"
+                              Console.WriteLine("add " & f.But_Add.CanSelect)
+                              f.But_Add.PerformClick()
+                              Console.WriteLine("ok " & f.But_OK.CanSelect)
+                              f.But_OK.PerformClick()
                           End Sub)
-        UI(Sub() m.TreeView1.SelectedNode = m.TreeView1.Nodes(0))
-        UI(Sub() Invoke(m, "Intern_GRP_New"))
-        Console.WriteLine("grp new: sel=" & m.TreeView1.SelectedNode.FullPath)
-        ASet.f7_chkDragDrop = True
-        UI(Sub()
-               Dim grp = m.TreeView1.SelectedNode
-               Dim carl As TreeNode = Invoke(m, "GetNode", "#Neu\Carl\")
-               m.TreeView1.SelectedNode = grp
-               SetField(m, "TreeDragIsRun", False)
-               Invoke(m, "TreeView1_DragDrop", m.TreeView1, New DragEventArgs(New DataObject(carl), 0, 0, 0, DragDropEffects.Move, DragDropEffects.Move))
-           End Sub)
-        Dump("drag")
-        UI(Sub() Application.DoEvents())
-        Shot("22-after")
+        Answer(Of Form25)(Sub(f)
+                              Invoke(f, "BezS01_MouseDown", f.BezS01, New MouseEventArgs(MouseButtons.Left, 1, 1, 1, 0))
+                              Console.WriteLine("25ok " & f.But_OK.CanSelect)
+                              f.But_OK.PerformClick()
+                          End Sub)
+        Editor(Sub() Invoke(m, "Intern_Edit", ""), Sub(f)
+                                                     Try
+                                                     f.TabControl1.SelectedTab = f.TabPrivat
+                                                     Console.WriteLine("ptel " & f.But_PTelefon.CanSelect)
+                                                     f.But_PTelefon.PerformClick()
+                                                     f.TabControl1.SelectedTab = f.TabPost
+                                                     f.Text01.Text = "Vor"
+                                                     Console.WriteLine("taf " & f.But_Taf.CanSelect & f.But_Taf.Visible & f.But_Taf.Enabled)
+                                                     f.But_Taf.PerformClick()
+                                                     f.TabControl1.SelectedTab = f.TabZA
+                                                     f.EditText3.Text = "01.02.2024"
+                                                     f.But_Uhr1.PerformClick()
+                                                     Console.WriteLine("f3 " & f.EditText3.Text)
+                                                     f.TabControl1.SelectedTab = f.TabOther
+                                                     f.RtfBox.Text = "Hallo Welt"
+                                                     f.RtfBox.Select(0, 5)
+                                                     Console.WriteLine("butf " & f.ButF.CanSelect)
+                                                     f.ButF.PerformClick()
+                                                     Console.WriteLine("bold " & f.RtfBox.SelectionFont.Bold)
+                                                     Shot("2-edit")
+                                                     Catch ex As Exception
+                                                     Console.WriteLine(ex.ToString())
+                                                     End Try
+                                                 End Sub)
+        Dump("bernd edit")
+        Console.WriteLine(DATA(Idx("Bernd")).Bemerkung)
     End Sub
 End Class
