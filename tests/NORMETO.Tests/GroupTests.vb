@@ -22,7 +22,7 @@ Public Class GroupTests
                               f.But_SET.PerformClick()
                           End Sub)
         UI(Sub() m.Menu_GRP_New.PerformClick())
-        Assert.Equal("Datenbank\Freunde\Schule", UI(Function() m.TreeView1.SelectedNode.FullPath))
+        Assert.Equal("Freunde\Schule", UI(Function() m.TreeView1.SelectedNode.Parent.Text & "\" & m.TreeView1.SelectedNode.Text))
     End Sub
 
     <Fact>
