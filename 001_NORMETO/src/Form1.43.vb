@@ -184,7 +184,7 @@ Partial Public Class Form1
 								Begin = SD.Year
 								Ende = Begin + 1
 								For m = Ende To Begin + 6 Step +1
-									Vgl = TER(Sp).Datum.Substring(0, 6) & m.ToString
+									Vgl = Format(DateAdd(DateInterval.Year, m - Begin, SD), "dd.MM.yyyy")
 									Z += 1
 									ReDim Preserve dX(Z)
 									dX(Z) = TER(Sp)                     'Termin kopieren

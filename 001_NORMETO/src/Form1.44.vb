@@ -342,8 +342,7 @@ Partial Public Class Form1
       On Error Resume Next
       ' After a failed load nothing is written, and the jump to Raus deletes the calendar file.
       If CalOpenERR Then GoTo Raus
-      ' With zero entries nothing is written, and the existing file is left as it was.
-      If Grund.DataCal_Edit And Grund.TPAnz > 0 Then
+      If Grund.DataCal_Edit Then
          '░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░
          Dim dt As DateTime = Now
          '░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░
