@@ -67,6 +67,7 @@ Public Class Form81
                 C.BackColor = Color.FromArgb(70, 70, 70)
             ElseIf TypeOf C Is TextBox Or TypeOf C Is ComboBox Or TypeOf C Is NumericUpDown Then
                 C.BackColor = If(ASet.f1_DarkMode, Color.FromArgb(70, 70, 70), Color.FromArgb(230, 230, 230))
+                C.ForeColor = ASet.f7_Color1
             End If
         Next
     End Sub
