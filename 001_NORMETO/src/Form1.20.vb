@@ -852,8 +852,9 @@ Partial Public Class Form1
                                 End Select
 
                                 ' The slot just filled by the generic store is overwritten with
-                                ' the text after ":" marked "--0--". A header ending in "=0D=0A=" raises
-                                ' the flag, which marks the following lines as note text until the run ends.
+                                ' the text after ":" marked "--0--". A header ending in "=0D=0A="
+                                ' raises the flag, which marks the following lines as note text
+                                ' until the run ends.
                                 If sin.StartsWith("NOTE") Then
                                     ' ANMERKUNG
                                     ' NOTE;CHARSET=UTF-8;ENCODING=QUOTED-PRINTABLE:...=0D=0A=
