@@ -94,6 +94,19 @@ Public Class FindTests
     End Sub
 
     <Fact>
+    Public Sub PrintOfTheHitsPreviewsTheFoundRecords()
+        Dim m = ThreeRecords()
+        Dim f = Search(m, "Musik")
+        UI(Sub() f.ToolS_Print.PerformClick())
+        Assert.True(UI(Function() m.PanelPrint.Visible))
+        Assert.Equal(1, CInt(Field(m, "DatAnz")))
+        UI(Sub()
+               m.Print_Close()
+               f.Close()
+           End Sub)
+    End Sub
+
+    <Fact>
     Public Sub ReplaceChangesTickedHitsOfBusinessPhonesAndWebsites()
         Dim m = Start()
         Answer(Of Form20)(Sub(f)

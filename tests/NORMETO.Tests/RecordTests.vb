@@ -104,6 +104,17 @@ Public Class RecordTests
     End Sub
 
     <Fact>
+    Public Sub DoubleClickOnTheSheetOpensTheEditorAtThatField()
+        Dim m = Start()
+        NewRec(m, "Anna", Sub(f) f.Text70.Text = "Sparkasse")
+        UI(Sub() m.ListFile.Items.Cast(Of ListViewItem).First(Function(i) i.SubItems(2).Text = "Sparkasse").Selected = True)
+        Dim at As String = Nothing
+        Editor(Sub() Invoke(m, "ListFile_DoubleClick", m.ListFile, EventArgs.Empty),
+               Sub(f) at = f.TabControl1.SelectedTab.Name & " " & f.ActiveControl.Name, save:=False)
+        Assert.Equal("TabBank Text70", at)
+    End Sub
+
+    <Fact>
     Public Sub CopyMakesAKopieOnceAndOpensItForEditing()
         Dim m = Start()
         NewRec(m, "Anna")
