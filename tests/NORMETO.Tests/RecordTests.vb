@@ -476,6 +476,27 @@ Public Class EditorTests
     End Sub
 
     <Fact>
+    Public Sub PhotoIsCroppedToTheDrawnRectangle()
+        Dim m = Start()
+        Dim file = Path.Combine(Home, "foto.png")
+        Using b As New Bitmap(300, 200)
+            b.Save(file, Drawing.Imaging.ImageFormat.Png)
+        End Using
+        Answer(Of Form28)(Sub(f) f.BeginInvoke(Sub()
+                                                   For Each ev In {"FotoBox_MouseDown", "FotoBox_MouseMove", "FotoBox_MouseUp"}
+                                                       Dim p = If(ev = "FotoBox_MouseDown", 20, 120)
+                                                       Invoke(f, ev, f.FotoBox, New MouseEventArgs(MouseButtons.Left, 1, p, p, 0))
+                                                   Next
+                                                   f.But_Cut.PerformClick()
+                                                   f.But_OK.PerformClick()
+                                               End Sub))
+        NewRec(m, "Anna", Sub(f) Invoke(f, "FotoBox_DragDrop", f.FotoBox, New DragEventArgs(New DataObject(DataFormats.FileDrop, {file}), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy)))
+        Using img = Image.FromStream(New MemoryStream(DATA(1).FotoBytes))
+            Assert.True(img.Width < 300 AndAlso img.Height < 200, img.Width & "x" & img.Height)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub PhotoIsAddedRotatedBrightenedAndRemoved()
         Dim m = Start()
         Dim file = Path.Combine(Home, "foto.png")
