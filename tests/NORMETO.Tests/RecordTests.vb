@@ -104,6 +104,17 @@ Public Class RecordTests
     End Sub
 
     <Fact>
+    Public Sub DoubleClickOnTheSheetOpensTheEditorAtThatField()
+        Dim m = Start()
+        NewRec(m, "Anna", Sub(f) f.Text70.Text = "Sparkasse")
+        UI(Sub() m.ListFile.Items.Cast(Of ListViewItem).First(Function(i) i.SubItems(2).Text = "Sparkasse").Selected = True)
+        Dim at As String = Nothing
+        Editor(Sub() Invoke(m, "ListFile_DoubleClick", m.ListFile, EventArgs.Empty),
+               Sub(f) at = f.TabControl1.SelectedTab.Name & " " & f.ActiveControl.Name, save:=False)
+        Assert.Equal("TabBank Text70", at)
+    End Sub
+
+    <Fact>
     Public Sub CopyMakesAKopieOnceAndOpensItForEditing()
         Dim m = Start()
         NewRec(m, "Anna")
@@ -462,6 +473,27 @@ Public Class EditorTests
         Directory.CreateDirectory(dir)
         NewRec(m, "Anna", Sub(f) Invoke(f, "Text63_DragDrop", f.Text63, New DragEventArgs(New DataObject(DataFormats.FileDrop, {dir}), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy)))
         Assert.Equal(dir, DATA(1).DatOrdner)
+    End Sub
+
+    <Fact>
+    Public Sub PhotoIsCroppedToTheDrawnRectangle()
+        Dim m = Start()
+        Dim file = Path.Combine(Home, "foto.png")
+        Using b As New Bitmap(300, 200)
+            b.Save(file, Drawing.Imaging.ImageFormat.Png)
+        End Using
+        Answer(Of Form28)(Sub(f) f.BeginInvoke(Sub()
+                                                   For Each ev In {"FotoBox_MouseDown", "FotoBox_MouseMove", "FotoBox_MouseUp"}
+                                                       Dim p = If(ev = "FotoBox_MouseDown", 20, 120)
+                                                       Invoke(f, ev, f.FotoBox, New MouseEventArgs(MouseButtons.Left, 1, p, p, 0))
+                                                   Next
+                                                   f.But_Cut.PerformClick()
+                                                   f.But_OK.PerformClick()
+                                               End Sub))
+        NewRec(m, "Anna", Sub(f) Invoke(f, "FotoBox_DragDrop", f.FotoBox, New DragEventArgs(New DataObject(DataFormats.FileDrop, {file}), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy)))
+        Using img = Image.FromStream(New MemoryStream(DATA(1).FotoBytes))
+            Assert.True(img.Width < 300 AndAlso img.Height < 200, img.Width & "x" & img.Height)
+        End Using
     End Sub
 
     <Fact>
