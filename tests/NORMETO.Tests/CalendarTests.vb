@@ -161,8 +161,6 @@ Public Class CalendarTests
                NORMETO.My.MyProject.Forms.Form1 = Nothing
            End Sub)
         TPAnz = 0 : TER = Nothing
-        ' The test host's command line reaches the program as a record name it cannot find.
-        Answer(Of Form92)(Sub(d) If MSG.Info.Contains("nicht finden") Then d.Close())
         f = Main()
         Assert.Equal({" Zahnarzt"}, Rows(f, "-"))
     End Sub

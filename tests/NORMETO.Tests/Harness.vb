@@ -15,6 +15,8 @@ Public Module Harness
     Public ReadOnly Unanswered As New List(Of String)
 
     Public ReadOnly Home As String = Environment.GetEnvironmentVariable("HOME")
+    ''' <summary>The program's command line for the next Main() (a record name, a file).</summary>
+    Public CommandLine As String = ""
 
     ''' <summary>Runs job on the UI thread and waits for it; an exception in it fails the test.</summary>
     Public Sub UI(job As Action)
@@ -103,6 +105,11 @@ Public Module Harness
         Return UI(Function()
                       Dim f = NORMETO.My.MyProject.Forms.Form1
                       If Not f.Visible Then
+                          ' The test host's own arguments are no command line of the program: the
+                          ' splash screen, shown before the database opens, puts CommandLine in place.
+                          Dim line = CommandLine
+                          CommandLine = ""
+                          AddHandler NORMETO.My.MyProject.Forms.Form6.Load, Sub() NORMETO.Grund.UserCommand = line
                           f.Show()
                           Dim until = Now.AddSeconds(30)
                           Do While Now < until AndAlso (Not CBool(Field(f, "isFullStart")) OrElse f.TimerForm6Close.Enabled)
@@ -129,6 +136,9 @@ Public Module Harness
         Next
         Microsoft.Win32.Registry.CurrentUser.DeleteSubKeyTree("SOFTWARE\Normeto", False)
         Unanswered.Clear()
+        SyncLock Answers
+            Answers.Clear()
+        End SyncLock
     End Sub
 
     ''' <summary>Calls a method of target by name, private ones included.</summary>
