@@ -52,9 +52,7 @@ Public Class ImportExportTests
         Return seen
     End Function
 
-    ''' <summary>A fresh program; answers left over from earlier tests are dropped.</summary>
     Friend Shared Function Restart() As NORMETO.Form1
-        CType(GetType(Harness).GetField("Answers", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing), IList).Clear()
         Fresh()
         Answer(Of NORMETO.Form11)(Sub(d) d.Close())
         Return Main()
