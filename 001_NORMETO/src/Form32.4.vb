@@ -66,6 +66,8 @@ Partial Public Class Form32
                             ' On .NET Framework, Encoding.Default is the system ANSI code page.
                             ' Characters outside it cannot be written as themselves.
                             Dim xWriter As New System.IO.StreamWriter(fStream, System.Text.Encoding.Default)
+                            ' The CSV import (Form41) splits rows at CR, so rows end in CR LF on every system.
+                            xWriter.NewLine = vbCrLf
 
                             'Überschrift:
                             cString = ANF_ALL("Name") & fh & ANF_ALL("Url") & fh & ANF_ALL("Username") & fh & ANF_ALL("Password") & fh &
@@ -190,6 +192,7 @@ Partial Public Class Form32
                             If System.IO.File.Exists(pDatei) = True Then System.IO.File.Delete(pDatei)
                             Dim fStream As New System.IO.FileStream(pDatei, System.IO.FileMode.Create)
                             Dim xWriter As New System.IO.StreamWriter(fStream, System.Text.Encoding.Default)
+                            xWriter.NewLine = vbCrLf
 
                             'Überschrift:
                             cString = "name" & fh & "url" & fh & "username" & fh & "password"
@@ -477,7 +480,8 @@ Partial Public Class Form32
                 'Icon in der Größe korrigieren: ----------------------------
                 On Error Resume Next
                 Dim ImageMemory As New System.IO.MemoryStream
-                Dim tBMP As New System.Drawing.Bitmap(xIconfile)
+                ' GDI+ takes the path as it is, so the separator is the system's own.
+                Dim tBMP As New System.Drawing.Bitmap(xIconfile.Replace("\", IO.Path.DirectorySeparatorChar))
 
                 If Not tBMP Is Nothing Then
                     Dim iIcon As Image = tBMP
@@ -633,7 +637,7 @@ Partial Public Class Form32
 
                         ' An existing file with the same name is replaced without asking.
                         If System.IO.File.Exists(newFile) = True Then SafeDelete(newFile)
-                        iIcon.Save(newFile, System.Drawing.Imaging.ImageFormat.Png)
+                        iIcon.Save(newFile.Replace("\", IO.Path.DirectorySeparatorChar), System.Drawing.Imaging.ImageFormat.Png)
                         System.IO.File.SetAttributes(newFile, System.IO.FileAttributes.Archive)
                     End If
 

@@ -127,12 +127,17 @@ Public Class ExtrasTests
         File.Delete(log)
         UI(Sub()
                DATA(DataIndex).PlusCode = "9F4MGC22+22"
+               m.TextAdress.Select(m.TextAdress.Text.IndexOf("München"), 7)
                For Each entry In {"Menu_Help", "Menu_History", "Menu_Typ", "Menu_Taste", "Menu_Kontakt", "Menu_Website_Donate",
                                   "BMenu_Google", "BMenu_PlusCode_View", "BMenu_TelFind", "BMenu_GoogleSearch"}
                    Invoke(m, entry & "_Click", Nothing, EventArgs.Empty)
                Next
            End Sub)
-        Threading.Thread.Sleep(3000)
-        Assert.Equal("", File.ReadAllText(log))
+        Dim sent = {Url_Help, Url_History, Url_FileTyp, Url_Taste, Url_Donate, "https://maps.google.com/maps?q=Schloßallee 5 80331 München",
+                    Url_GooglePlusCode & "9F4MGC22+22", "https://www.dastelefonbuch.de/Personen/Jürgen+Müller/München",
+                    "https://www.google.de/search?q=München", "mailto: support@kontakt.example?subject=Anfrage&body=Hallo Herr Muster,%0d%0a"}
+        Threading.SpinWait.SpinUntil(Function() File.Exists(log) AndAlso File.ReadAllLines(log).Length = sent.Length, 10000)
+        Dim lines = File.ReadAllLines(log).Select(Function(l) l.Substring(l.IndexOf(" xdg-open ") + 10))
+        Assert.All(sent, Sub(u) Assert.Contains(lines, Function(l) l.StartsWith(u)))
     End Sub
 End Class

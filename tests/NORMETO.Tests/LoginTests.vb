@@ -21,7 +21,7 @@ Public Class LoginTests
                                                    Here()
                                                    Try
                                                        act(f)
-                                                       ExtrasTests.Spin(Function() Not CBool(Field(f, "FavAni_RUN")))
+                                                       ExtrasTests.Spin(Function() Not f.PanelFav.Visible)
                                                    Catch ex As Exception
                                                        err = ex
                                                    End Try
@@ -160,5 +160,176 @@ Public Class LoginTests
                     End Sub)
         Assert.Equal({"Zeta", "Mitte", "Alpha"}, byCat)
         Assert.Equal({"Alpha", "Mitte", "Zeta"}, byName)
+    End Sub
+
+    <Fact>
+    Public Sub CategoryFiltersTheListAndIsRenamedForItsLogins()
+        Dim m = WithLogins("Alpha", "Bank", "Beta", "Shop", "Gamma", "Bank")
+        Dim bank As String() = Nothing
+        InLogins(m, Sub(f)
+                        Dim cat = f.ListCat.Items.Cast(Of ListViewItem).First(Function(i) i.Text = "Bank")
+                        cat.Selected = True
+                        ExtrasTests.Spin(Function() f.ListSafe.Items.Count = 2)
+                        bank = Listed(f)
+                        Invoke(f, "ListCat_BeforeLabelEdit", f.ListCat, New LabelEditEventArgs(cat.Index))
+                        Invoke(f, "ListCat_AfterLabelEdit", f.ListCat, New LabelEditEventArgs(cat.Index, "Geld"))
+                    End Sub)
+        Assert.Equal({"Alpha", "Gamma"}, bank)
+        Assert.Equal({"Geld", "Shop", "Geld"}, {Safe(Login("Alpha")).sCat, Safe(Login("Beta")).sCat, Safe(Login("Gamma")).sCat})
+    End Sub
+
+    <Fact>
+    Public Sub RenameToAnExistingCategoryIsRefused()
+        Dim m = WithLogins("Alpha", "Bank", "Beta", "Shop")
+        InLogins(m, Sub(f)
+                        Dim cat = f.ListCat.Items.Cast(Of ListViewItem).First(Function(i) i.Text = "Bank")
+                        cat.Selected = True
+                        Invoke(f, "ListCat_BeforeLabelEdit", f.ListCat, New LabelEditEventArgs(cat.Index))
+                        Invoke(f, "ListCat_AfterLabelEdit", f.ListCat, New LabelEditEventArgs(cat.Index, "Shop"))
+                    End Sub)
+        Assert.Equal("Bank", Safe(Login("Alpha")).sCat)
+    End Sub
+
+    <Fact>
+    Public Sub CopiedFieldLeavesTheClipboardAfter15Seconds()
+        Dim m = WithLogins("Alpha", "A")
+        Dim copied As String = Nothing, after14 As String = Nothing, after16 As String = Nothing
+        InLogins(m, Sub(f)
+                        SelectLogin(f, "Alpha")
+                        f.TB2.Focus()
+                        Invoke(f, "TB2_KeyDown", f.TB2, New KeyEventArgs(Keys.Enter))
+                        copied = Clipboard.GetText()
+                        Dim start = Now
+                        ExtrasTests.Spin(Function() (Now - start).TotalSeconds > 13)
+                        after14 = Clipboard.GetText()
+                        ExtrasTests.Spin(Function() (Now - start).TotalSeconds > 16)
+                        after16 = Clipboard.GetText()
+                    End Sub)
+        Assert.Equal({"alpha@mail.example", "alpha@mail.example", ""}, {copied, after14, after16})
+    End Sub
+
+    <Fact>
+    Public Sub PasswordIsShownAndTheAddressOpened()
+        Dim m = WithLogins("Alpha", "A")
+        Dim shown As Char, hidden As Char
+        File.Delete(Path.Combine(Path.GetTempPath(), "shell.log"))
+        InLogins(m, Sub(f)
+                        SelectLogin(f, "Alpha")
+                        hidden = f.TB3.PasswordChar
+                        f.But_View.PerformClick()
+                        shown = f.TB3.PasswordChar
+                        f.But_Url.PerformClick()
+                    End Sub)
+        Assert.Equal({"*"c, Chr(0)}, {hidden, shown})
+        Assert.EndsWith("xdg-open " & Site("Alpha") & vbLf, Log())
+    End Sub
+
+    <Fact>
+    Public Sub ExportInBothFormatsAndImportTheOwnOneBackThroughForm41()
+        Dim m = WithLogins("Alpha", "A", "Beta", "B")
+        Dim own = Path.Combine(Home, "logins.csv"), chrome = Path.Combine(Home, "chrome.csv")
+        File.Delete(own) : File.Delete(chrome)
+        InLogins(m, Sub(f)
+                        AnswerMsg(JA)
+                        ImportExportTests.AnswerFile(f.SaveDialog, own)
+                        Invoke(f, "Intern_Export", 0)
+                        AnswerMsg(JA)
+                        ImportExportTests.AnswerFile(f.SaveDialog, chrome)
+                        Invoke(f, "Intern_Export", 1)
+                        SelectLogin(f, "Alpha")
+                        AnswerMsg(JA)
+                        Invoke(f, "Intern_Del")
+                        AnswerMsg(JA)
+                        ImportExportTests.AnswerFile(f.OpenDialog, own)
+                        Answer(Of Form41)(Sub(d) d.BeginInvoke(Sub() d.But_OK.PerformClick()))
+                        Invoke(f, "Intern_Import_Dialog")
+                    End Sub)
+        Assert.Equal({"name,url,username,password", "Alpha," & Site("Alpha") & ",alpha@mail.example,pw-Alpha", "Beta," & Site("Beta") & ",beta@mail.example,pw-Beta"},
+                     File.ReadAllLines(chrome))
+        Assert.Equal({"Alpha", "Beta"}, Enumerable.Range(1, sAnz).Select(Function(i) Safe(i).sName).OrderBy(Function(n) n))
+        Assert.Equal({"alpha@mail.example", "pw-Alpha", "A"}, {Safe(Login("Alpha")).SUser, SecureToString(Safe(Login("Alpha")).sPass, 0), Safe(Login("Alpha")).sCat})
+    End Sub
+
+    <Fact>
+    Public Sub FaviconsAreFetchedForOneThenAllAndSavedAsPng()
+        Dim m = WithLogins("Alpha", "A", "Beta", "B")
+        Using b As New Bitmap(16, 16)
+            For i = 0 To 255
+                b.SetPixel(i Mod 16, i \ 16, If(i = 136, Color.Blue, Color.FromArgb(i, (i * 7) Mod 256, (i * 13) Mod 256)))
+            Next
+            b.Save(Path.Combine(Web.Root, "127.0.0.1", "favicon.ico"), Imaging.ImageFormat.Png)
+        End Using
+        Dim one As Boolean() = Nothing
+        Dim folder = Path.Combine(Home, "icons")
+        If Directory.Exists(folder) Then Directory.Delete(folder, True)
+        Directory.CreateDirectory(folder)
+        InLogins(m, Sub(f)
+                        SelectLogin(f, "Beta")
+                        f.ConM_GetFavNetOne.PerformClick()
+                        ExtrasTests.Spin(Function() Not f.PanelFav.Visible)
+                        one = {Safe(Login("Alpha")).FavNET = 1, Safe(Login("Beta")).FavNET = 1}
+                        AnswerMsg(OK)
+                        f.Tool_GetFavNet.PerformClick()
+                        ExtrasTests.Spin(Function() Not f.PanelFav.Visible)
+                        ImportExportTests.AnswerFile(f.FolderDialog, folder)
+                        f.ConM_FavSaveAll.PerformClick()
+                    End Sub)
+        Assert.Equal({False, True}, one)
+        Assert.Equal(Color.Blue.ToArgb(), New Bitmap(New MemoryStream(Safe(Login("Alpha")).sBytes)).GetPixel(8, 8).ToArgb())
+        Assert.Equal({"001- Alpha.png", "002- Beta.png"}, Directory.GetFiles(folder).Select(Function(p) Path.GetFileName(p)).OrderBy(Function(n) n))
+        Using png = Image.FromFile(Path.Combine(folder, "001- Alpha.png"))
+            Assert.Equal({16, 16}, {png.Width, png.Height})
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub FaviconOfASiteWithoutOneLeavesTheLoginWithoutIcon()
+        Dim m = WithLogins("Alpha", "A")
+        InLogins(m, Sub(f)
+                        SelectLogin(f, "Alpha")
+                        f.ConM_GetFavNetOne.PerformClick()
+                    End Sub)
+        Assert.Equal(0, Safe(1).FavNET)
+        Assert.Null(Safe(1).sBytes)
+    End Sub
+
+    <Fact>
+    Public Sub GeneratorMakesEachLengthAndCopies()
+        Dim m = ExtrasTests.StartWithSample()
+        Dim made As New List(Of String), copied As String = Nothing, okShown As Boolean = True
+        Answer(Of Form31)(Sub(d)
+                              okShown = d.ButOK.Visible
+                              For Each n In {"16", "32", "64"}
+                                  d.Co_PassEX.SelectedItem = n
+                                  made.Add(d.txtPassEx.Text)
+                              Next
+                              d.But_Copy.PerformClick()
+                              copied = Clipboard.GetText()
+                              d.Close()
+                          End Sub)
+        UI(Sub() Invoke(m, "Menu_PassGen_Click", Nothing, EventArgs.Empty))
+        Assert.Equal({16, 32, 64}, made.Select(Function(p) p.Distinct().Count()))
+        Assert.Equal(made(2), copied)
+        Assert.False(okShown)
+    End Sub
+
+    <Fact>
+    Public Sub GeneratedPasswordIsTakenIntoTheLogin()
+        Dim m = ExtrasTests.StartWithSample()
+        Dim made As String = Nothing
+        Answer(Of Form31)(Sub(d)
+                              d.Co_PassEX.SelectedItem = "32"
+                              made = d.txtPassEx.Text
+                              d.ButOK.PerformClick()
+                          End Sub)
+        InLogins(m, Sub(f)
+                        AnswerLogin(Sub(d)
+                                        d.TB1.Text = "Neu"
+                                        d.But_Gen.PerformClick()
+                                    End Sub)
+                        Invoke(f, "Intern_New")
+                    End Sub)
+        Assert.Equal(32, made.Length)
+        Assert.Equal(made, SecureToString(Safe(1).sPass, 0))
     End Sub
 End Class
