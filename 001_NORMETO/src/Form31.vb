@@ -164,10 +164,9 @@ Public Class Form31
         Dim GenZeichen As String = ""
 
         Dim Zeichen = gesamt.ToCharArray()
-        ' Duplicate draws are discarded, so 200 draws cap the loop. Getting 64 distinct characters
-        ' out of 74 takes about 145 draws on average, so a 64-character run can still come up
-        ' short.
-        For Count = 1 To 200
+        ' Duplicate draws are discarded, so 1000 draws cap the loop. Getting 64 distinct characters
+        ' out of 74 takes about 145 draws on average.
+        For Count = 1 To 1000
             i += 1
             Dim AddStr As Integer = SecureNext(BewegenRan, Zeichen.Length)
             If Not GenZeichen.Contains(CStr(Zeichen(AddStr))) Then
@@ -179,7 +178,7 @@ Public Class Form31
 
         ' The result is accepted only if no runtime error occurred and exactly CharAnz characters
         ' were collected.
-        If Err.Number = 0 And (i < 200) And GenZeichen.Length = CharAnz Then
+        If Err.Number = 0 And (i < 1000) And GenZeichen.Length = CharAnz Then
             GetPassString = Anz_Mix.ToString
         Else
             GetPassString = "Fehler bei der Passworterstellung."

@@ -82,6 +82,12 @@ Public Class ExtrasTests
     End Sub
 
     <Fact>
+    Public Sub StartCheckTakesALaterReleaseDateOfTheSameVersionAsUpdate()
+        Dim m = StartWithSample("6-0-0-0-" & Date.ParseExact(DatumUpdateExeStart, "dd.MM.yyyy", Nothing).AddDays(1).ToString("dd-MM-yyyy"))
+        Assert.Equal("&Update vorhanden", m.Menu_Aktuell.Text)
+    End Sub
+
+    <Fact>
     Public Sub UpdateDialogOffersTheNewerVersionAndDownloadsTheSetup()
         Dim m = StartWithSample("6-0-0-1-14-06-2025")
         Serve("www.updates.example", "download/normeto6_setup.exe", "Setup")
@@ -139,5 +145,169 @@ Public Class ExtrasTests
         Threading.SpinWait.SpinUntil(Function() File.Exists(log) AndAlso File.ReadAllLines(log).Length = sent.Length, 10000)
         Dim lines = File.ReadAllLines(log).Select(Function(l) l.Substring(l.IndexOf(" xdg-open ") + 10))
         Assert.All(sent, Sub(u) Assert.Contains(lines, Function(l) l.StartsWith(u)))
+    End Sub
+
+    Private Shared Sub Click(m As Form1, entry As String)
+        UI(Sub() Invoke(m, entry & "_Click", Nothing, EventArgs.Empty))
+    End Sub
+
+    <Fact>
+    Public Sub DarkModeSwitchesTheColoursAndBack()
+        Dim m = StartWithSample()
+        Click(m, "Menu_Modus")
+        Assert.Equal({True, "Hellen &Modus verwenden ...", Color.FromArgb(38, 38, 38).ToArgb()}, {ASet.f1_DarkMode, m.Menu_Modus.Text, m.BackColor.ToArgb()})
+        Click(m, "Menu_DayNight")
+        Assert.Equal({False, "Dunklen &Modus verwenden ...", Color.White.ToArgb()}, {ASet.f1_DarkMode, m.Menu_Modus.Text, ASet.f7_Color0.ToArgb()})
+    End Sub
+
+    <Fact>
+    Public Sub MirroredLayoutPutsTheTreeOnTheRight()
+        Dim m = StartWithSample()
+        Click(m, "Menu_Flip")
+        Assert.Equal({True, RightToLeft.Yes, ToolStripItemAlignment.Right}, {ASet.f7_chkTreeRight, m.Split1.RightToLeft, m.MenuDatensatz.Alignment})
+    End Sub
+
+    <Fact>
+    Public Sub InfoShowsVersionAndFreewareWithoutUpdateButton()
+        Dim m = StartWithSample()
+        Dim shown As String() = Nothing
+        Answer(Of Form90)(Sub(d)
+                              shown = {d.Normeto.Text, d.Bez04.Text, d.LabAutor.Text.Split(CChar(vbLf))(0), CStr(d.But_Update.Visible)}
+                              d.Close()
+                          End Sub)
+        Click(m, "Menu_Info")
+        Assert.Equal({"Adress Little " & NORMETO.My.MyProject.Application.Info.Version.ToString, "max. 2.048 Datensätze", "Freeware" & vbCr, "False"}, shown)
+    End Sub
+
+    <Fact>
+    Public Sub ColourBarTakesTheClickedColour()
+        Dim m = StartWithSample()
+        Dim picked = Color.FromArgb(200, 40, 90)
+        Answer(Of Form16)(Sub(d)
+                              Dim b As New Bitmap(d.PicColor.Width, d.PicColor.Height)
+                              Graphics.FromImage(b).Clear(picked)
+                              d.PicColor.Image = b
+                              Invoke(d, "PicColor_MouseDown", d.PicColor, New MouseEventArgs(MouseButtons.Left, 1, 10, 10, 0))
+                          End Sub)
+        UI(Sub() Invoke(m, "PanelColor_MouseDown", m.PanelColor, New MouseEventArgs(MouseButtons.Left, 1, 40, 2, 0)))
+        Assert.Equal(picked.ToArgb(), m.PanelColor.BackColor.ToArgb())
+        Assert.Equal(picked.ToArgb(), StringToColor(ASet.f16_Color).ToArgb())
+    End Sub
+
+    <Fact>
+    Public Sub TrayIconBringsBackTheMinimizedWindow()
+        Dim m = StartWithSample()
+        UI(Sub()
+               ASet.f7_chkTask = True
+               m.WindowState = FormWindowState.Minimized
+               Invoke(m, "NotifyIcon1_MouseDoubleClick", m.NotifyIcon1, New MouseEventArgs(MouseButtons.Left, 2, 0, 0, 0))
+           End Sub)
+        Assert.Equal(FormWindowState.Normal, m.WindowState)
+        Assert.True(m.NotifyIcon1.Visible)
+        Assert.Same(m.ContextZ, m.NotifyIcon1.ContextMenuStrip)
+    End Sub
+
+    <Fact>
+    Public Sub ControlDigitOpensTheFavouriteAndBackspaceTheLastRecord()
+        Dim m = StartWithSample()
+        Dim key = Sub(k As Keys) UI(Sub() Invoke(m, "Form1_KeyDown", m, New KeyEventArgs(k)))
+        Dim first = DATA(DataIndex).BEZ
+        UI(Sub() m.Menu_FavAddFile.PerformClick())
+        Dim other = Array.FindIndex(DATA, 1, DataSumme, Function(d) d.BEZ <> first)
+        UI(Sub() m.TreeView1.SelectedNode = Invoke(m, "GetNode", DATA(other).GRA & DATA(other).BEZ & "\"))
+        key(Keys.Control Or Keys.D1)
+        Assert.Equal(first, DATA(DataIndex).BEZ)
+        key(Keys.Back)
+        Assert.Equal(other, DataIndex)
+    End Sub
+
+    <Fact>
+    Public Sub StartWithWindowsAddsAndRemovesTheAutostartLink()
+        Dim m = StartWithSample()
+        Dim link = WinStartupFolder & "Adress Little Autostart.lnk"
+        File.Delete(link)
+        Click(m, "Menu_Win")
+        Assert.True(m.Menu_Win.Checked)
+        Assert.Contains("Target=""" & ExeFolder & ExeFile & """", File.ReadAllLines(link))
+        Click(m, "Menu_Win")
+        Assert.False(m.Menu_Win.Checked)
+        Assert.False(File.Exists(link))
+    End Sub
+
+    ''' <summary>The texts of the next message boxes, each answered with value.</summary>
+    Private Shared Function Said(value As Integer) As List(Of String)
+        Dim seen As New List(Of String)
+        For i = 1 To 3
+            Answer(Of Form92)(Sub(d)
+                                  seen.Add(MSG.Info)
+                                  MSG.Answer = value
+                                  d.Close()
+                              End Sub)
+        Next
+        Return seen
+    End Function
+
+    <Fact>
+    Public Sub KeyFileThatIsNoKeyIsRefused()
+        Dim m = StartWithSample()
+        Dim notKey = Path.Combine(Home, "Brief.adrlkey")
+        File.WriteAllText(notKey, "Lieber Max, anbei der Schlüssel.")
+        Dim seen = Said(OK)
+        ImportExportTests.AnswerFile(m.OpenDialog, notKey)
+        Click(m, "Menu_KeyReg")
+        Assert.Equal("Ihr Schlüssel wurde nicht akzeptiert und konnte nicht geladen werden.", seen.First())
+        Assert.False(Spender)
+        Assert.Null(Microsoft.Win32.Registry.CurrentUser.OpenSubKey(RegistryKey_NORMETO).GetValue("DonateKey"))
+    End Sub
+
+    ''' <summary>Starts with a key entry in the registry (not a valid key: the program stays the free version).</summary>
+    Private Shared Function WithKeyEntry() As Form1
+        Fresh()
+        ' Mono keeps the key deleted by Fresh in its cache and writes it back into its old folder.
+        Directory.CreateDirectory(Path.Combine(Home, ".mono/registry/CurrentUser/software/normeto"))
+        Using k = Microsoft.Win32.Registry.CurrentUser.CreateSubKey("SOFTWARE\Normeto\")
+            k.SetValue("DonateKey", "Eintrag-4711")
+            k.SetValue("DonateGreate", "01.01.2025")
+            k.SetValue("DonateFile", "")
+        End Using
+        Directory.CreateDirectory(Path.Combine(Home, "Normeto6 - Datenbank"))
+        File.WriteAllBytes(Path.Combine(Home, "Normeto6 - Datenbank", "normeto.adbx"), NORMETO.My.Resources.MusterDB)
+        Return Main()
+    End Function
+
+    <Fact>
+    Public Sub KeyEntryThatIsNoValidKeyKeepsTheFreeVersion()
+        Dim m = WithKeyEntry()
+        Assert.False(Spender)
+        Assert.Equal(2048, DataMax)
+        Assert.False(m.Menu_KeyRegSave.Visible)
+        Assert.Equal("Bitte unterstützen Sie Adress Little", m.Menu_Spende_Right.Text)
+    End Sub
+
+    <Fact>
+    Public Sub KeyEntryIsRemovedAndTheProgramRestarts()
+        Dim m = WithKeyEntry()
+        Dim seen = Said(JA)
+        NormetoDebug = True ' the restart would start the launcher as a second program
+        Try
+            Click(m, "Menu_KeyRegDel")
+        Finally
+            NormetoDebug = False
+        End Try
+        Assert.StartsWith("Möchten Sie wirklich die Angaben zur Spenderversion löschen?", seen.First())
+        Dim k = Microsoft.Win32.Registry.CurrentUser.OpenSubKey(RegistryKey_NORMETO)
+        Assert.Equal({Nothing, Nothing, Nothing}, {k.GetValue("DonateKey"), k.GetValue("DonateGreate"), k.GetValue("DonateFile")})
+        Assert.True(CBool(Field(m, "NoWaitShutdown")))
+    End Sub
+
+    <Fact>
+    Public Sub DonationPromptOpensTheDonationPage()
+        Dim m = StartWithSample()
+        Dim log = Path.Combine(Path.GetTempPath(), "shell.log")
+        File.Delete(log)
+        Answer(Of Form18)(Sub(d) d.But_SET_Info.PerformClick())
+        UI(Sub() Invoke(m, "Menu_Spende_Right_MouseDown", m.Menu_Spende_Right, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)))
+        Threading.SpinWait.SpinUntil(Function() File.Exists(log), 5000)
+        Assert.EndsWith("xdg-open " & Url_Donate & vbLf, File.ReadAllText(log))
     End Sub
 End Class

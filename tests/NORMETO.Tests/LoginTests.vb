@@ -314,6 +314,16 @@ Public Class LoginTests
     End Sub
 
     <Fact>
+    Public Sub GeneratorNeverFallsShortAt64Characters()
+        Dim made = UI(Function()
+                          Using d As New Form31
+                              Return Enumerable.Range(1, 2000).Select(Function(i) CStr(Invoke(d, "GetPassString", 64))).ToList()
+                          End Using
+                      End Function)
+        Assert.All(made, Sub(p) Assert.Equal(64, p.Distinct().Count()))
+    End Sub
+
+    <Fact>
     Public Sub GeneratedPasswordIsTakenIntoTheLogin()
         Dim m = ExtrasTests.StartWithSample()
         Dim made As String = Nothing
