@@ -8,12 +8,12 @@ Imports System.Security.Cryptography
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    Private ReadOnly Regbtu() As Byte = {1, 2, 3, 4, 5, 6, 7, 8}
+    Private Shared ReadOnly Regbtu() As Byte = {1, 2, 3, 4, 5, 6, 7, 8}
     Private ReadOnly zDataRegistry As String = My.Resources.zDataReg
     Private ReadOnly Donate_Free As Integer = 512
     Private ReadOnly SaveKeyFolderNormeto As String = "D:\Settings\_vbKeys\"
-    Private ReadOnly Normeto6400Header As String = "NORMETO6400"
-    Private ReadOnly DefaultAESPass As String = "YOUR_AES_PASSWORD"
+    Friend Const Normeto6400Header As String = "NORMETO6400"
+    Friend Const DefaultAESPass As String = "YOUR_AES_PASSWORD"
     Private Treekeys As Hashtable = New Hashtable
     Private ReadOnly FotoBoxStatus As Integer = 4
     Private ReadOnly PrintPri As New PrintDialog

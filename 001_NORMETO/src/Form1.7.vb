@@ -47,7 +47,7 @@ Partial Public Class Form1
     '***            Text Entschlüsseln       *****
     '***                                     *****
     '*********************************************
-    Public Function TextShow(ByVal TextInput As String, ByVal dText As String) As String
+    Public Shared Function TextShow(ByVal TextInput As String, ByVal dText As String) As String
         Dim back As String = ""
         ' An empty password or empty text returns an empty string, the same result as a failed
         ' decryption.

@@ -75,7 +75,7 @@ Partial Public Class Form1
     Private Const HeaderExportUser As String = "NORMETO6400A-JS "
     Private Const HeaderCalender As String = "NORMETO6400C-JS "
     Private Const HeaderSettings As String = "NORMETO6400X-JS "
-    Private Const HeaderBackup As String = "NORMETO6400R-JS "
+    Friend Const HeaderBackup As String = "NORMETO6400R-JS "
     ''' <summary>
     ''' The mode values are sparse (0, 1, 2, 10, 20, 40, 100, 200, 201) and must stay unique. They
     ''' are not a dense range, so they cannot index an array. AES_User is 0, the default of an

@@ -637,7 +637,7 @@ Public Class FormRE
     End Sub
     Private Function Database_Restore_SaveBkpfile(ByVal BackupSetFile As String) As Boolean
         On Error Resume Next
-        Dim bkpFileinfo As String = BackupFolder & "info.bkp"
+        Dim bkpFileinfo As String = BackupFolder & "info.xbkp"
         If File.Exists(bkpFileinfo) Then File.Delete(bkpFileinfo)
         Dim fnum As Integer
         fnum = FreeFile()
