@@ -1,0 +1,197 @@
+Imports System.Reflection
+Imports NORMETO
+
+''' <summary>
+''' Restoring a backup: by ADRLRE's own restore code, and by NORMETO's restore dialog with each
+''' choice of Form76. ADRLRE's restore ends the first process named "normeto" on the machine.
+''' </summary>
+Public Class AdrlreTests
+
+    ''' <summary>NORMETO on fresh folders, with no backups left from other tests.</summary>
+    Private Shared Function Start() As Form1
+        Fresh()
+        Dim bkp = Path.Combine(Home, "Normeto6 - Backup")
+        If Directory.Exists(bkp) Then Directory.Delete(bkp, True)
+        Answer(Of Form11)(Sub(d) d.Close())
+        Return Main()
+    End Function
+
+    Private Shared Sub NewRecord(f As Form1, name As String)
+        Answer(Of Form2)(Sub(d)
+                             d.Text02.Text = name
+                             d.But_SET.PerformClick()
+                         End Sub)
+        UI(Sub() Invoke(f, "Intern_New"))
+    End Sub
+
+    ''' <summary>Makes a backup (Menu_Backup) and returns its file, renamed older so later backups do not replace it.</summary>
+    Private Shared Function Backup(f As Form1) As String
+        UI(Sub() f.Menu_Backup.PerformClick())
+        Dim made = Directory.GetFiles(Grund.ASet.f7_BackupFolder, "*" & Grund.BackupFileTyp).Single()
+        Dim older = Path.Combine(Path.GetDirectoryName(made), "Normeto_20000101_0000" & Grund.BackupFileTyp)
+        File.Move(made, older)
+        File.SetLastWriteTime(older, New Date(2000, 1, 1))
+        Return older
+    End Function
+
+    ''' <summary>The message the next message box of type T shows; it is answered with value.</summary>
+    Private Shared Function NextMsg(Of T As Form)(value As Integer) As Func(Of String)
+        Dim info As String = Nothing
+        Answer(Of T)(Sub(d)
+                         info = Grund.MSG.Info
+                         Grund.MSG.Answer = value
+                         d.Close()
+                     End Sub)
+        Return Function() info
+    End Function
+
+    ''' <summary>ADRLRE's window as it loads, reading the backups of the database whose program folder is prog.</summary>
+    Private Shared Function ReadFrom(prog As String) As ADRLRE.FormRE
+        Return UI(Function()
+                      Dim re As New ADRLRE.FormRE()
+                      Invoke(re, "FormRE_Load", Nothing, EventArgs.Empty)
+                      SetField(re, "ExeFolder", prog)
+                      Invoke(re, "FormRE_Read")
+                      Return re
+                  End Function)
+    End Function
+
+    ''' <summary>Restores the listed backup of that name, answering Form76 with OK and the question with Ja; returns the closing message.</summary>
+    Private Shared Function Restore(re As ADRLRE.FormRE, name As String) As String
+        Answer(Of ADRLRE.Form76)(Sub(d) d.But_OK.PerformClick())
+        NextMsg(Of ADRLRE.Form92)(Grund.JA)
+        Dim done = NextMsg(Of ADRLRE.Form92)(Grund.OK)
+        UI(Sub()
+               SetField(re, "BKPindex", re.ListBkpV.Items.Cast(Of ListViewItem).First(Function(i) i.Text = name).Index + 1)
+               Invoke(re, "Restore_Start")
+           End Sub)
+        Return done()
+    End Function
+
+    <Fact>
+    Public Sub AdrlreRestoresTheOlderBackupAndNormetoReportsIt()
+        Dim f = Start()
+        NewRecord(f, "Vorher")
+        Backup(f)
+        NewRecord(f, "Nachher")
+        ' A program folder holding a stand-in normeto.exe: ADRLRE starts it after the restore.
+        Dim prog = Path.Combine(Home, "Programm") & "\"
+        Directory.CreateDirectory(prog)
+        File.WriteAllText(prog & "normeto.exe", "")
+        Grund.ExeFolder = prog
+        UI(Sub() f.Close())
+        File.WriteAllText(Grund.ASet.f7_BackupFolder & "fremd" & Grund.BackupFileTyp, "kein Backup")
+
+        Dim re = ReadFrom(prog)
+        Assert.Equal(2, UI(Function() re.ListBkpV.Items.Count))
+        Assert.Equal("Normeto_20000101_0000", UI(Function() re.ListBkpV.Items(1).Text))
+
+        Assert.Contains("erfolgreich", Restore(re, "Normeto_20000101_0000"))
+
+        ' The marker ADRLRE leaves is the one NORMETO reads, and uses up, on its next start.
+        Assert.Contains("Normeto_20000101_0000", CStr(UI(Function() Invoke(f, "Database_Restore_OpenBkpfile"))))
+        NORMETO.My.MyProject.Forms.Form1 = Nothing
+        Main()
+        Assert.False(File.Exists(Grund.ASet.f7_BackupFolder & "info.xbkp"))
+        Assert.Equal(1, Grund.DataSumme)
+        Assert.Equal("Vorher", Grund.DATA(1).BEZ)
+    End Sub
+
+    <Fact>
+    Public Sub AdrlreLeavesTheDatabaseAloneWhenTheBackupDoesNotDecrypt()
+        Dim f = Start()
+        NewRecord(f, "Bleibt")
+        Dim bkp = Backup(f)
+        ' The backup header stays, the encrypted body is not the built-in key's.
+        Dim bytes = File.ReadAllBytes(bkp)
+        Array.Clear(bytes, Form1.HeaderBackup.Length, bytes.Length - Form1.HeaderBackup.Length)
+        File.WriteAllBytes(bkp, bytes)
+        UI(Sub() f.Close())
+        Dim db = File.ReadAllBytes(Grund.DataFolder & Grund.DataFile)
+
+        Dim re = ReadFrom(Grund.ExeFolder)
+        Assert.Contains("konnte nicht wiederhergestellt werden", Restore(re, "Normeto_20000101_0000"))
+        Assert.Equal(db, File.ReadAllBytes(Grund.DataFolder & Grund.DataFile))
+    End Sub
+
+    ''' <summary>
+    ''' NORMETO with one record, its settings and calendar files marked "vorher" in a backup and
+    ''' "nachher" since; then the restore dialog with the backup picked and Form76 answered by choose.
+    ''' </summary>
+    Private Shared Function RestoreWith(choose As Action(Of Form76), Optional keyName As String = "") As Form1
+        Dim f = Start()
+        If keyName <> "" Then Microsoft.Win32.Registry.CurrentUser.CreateSubKey("SOFTWARE\Normeto").SetValue("DonateKey", keyName)
+        NewRecord(f, "Vorher")
+        Dim cal = Grund.DataFolder & Grund.CalFile
+        File.WriteAllText(Grund.SettingsFolder & Grund.SettingsFile, "vorher")
+        File.WriteAllText(cal, "vorher")
+        Dim bkp = Backup(f)
+        File.WriteAllText(cal, "nachher")
+
+        Answer(Of Form76)(choose)
+        NextMsg(Of Form92)(Grund.JA)
+        NextMsg(Of Form92)(Grund.OK)
+        UI(Sub()
+               ' Picks the backup in Mono's file dialog.
+               Dim t As New Timer With {.Interval = 100}
+               AddHandler t.Tick, Sub()
+                                      If Not Application.OpenForms.Cast(Of Form).Any(Function(d) d.Visible AndAlso d.Text.StartsWith("Backup für")) Then Return
+                                      t.Stop()
+                                      Dim fd = Function(n As String) GetType(FileDialog).GetField(n, BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f.OpenDialog)
+                                      CType(fd("fileNameComboBox"), ComboBox).Text = bkp.Replace("\", "/")
+                                      CType(fd("openSaveButton"), Button).PerformClick()
+                                  End Sub
+               t.Start()
+               Invoke(f, "Database_RestoreDialog", False, True)
+               t.Dispose()
+           End Sub)
+        Return f
+    End Function
+
+    Private Shared Function Text(file As String) As String
+        Return If(IO.File.Exists(file), IO.File.ReadAllText(file), "")
+    End Function
+
+    <Fact>
+    Public Sub Form76CancelRestoresNothing()
+        Dim f = RestoreWith(Sub(d) d.But_ESC.PerformClick())
+        Assert.False(Grund.Form76OK)
+        Assert.True(UI(Function() f.Visible))
+        Assert.Equal("nachher", Text(Grund.DataFolder & Grund.CalFile))
+    End Sub
+
+    <Fact>
+    Public Sub Form76SettingsRestoresSettingsNotCalendar()
+        RestoreWith(Sub(d)
+                        d.ChkCal.Checked = False
+                        d.ChkKey.Checked = False
+                        d.But_OK.PerformClick()
+                    End Sub)
+        Assert.Equal("vorher", Text(Grund.SettingsFolder & Grund.SettingsFile))
+        Assert.Equal("nachher", Text(Grund.DataFolder & Grund.CalFile))
+    End Sub
+
+    <Fact>
+    Public Sub Form76CalendarRestoresCalendarNotSettings()
+        RestoreWith(Sub(d)
+                        d.ChkSET.Checked = False
+                        d.ChkKey.Checked = False
+                        d.But_OK.PerformClick()
+                    End Sub)
+        Assert.Equal("vorher", Text(Grund.DataFolder & Grund.CalFile))
+        Assert.NotEqual("vorher", Text(Grund.SettingsFolder & Grund.SettingsFile))
+    End Sub
+
+    <Fact>
+    Public Sub Form76KeyHandsTheBackupsKeyNameToTheRestore()
+        ' A stored name that is no valid key: the restore takes it over only as far as the key
+        ' check, which lets it go (no key is made).
+        RestoreWith(Sub(d)
+                        d.ChkSET.Checked = False
+                        d.ChkCal.Checked = False
+                        d.But_OK.PerformClick()
+                    End Sub, "kein Schluessel")
+        Assert.True(Grund.Form76Key)
+        Assert.Equal("kein Schluessel", Grund.Form76KeyName)
+    End Sub
+End Class
