@@ -1,3 +1,0 @@
-Public Class Form11
-    Inherits System.Windows.Forms.Form
-End Class
