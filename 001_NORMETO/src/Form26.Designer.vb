@@ -140,7 +140,7 @@ Partial Class Form26
         '
         'Chk_Date
         '
-        Me.Chk_Date.Location = New System.Drawing.Point(10, 152)
+        Me.Chk_Date.Location = New System.Drawing.Point(10, 140)
         Me.Chk_Date.Name = "Chk_Date"
         Me.Chk_Date.Size = New System.Drawing.Size(300, 20)
         Me.Chk_Date.TabIndex = 5
@@ -148,7 +148,7 @@ Partial Class Form26
         '
         'Chk_Page
         '
-        Me.Chk_Page.Location = New System.Drawing.Point(10, 174)
+        Me.Chk_Page.Location = New System.Drawing.Point(10, 162)
         Me.Chk_Page.Name = "Chk_Page"
         Me.Chk_Page.Size = New System.Drawing.Size(300, 20)
         Me.Chk_Page.TabIndex = 6
@@ -156,7 +156,7 @@ Partial Class Form26
         '
         'Chk_Sort
         '
-        Me.Chk_Sort.Location = New System.Drawing.Point(10, 196)
+        Me.Chk_Sort.Location = New System.Drawing.Point(10, 184)
         Me.Chk_Sort.Name = "Chk_Sort"
         Me.Chk_Sort.Size = New System.Drawing.Size(300, 20)
         Me.Chk_Sort.TabIndex = 7
@@ -164,7 +164,7 @@ Partial Class Form26
         '
         'Chk_Gray
         '
-        Me.Chk_Gray.Location = New System.Drawing.Point(10, 218)
+        Me.Chk_Gray.Location = New System.Drawing.Point(10, 206)
         Me.Chk_Gray.Name = "Chk_Gray"
         Me.Chk_Gray.Size = New System.Drawing.Size(300, 20)
         Me.Chk_Gray.TabIndex = 8
@@ -172,7 +172,7 @@ Partial Class Form26
         '
         'Chk_BigFont
         '
-        Me.Chk_BigFont.Location = New System.Drawing.Point(10, 240)
+        Me.Chk_BigFont.Location = New System.Drawing.Point(10, 228)
         Me.Chk_BigFont.Name = "Chk_BigFont"
         Me.Chk_BigFont.Size = New System.Drawing.Size(300, 20)
         Me.Chk_BigFont.TabIndex = 9
@@ -180,7 +180,7 @@ Partial Class Form26
         '
         'Chk_Alias
         '
-        Me.Chk_Alias.Location = New System.Drawing.Point(10, 262)
+        Me.Chk_Alias.Location = New System.Drawing.Point(10, 250)
         Me.Chk_Alias.Name = "Chk_Alias"
         Me.Chk_Alias.Size = New System.Drawing.Size(300, 20)
         Me.Chk_Alias.TabIndex = 10
