@@ -62,6 +62,7 @@ Public Class DialogTests
         UI(Sub()
                Invoke(f, "Intern_Print", 6)
                Invoke(f, "PrintGet_DataP", 1)
+               f.Print_Close()
            End Sub)
         Dim rows = CType(Field(f, "ListTab"), Grund.ZUZU())
         Assert.Contains(rows, Function(r) r.Art = 150 AndAlso r.Row1 = "Familie")
