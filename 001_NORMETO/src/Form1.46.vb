@@ -188,8 +188,8 @@ Partial Public Class Form1
       PrintON = True
       PanelPrint.BringToFront()
       ' Document was cleared at the start and is set only after all page settings, so the preview
-      ' is drawn with them.
-      PrintCon.Document = PrintDoc
+      ' is drawn with them; InvalidatePreview makes an open preview draw its pages anew.
+      PrintCon.Document = PrintDoc : PrintCon.InvalidatePreview()
       ToolPrint_OK.Visible = True
       ToolPrint_ESC.Visible = True
       Cursor = Cursors.Default
