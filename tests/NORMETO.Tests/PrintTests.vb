@@ -52,4 +52,55 @@ Public Class PrintTests
         Assert.Contains("Muster - Max", text)
         Assert.DoesNotContain("Jürgen", text)
     End Sub
+
+    Private Shared Sub AnswerForm26(Optional act As Action(Of NORMETO.Form26) = Nothing)
+        Answer(Of NORMETO.Form26)(Sub(d)
+                                      act?.Invoke(d)
+                                      d.But_OK.PerformClick()
+                                  End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SelectionFromForm4IsPrinted()
+        Dim f = ImportExportTests.WithTwoRecords()
+        UI(Sub() NORMETO.Grund.ASet.f1_Printer = "PDF")
+        ImportExportTests.AnswerForm4(Sub(d)
+                                          d.ListData.Items(0).Checked = False
+                                          d.But_SET.PerformClick()
+                                      End Sub)
+        AnswerForm26()
+        Dim text = Printed(f, Sub() f.Menu_Print.PerformClick())
+        Assert.Contains("Muster - Max", text)
+        Assert.DoesNotContain("Jürgen", text)
+    End Sub
+
+    <Fact>
+    Public Sub GroupListIsPrinted()
+        Dim f = ImportExportTests.WithTwoRecords()
+        UI(Sub() NORMETO.Grund.ASet.f1_Printer = "PDF")
+        AnswerForm26()
+        Dim text = Printed(f, Sub()
+                                  f.TreeView1.SelectedNode = f.TreeView1.Nodes(0).Nodes(0)
+                                  f.SymbolGrpPrint.PerformClick()
+                              End Sub)
+        Assert.Contains("Muster - Max", text)
+        Assert.Contains("Beispiel - Jürgen", text)
+    End Sub
+
+    <Fact>
+    Public Sub PreviewSettingsFromForm26AreApplied()
+        Dim f = ImportExportTests.WithTwoRecords()
+        UI(Sub()
+               NORMETO.Grund.ASet.f1_Printer = "PDF"
+               NORMETO.Grund.ASet.f26_Date = True
+           End Sub)
+        AnswerForm26(Sub(d) d.Chk_Date.Checked = False)
+        Dim text = Printed(f, Sub()
+                                  NORMETO.Grund.DataIndex = 1
+                                  f.BMenu_Print.PerformClick()
+                                  f.ToolPrint_Settings.PerformClick()
+                              End Sub)
+        Assert.Contains("Beispiel - Jürgen", text)
+        Assert.DoesNotContain(Now.ToString("dd.MM.yyyy"), text)
+    End Sub
 End Class
