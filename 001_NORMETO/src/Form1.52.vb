@@ -69,7 +69,6 @@ Partial Public Class Form1
                         ANT41 = False
                         Form41Typ = False
                         Form41.ShowDialog()
-                        Form41 = Nothing
                         If ANT41 = True Then
                             Call DataBase_Write6400(True)
                             Call DataBase_Backup(False, False)
