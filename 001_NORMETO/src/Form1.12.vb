@@ -360,8 +360,8 @@ Partial Public Class Form1
                                 AS1.f4_ListView = OpenID_STR()
                                 AS1.f4_Width = OpenID_STR()
                                 AS1.f4_VcfArt = OpenID_STR()
-                                If Grund.ASet.f4_VcfArt > 2 Then Grund.ASet.f4_VcfArt = 2
-                                If Grund.ASet.f4_VcfArt < 1 Then Grund.ASet.f4_VcfArt = 1
+                                If AS1.f4_VcfArt > 2 Then AS1.f4_VcfArt = 2
+                                If AS1.f4_VcfArt < 1 Then AS1.f4_VcfArt = 1
                                 AS1.f4_VcfOne = OpenID_STR()
                                 AS1.f4_CsvTrenner = OpenID_STR()
 
