@@ -319,10 +319,10 @@ Partial Public Class Form1
                 Form60USBKeyFile = False
                 AesOpenForm6 = False
 
-                Dim CommandLine As String = Environment.CommandLine
+                Dim CommandLine As String = Command()
 
-                ' InStr with CompareMethod.Text matches /s or /S anywhere in the full command
-                ' line.
+                ' InStr with CompareMethod.Text matches /s or /S anywhere in the arguments after
+                ' the program path.
                 If InStr(CommandLine, "/s", CompareMethod.Text) > 0 Then
                     '2P 0
                     Select Case DataPassArt
