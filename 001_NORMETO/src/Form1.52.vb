@@ -157,9 +157,9 @@ Partial Public Class Form1
                             If File.Exists(NewDataFolder & DataFile) = True Then File.Delete(NewDataFolder & DataFile)
                             File.Copy(DataFolder & DataFile, NewDataFolder & DataFile)
                         End If
-                        If File.Exists(SettingsFolder & CalFile) = True Then
+                        If File.Exists(DataFolder & CalFile) = True Then
                             If File.Exists(NewFolder & CalFile) = True Then File.Delete(NewFolder & CalFile)
-                            File.Copy(SettingsFolder & CalFile, NewFolder & CalFile)
+                            File.Copy(DataFolder & CalFile, NewFolder & CalFile)
                         End If
                         If File.Exists(ExeFolder & ExeFile) = True Then
                             If File.Exists(NewFolder & ExeFile) = True Then File.Delete(NewFolder & ExeFile)
@@ -186,6 +186,7 @@ Partial Public Class Form1
                     ' Zero means every step since On Error Resume Next succeeded. Only then is the
                     ' new normeto.exe marked and this window closed.
                     If Err().Number = 0 Then
+                        Setting_SaveAsByte(NewFolder & SettingsFile, NewFolder & "bkp\")
                         MSG_SHOW(Me, 1, 1, 1, "Starten Sie bitte die Datei " & ANF & "normeto.exe" & ANF & " mit einem Doppelklick im folgenden Ordner.", "")
                         OpenDocument_Mark(NewFolder & "normeto.exe")
                         Close()
