@@ -528,6 +528,7 @@ Partial Public Class Form1
                 If ASet.f1_NameBezDB = "" Then
                     ASet.f1_NameBezDB = "Meine Datenbank"
                 End If
+                ROOTDB = FileExactName(ASet.f1_NameBezDB) : ROOTBEZ = AddBackS(ROOTDB)
                 TreeView1.Visible = True
                 Intern_Setting_Views()
                 Form1_WindowTitle(0)

@@ -539,9 +539,9 @@ Partial Public Class Form7
         CheckUrlShort.Checked = Grund.ASet.f7_chkUrlShort
         CheckWav.Checked = Grund.ASet.f7_chkWav
         CoFont.Text = Grund.ASet.f7_chkCoFont
-        ' When the value changes, loading this runs CheckCalView_CheckedChanged with the same
-        ' effects as a click.
-        CheckCalView.Checked = Grund.ASet.f7_CalView
+        ' NoStartCheck keeps CheckCalView_CheckedChanged from clearing the stored birthday and
+        ' seven-day start boxes while loading.
+        NoStartCheck = True : CheckCalView.Checked = Grund.ASet.f7_CalView : NoStartCheck = False
         CheckDeathYear.Checked = Grund.ASet.f7_DeathYear
         CheckRgbBar.Checked = Grund.ASet.f7_RgbBar
         CheckRenameNode.Checked = Grund.ASet.f7_RenameNode
