@@ -26,10 +26,7 @@ Public Class DatabaseTests
         NewProcess()
         Dim bk = Path.Combine(Home, "Normeto6 - Backup")
         If Directory.Exists(bk) Then Directory.Delete(bk, True)
-        Answer(Of Form11)(Sub(d)
-                              Grund.Form11Ant = 0
-                              d.Close()
-                          End Sub)
+        Answer(Of Form11)(Sub(d) Invoke(d, "But_ESC_Click", d, EventArgs.Empty))
         Dim f = Main()
         For Each n In names
             Answer(Of Form2)(Sub(d)
@@ -239,10 +236,7 @@ Public Class DatabaseTests
         UI(Sub() Invoke(f, "Intern_New"))
         UI(Sub() Invoke(f, "Menu_Save_Click", f, EventArgs.Empty))
         AnswerFile(Function() f.OpenDialog, kept)
-        Answer(Of Form76)(Sub(d)
-                              Grund.Form76OK = True : Grund.Form76SET = True : Grund.Form76Cal = True : Grund.Form76Key = False
-                              d.Close()
-                          End Sub)
+        Answer(Of Form76)(Sub(d) Invoke(d, "But_OK_Click", d, EventArgs.Empty))
         Msg(Grund.JA)
         Msg()
         UI(Sub() Invoke(f, "Menu_Restore_Click", f, EventArgs.Empty))
@@ -306,7 +300,7 @@ Public Class DatabaseTests
                           End Sub)
         Msg()
         UI(Sub() Invoke(f, "Menu_EditDatabaseFolder_Click", f, EventArgs.Empty))
-        Answer(Of Form11)(Sub(d) d.Close())
+        Answer(Of Form11)(Sub(d) Invoke(d, "But_ESC_Click", d, EventArgs.Empty))
         Again(False)
         Dim used = Grund.DataFolder
         Directory.Delete(other, True)
@@ -382,10 +376,7 @@ Public Class DatabaseTests
     Public Sub FirstStartCanChooseTheSampleDatabase()
         Clear()
         Fresh()
-        Answer(Of Form11)(Sub(d)
-                              Grund.Form11Ant = 100
-                              d.Close()
-                          End Sub)
+        Answer(Of Form11)(Sub(d) Invoke(d, "But_Choice_Click", d.But_Sample, EventArgs.Empty))
         Msg()
         WaitClosed(Main())
         Again()
@@ -402,9 +393,8 @@ Public Class DatabaseTests
         Clear()
         Fresh()
         Answer(Of Form11)(Sub(d)
-                              Grund.Form11Ant = 3
                               AnswerFile(Function() NORMETO.My.MyProject.Forms.Form1.OpenDialog, kept)
-                              d.Close()
+                              Invoke(d, "But_Choice_Click", d.But_Restore, EventArgs.Empty)
                           End Sub)
         Msg(Grund.JA)
         Msg()
