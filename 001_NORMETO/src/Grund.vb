@@ -1726,11 +1726,11 @@ Module Grund
     End Function
 
     ''' <summary>
-    ''' Text after the last backslash. "C:\a\b.txt" has iPos 5, and Mid(…, 6, 5) gives "b.txt". A
-    ''' path ending in "\" gives "", and one without a backslash comes back unchanged.
+    ''' Text after the last backslash or slash. "C:\a\b.txt" has iPos 5, and Mid(…, 6, 5) gives "b.txt". A
+    ''' path ending in "\" gives "", and one without a separator comes back unchanged.
     ''' </summary>
     Public Function GetFileNameOfPath(ByVal Fullpathfile As String) As String
-        Dim iPos As Integer = InStrRev(Fullpathfile, "\")
+        Dim iPos As Integer = Math.Max(InStrRev(Fullpathfile, "\"), InStrRev(Fullpathfile, "/"))
         If iPos > 0 Then Return Mid(Fullpathfile, iPos + 1, Fullpathfile.Length - iPos) Else Return Fullpathfile
     End Function
 

@@ -431,6 +431,20 @@ Public Class DatabaseTests
     End Sub
 
     <Fact>
+    Public Sub DatabaseFileGivenAtTheStartIsTheOneOpened()
+        Dim f = WithRecords()
+        Dim other = Path.Combine(Home, "VierteDB")
+        Directory.CreateDirectory(other)
+        File.WriteAllBytes(Path.Combine(other, Grund.DataFile), NORMETO.My.Resources.MusterDB)
+        Grund.UserCommand = Path.Combine(other, Grund.DataFile)
+        UI(Sub() Invoke(f, "DatabaseSet_DataFolder"))
+        Dim opened = Grund.DataFolder & Grund.DataFile
+        Fresh()
+        Directory.Delete(other, True)
+        Assert.Equal(other & "\" & "normeto.adbx", opened)
+    End Sub
+
+    <Fact>
     Public Sub DatabaseLockedByAnotherUserOpensReadOnlyUntilItIsFreed()
         Dim f = WithRecords("Anna Muster")
         UI(Sub() f.Close())
