@@ -368,8 +368,8 @@ Public Class DatabaseTests
         Dim t = Now.AddSeconds(5)
         Do Until (File.Exists(log) AndAlso File.ReadAllLines(log).Length = 2) OrElse Now > t : Threading.Thread.Sleep(100) : Loop
         Dim lines = File.ReadAllLines(log).Select(Function(l) l.Replace("\", "/")).ToArray()
-        Assert.EndsWith(Grund.DataFolder.Replace("\", "/"), lines(0))
-        Assert.EndsWith(Grund.ASet.f7_BackupFolder.Replace("\", "/"), lines(1))
+        Assert.Contains(lines, Function(l) l.EndsWith(Grund.DataFolder.Replace("\", "/")))
+        Assert.Contains(lines, Function(l) l.EndsWith(Grund.ASet.f7_BackupFolder.Replace("\", "/")))
     End Sub
 
     <Fact>

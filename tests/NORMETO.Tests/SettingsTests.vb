@@ -7,11 +7,14 @@ Public Class SettingsTests
     <Fact>
     Public Sub DialogSavesThePageAndTheMainWindowAppliesIt()
         Dim f = WithRecords("Anna Muster")
+        Dim okShown As Boolean
         Settings(f, Sub(d)
                         d.CheckLines.Checked = False
                         d.TreeText.Text = "Adressen"
+                        okShown = d.But_OK.Visible
                         Invoke(d, "But_OK_Click", d, EventArgs.Empty)
                     End Sub)
+        Assert.True(okShown)
         Assert.False(UI(Function() f.TreeView1.ShowLines))
         Assert.Equal("Adressen", UI(Function() f.TreeView1.Nodes(0).Text))
         Dim shown As Boolean = True
