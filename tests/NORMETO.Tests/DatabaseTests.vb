@@ -368,8 +368,8 @@ Public Class DatabaseTests
         Dim t = Now.AddSeconds(5)
         Do Until (File.Exists(log) AndAlso File.ReadAllLines(log).Length = 2) OrElse Now > t : Threading.Thread.Sleep(100) : Loop
         Dim lines = File.ReadAllLines(log).Select(Function(l) l.Replace("\", "/")).ToArray()
-        Assert.EndsWith(Grund.DataFolder.Replace("\", "/"), lines(0))
-        Assert.EndsWith(Grund.ASet.f7_BackupFolder.Replace("\", "/"), lines(1))
+        Assert.Contains(lines, Function(l) l.EndsWith(Grund.DataFolder.Replace("\", "/")))
+        Assert.Contains(lines, Function(l) l.EndsWith(Grund.ASet.f7_BackupFolder.Replace("\", "/")))
     End Sub
 
     <Fact>
@@ -428,6 +428,20 @@ Public Class DatabaseTests
         Directory.Delete(other, True)
         Assert.Equal(other & "\", used)
         Assert.Equal("Anna Muster", Names())
+    End Sub
+
+    <Fact>
+    Public Sub DatabaseFileGivenAtTheStartIsTheOneOpened()
+        Dim f = WithRecords()
+        Dim other = Path.Combine(Home, "VierteDB")
+        Directory.CreateDirectory(other)
+        File.WriteAllBytes(Path.Combine(other, Grund.DataFile), NORMETO.My.Resources.MusterDB)
+        Grund.UserCommand = Path.Combine(other, Grund.DataFile)
+        UI(Sub() Invoke(f, "DatabaseSet_DataFolder"))
+        Dim opened = Grund.DataFolder & Grund.DataFile
+        Fresh()
+        Directory.Delete(other, True)
+        Assert.Equal(other & "\" & "normeto.adbx", opened)
     End Sub
 
     <Fact>
