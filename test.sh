@@ -4,9 +4,10 @@ set -euo pipefail
 cd "$(dirname "$0")"
 SUDO=""; [ "$(id -u)" -ne 0 ] && SUDO=sudo
 if ! command -v mono >/dev/null || ! command -v xvfb-run >/dev/null || ! command -v gcc >/dev/null ||
-   ! command -v lpadmin >/dev/null || ! command -v pdftotext >/dev/null || ! command -v locale-gen >/dev/null; then
+   ! command -v lpadmin >/dev/null || ! command -v pdftotext >/dev/null || ! command -v locale-gen >/dev/null ||
+   ! command -v openssl >/dev/null || ! command -v python3 >/dev/null; then
   $SUDO apt-get update
-  $SUDO apt-get install -y mono-complete xvfb xauth gcc libcups2 cups printer-driver-cups-pdf poppler-utils locales
+  $SUDO apt-get install -y mono-complete xvfb xauth gcc libcups2 cups printer-driver-cups-pdf poppler-utils locales openssl python3
 fi
 # German formats for the calendar and date code; the stand-in printer "PDF" writes its pages as PDF files.
 if ! locale -a | grep -qi '^de_DE.utf8$'; then
