@@ -120,7 +120,7 @@ Public Class AdrlreTests
     ''' </summary>
     Private Shared Function RestoreWith(choose As Action(Of Form76), Optional keyName As String = "") As Form1
         Dim f = Start()
-        If keyName <> "" Then Microsoft.Win32.Registry.CurrentUser.CreateSubKey("SOFTWARE\Normeto").SetValue("DonateKey", keyName)
+        If keyName <> "" Then Microsoft.Win32.Registry.CurrentUser.CreateSubKey(Grund.RegistryKey_NORMETO).SetValue("DonateKey", keyName)
         NewRecord(f, "Vorher")
         Dim cal = Grund.DataFolder & Grund.CalFile
         File.WriteAllText(Grund.SettingsFolder & Grund.SettingsFile, "vorher")
