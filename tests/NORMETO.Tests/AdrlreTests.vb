@@ -1,4 +1,3 @@
-Imports System.Reflection
 Imports NORMETO
 
 ''' <summary>
@@ -9,20 +8,10 @@ Public Class AdrlreTests
 
     ''' <summary>NORMETO on fresh folders, with no backups left from other tests.</summary>
     Private Shared Function Start() As Form1
-        Fresh()
         Dim bkp = Path.Combine(Home, "Normeto6 - Backup")
         If Directory.Exists(bkp) Then Directory.Delete(bkp, True)
-        Answer(Of Form11)(Sub(d) d.Close())
-        Return Main()
+        Return Rec.Start()
     End Function
-
-    Private Shared Sub NewRecord(f As Form1, name As String)
-        Answer(Of Form2)(Sub(d)
-                             d.Text02.Text = name
-                             d.But_SET.PerformClick()
-                         End Sub)
-        UI(Sub() Invoke(f, "Intern_New"))
-    End Sub
 
     ''' <summary>Makes a backup (Menu_Backup) and returns its file, renamed older so later backups do not replace it.</summary>
     Private Shared Function Backup(f As Form1) As String
@@ -71,9 +60,9 @@ Public Class AdrlreTests
     <Fact>
     Public Sub AdrlreRestoresTheOlderBackupAndNormetoReportsIt()
         Dim f = Start()
-        NewRecord(f, "Vorher")
+        NewRec(f, "Vorher")
         Backup(f)
-        NewRecord(f, "Nachher")
+        NewRec(f, "Nachher")
         ' A program folder holding a stand-in normeto.exe: ADRLRE starts it after the restore.
         Dim prog = Path.Combine(Home, "Programm") & "\"
         Directory.CreateDirectory(prog)
@@ -100,7 +89,7 @@ Public Class AdrlreTests
     <Fact>
     Public Sub AdrlreLeavesTheDatabaseAloneWhenTheBackupDoesNotDecrypt()
         Dim f = Start()
-        NewRecord(f, "Bleibt")
+        NewRec(f, "Bleibt")
         Dim bkp = Backup(f)
         ' The backup header stays, the encrypted body is not the built-in key's.
         Dim bytes = File.ReadAllBytes(bkp)
@@ -121,7 +110,7 @@ Public Class AdrlreTests
     Private Shared Function RestoreWith(choose As Action(Of Form76), Optional keyName As String = "") As Form1
         Dim f = Start()
         If keyName <> "" Then Microsoft.Win32.Registry.CurrentUser.CreateSubKey(Grund.RegistryKey_NORMETO).SetValue("DonateKey", keyName)
-        NewRecord(f, "Vorher")
+        NewRec(f, "Vorher")
         Dim cal = Grund.DataFolder & Grund.CalFile
         File.WriteAllText(Grund.SettingsFolder & Grund.SettingsFile, "vorher")
         File.WriteAllText(cal, "vorher")
@@ -131,20 +120,8 @@ Public Class AdrlreTests
         Answer(Of Form76)(choose)
         NextMsg(Of Form92)(Grund.JA)
         NextMsg(Of Form92)(Grund.OK)
-        UI(Sub()
-               ' Picks the backup in Mono's file dialog.
-               Dim t As New Timer With {.Interval = 100}
-               AddHandler t.Tick, Sub()
-                                      If Not Application.OpenForms.Cast(Of Form).Any(Function(d) d.Visible AndAlso d.Text.StartsWith("Backup für")) Then Return
-                                      t.Stop()
-                                      Dim fd = Function(n As String) GetType(FileDialog).GetField(n, BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f.OpenDialog)
-                                      CType(fd("fileNameComboBox"), ComboBox).Text = bkp.Replace("\", "/")
-                                      CType(fd("openSaveButton"), Button).PerformClick()
-                                  End Sub
-               t.Start()
-               Invoke(f, "Database_RestoreDialog", False, True)
-               t.Dispose()
-           End Sub)
+        ImportExportTests.AnswerFile(f.OpenDialog, bkp.Replace("\", "/"))
+        UI(Sub() Invoke(f, "Database_RestoreDialog", False, True))
         Return f
     End Function
 

@@ -62,22 +62,6 @@ Public Class DatabaseTests
         Grund.DataZugriff = "" : Grund.Database_OpenRESULT = 0 : Grund.ASet.f7_DataUSBFile = ""
     End Sub
 
-    ''' <summary>The next file or folder dialog gets target and OK (it must open outside a harness answer).</summary>
-    Friend Shared Sub AnswerFile(dialog As Func(Of CommonDialog), target As String)
-        Dim fl = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
-        Dim act As Action(Of Form) = Sub(f)
-                                         Dim d = dialog()
-                                         If TypeOf d Is FolderBrowserDialog Then
-                                             CType(d, FolderBrowserDialog).SelectedPath = target
-                                             f.DialogResult = DialogResult.OK
-                                         Else
-                                             CType(GetType(FileDialog).GetField("fileNameComboBox", fl).GetValue(d), ComboBox).Text = target
-                                             CType(GetType(FileDialog).GetField("openSaveButton", fl).GetValue(d), Button).PerformClick()
-                                         End If
-                                     End Sub
-        GetType(Harness).GetMethod("Answer").MakeGenericMethod(GetType(CommonDialog).GetNestedType("DialogForm", fl)).Invoke(Nothing, {act})
-    End Sub
-
     ''' <summary>Opens the settings dialog from the main window; act gets it filled (Form7_Load).</summary>
     Friend Shared Sub Settings(f As Form1, act As Action(Of Form7))
         Answer(Of Form7)(Sub(d) d.BeginInvoke(act, d))
@@ -178,7 +162,7 @@ Public Class DatabaseTests
         Msg()
         Settings(f, Sub(d)
                         d.Text70.Text = Pass : d.Text71.Text = Pass
-                        AnswerFile(Function() d.SaveDialog, key)
+                        ImportExportTests.AnswerFile(d.SaveDialog, key)
                         Invoke(d, "But_USBFile_Click", d, EventArgs.Empty)
                         Invoke(d, "But_OK_Click", d, EventArgs.Empty)
                     End Sub)
@@ -186,7 +170,7 @@ Public Class DatabaseTests
         Assert.True(File.Exists(key))
         Answer(Of Form60)(Sub(d)
                               d.Textbox1.Text = Pass
-                              AnswerFile(Function() d.OpenDialog, key)
+                              ImportExportTests.AnswerFile(d.OpenDialog, key)
                               d.BeginInvoke(Sub() Invoke(d, "But_USB_Click", d, EventArgs.Empty))
                           End Sub)
         Again()
@@ -235,7 +219,7 @@ Public Class DatabaseTests
                          End Sub)
         UI(Sub() Invoke(f, "Intern_New"))
         UI(Sub() Invoke(f, "Menu_Save_Click", f, EventArgs.Empty))
-        AnswerFile(Function() f.OpenDialog, kept)
+        ImportExportTests.AnswerFile(f.OpenDialog, kept)
         Answer(Of Form76)(Sub(d) Invoke(d, "But_OK_Click", d, EventArgs.Empty))
         Msg(Grund.JA)
         Msg()
@@ -292,7 +276,7 @@ Public Class DatabaseTests
         If Directory.Exists(other) Then Directory.Delete(other, True)
         Directory.CreateDirectory(other)
         Answer(Of Form71)(Sub(d)
-                              AnswerFile(Function() d.FolderDialog, other)
+                              ImportExportTests.AnswerFile(d.FolderDialog, other)
                               d.BeginInvoke(Sub()
                                                 Invoke(d, "But_Daten_Click", d, EventArgs.Empty)
                                                 Invoke(d, "But_OK_Click", d, EventArgs.Empty)
@@ -342,7 +326,7 @@ Public Class DatabaseTests
         Dim copy = Path.Combine(Home, "Portabel")
         If Directory.Exists(copy) Then Directory.Delete(copy, True)
         Directory.CreateDirectory(copy)
-        AnswerFile(Function() f.FolderDialog, copy)
+        ImportExportTests.AnswerFile(f.FolderDialog, copy)
         Msg()
         UI(Sub() Invoke(f, "Menu_Portable_Click", f, EventArgs.Empty))
         Assert.Equal("Kalender", File.ReadAllText(Path.Combine(copy, Grund.CalFile)))
@@ -393,7 +377,7 @@ Public Class DatabaseTests
         Clear()
         Fresh()
         Answer(Of Form11)(Sub(d)
-                              AnswerFile(Function() NORMETO.My.MyProject.Forms.Form1.OpenDialog, kept)
+                              ImportExportTests.AnswerFile(NORMETO.My.MyProject.Forms.Form1.OpenDialog, kept)
                               Invoke(d, "But_Choice_Click", d.But_Restore, EventArgs.Empty)
                           End Sub)
         Msg(Grund.JA)

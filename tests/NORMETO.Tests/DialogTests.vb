@@ -20,12 +20,6 @@ Public Class DialogTests
         Return seen
     End Function
 
-    Private Shared Function Start() As Form1
-        Fresh()
-        Answer(Of Form11)(Sub(d) d.Close())
-        Return Main()
-    End Function
-
     <Fact>
     Public Sub FirstStartChoicesReachTheirBranches()
         Dim f = Start()

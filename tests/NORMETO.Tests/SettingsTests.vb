@@ -56,10 +56,10 @@ Public Class SettingsTests
         Dim adat = Path.Combine(Home, "meine.adat")
         If File.Exists(adat) Then File.Delete(adat)
         Grund.ASet.f7_GebTage = 21
-        AnswerFile(Function() f.SaveDialog, adat)
+        ImportExportTests.AnswerFile(f.SaveDialog, adat)
         UI(Sub() Invoke(f, "Menu_NormetoSetSave_Click", f, EventArgs.Empty))
         Grund.ASet.f7_GebTage = 7
-        AnswerFile(Function() f.OpenDialog, adat)
+        ImportExportTests.AnswerFile(f.OpenDialog, adat)
         DatabaseTests.Msg()
         UI(Sub() Invoke(f, "Menu_NormetoSetOpen_Click", f, EventArgs.Empty))
         Again()
