@@ -5,23 +5,8 @@ Imports NORMETO
 Public Class DatabaseTests
     Friend Shared ReadOnly Pass As String = "geheim123"
 
-    ''' <summary>Drops answers that earlier steps left unused.</summary>
-    Friend Shared Sub Clear()
-        CType(GetType(Harness).GetField("Answers", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing), IList).Clear()
-    End Sub
-
-    ''' <summary>The next message box answers value; its text goes to seen.</summary>
-    Friend Shared Sub Msg(Optional value As Integer = 1, Optional seen As List(Of String) = Nothing)
-        Answer(Of Form92)(Sub(d)
-                              If seen IsNot Nothing Then seen.Add(Grund.MSG.Info)
-                              Grund.MSG.Answer = value
-                              d.Close()
-                          End Sub)
-    End Sub
-
     ''' <summary>A fresh program with these records, made through Intern_New and Form2.</summary>
     Friend Shared Function WithRecords(ParamArray names() As String) As Form1
-        Clear()
         Fresh()
         NewProcess()
         Dim bk = Path.Combine(Home, "Normeto6 - Backup")
@@ -51,7 +36,7 @@ Public Class DatabaseTests
                NORMETO.My.MyProject.Forms.Form1 = Nothing
            End Sub)
         NewProcess()
-        If notFound Then Msg()
+        If notFound Then AnswerMsg(Grund.OK)
         Return Main()
     End Function
 
@@ -110,7 +95,7 @@ Public Class DatabaseTests
     <Fact>
     Public Sub PasswordOpensTheDatabaseOnlyWithTheRightOne()
         Dim f = WithRecords("Anna Muster", "Bernd Beispiel")
-        Msg()
+        AnswerMsg(Grund.OK)
         Settings(f, Sub(d)
                         d.Text70.Text = Pass : d.Text71.Text = Pass
                         Invoke(d, "But_OK_Click", d, EventArgs.Empty)
@@ -134,7 +119,7 @@ Public Class DatabaseTests
     <Fact>
     Public Sub ShortPasswordRefusesThreeWrongTriesAndOpensReadOnlyWithoutOne()
         Dim f = WithRecords("Anna Muster")
-        Msg()
+        AnswerMsg(Grund.OK)
         Settings(f, Sub(d)
                         d.Text70.Text = "abc" : d.Text71.Text = "abc" : d.CheckWriteOff.Checked = True
                         Invoke(d, "But_OK_Click", d, EventArgs.Empty)
@@ -159,7 +144,7 @@ Public Class DatabaseTests
         Dim f = WithRecords("Anna Muster")
         Dim key = Path.Combine(Home, "Schluessel.adbs")
         If File.Exists(key) Then File.SetAttributes(key, FileAttributes.Normal) : File.Delete(key)
-        Msg()
+        AnswerMsg(Grund.OK)
         Settings(f, Sub(d)
                         d.Text70.Text = Pass : d.Text71.Text = Pass
                         ImportExportTests.AnswerFile(d.SaveDialog, key)
@@ -221,12 +206,12 @@ Public Class DatabaseTests
         UI(Sub() Invoke(f, "Menu_Save_Click", f, EventArgs.Empty))
         ImportExportTests.AnswerFile(f.OpenDialog, kept)
         Answer(Of Form76)(Sub(d) Invoke(d, "But_OK_Click", d, EventArgs.Empty))
-        Msg(Grund.JA)
-        Msg()
+        AnswerMsg(Grund.JA)
+        AnswerMsg(Grund.OK)
         UI(Sub() Invoke(f, "Menu_Restore_Click", f, EventArgs.Empty))
         Dim seen As New List(Of String)
-        Msg()
-        Msg(, seen)
+        AnswerMsg(Grund.OK)
+        AnswerMsg(Grund.OK, seen)
         Again(False)
         Assert.Equal("Anna Muster", Names())
         Assert.Contains("wurde wiederhergestellt", seen.Single())
@@ -241,7 +226,7 @@ Public Class DatabaseTests
         Dim found As String = Nothing, after As String = Nothing
         Answer(Of Form21)(Sub(d)
                               found = String.Join("|", d.ListSetInfo.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
-                              Msg(Grund.JA)
+                              AnswerMsg(Grund.JA)
                               d.BeginInvoke(Sub()
                                                 Invoke(d, "But_OK_Click", d, EventArgs.Empty)
                                                 after = d.LabDetails_No.Text
@@ -282,7 +267,7 @@ Public Class DatabaseTests
                                                 Invoke(d, "But_OK_Click", d, EventArgs.Empty)
                                             End Sub)
                           End Sub)
-        Msg()
+        AnswerMsg(Grund.OK)
         UI(Sub() Invoke(f, "Menu_EditDatabaseFolder_Click", f, EventArgs.Empty))
         Answer(Of Form11)(Sub(d) Invoke(d, "But_ESC_Click", d, EventArgs.Empty))
         Again(False)
@@ -327,7 +312,7 @@ Public Class DatabaseTests
         If Directory.Exists(copy) Then Directory.Delete(copy, True)
         Directory.CreateDirectory(copy)
         ImportExportTests.AnswerFile(f.FolderDialog, copy)
-        Msg()
+        AnswerMsg(Grund.OK)
         UI(Sub() Invoke(f, "Menu_Portable_Click", f, EventArgs.Empty))
         Assert.Equal("Kalender", File.ReadAllText(Path.Combine(copy, Grund.CalFile)))
         Assert.True(File.Exists(Path.Combine(copy, "adb", Grund.DataFile)))
@@ -358,10 +343,9 @@ Public Class DatabaseTests
 
     <Fact>
     Public Sub FirstStartCanChooseTheSampleDatabase()
-        Clear()
         Fresh()
         Answer(Of Form11)(Sub(d) Invoke(d, "But_Choice_Click", d.But_Sample, EventArgs.Empty))
-        Msg()
+        AnswerMsg(Grund.OK)
         WaitClosed(Main())
         Again()
         Assert.Equal(4, Grund.DataSumme)
@@ -374,15 +358,14 @@ Public Class DatabaseTests
         UI(Sub() Invoke(f, "Menu_Save_Click", f, EventArgs.Empty))
         Dim kept = Path.Combine(Home, "erststart" & Grund.BackupFileTyp)
         File.Copy(Directory.GetFiles(Grund.ASet.f7_BackupFolder, "*" & Grund.BackupFileTyp).Single(), kept, True)
-        Clear()
         Fresh()
         Answer(Of Form11)(Sub(d)
                               ImportExportTests.AnswerFile(NORMETO.My.MyProject.Forms.Form1.OpenDialog, kept)
                               Invoke(d, "But_Choice_Click", d.But_Restore, EventArgs.Empty)
                           End Sub)
-        Msg(Grund.JA)
-        Msg()
-        Msg()
+        AnswerMsg(Grund.JA)
+        AnswerMsg(Grund.OK)
+        AnswerMsg(Grund.OK)
         WaitClosed(Main())
         Again()
         Assert.Equal("Anna Muster", Names())
@@ -440,12 +423,12 @@ Public Class DatabaseTests
         Next
         FileClose(n)
         Dim seen As New List(Of String)
-        Msg()
-        Msg(Grund.JA, seen)
+        AnswerMsg(Grund.OK)
+        AnswerMsg(Grund.JA, seen)
         f = Again(False)
         Assert.True(Grund.Schreibschutz)
         Assert.Contains("""Erika""", seen(0))
-        Msg(Grund.JA, seen)
+        AnswerMsg(Grund.JA, seen)
         File.Delete(lockFile)
         WaitClosed(f)
         Assert.Contains("freigegeben", seen(1))

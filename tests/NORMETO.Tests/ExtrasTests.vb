@@ -238,11 +238,7 @@ Public Class ExtrasTests
     Private Shared Function Said(value As Integer) As List(Of String)
         Dim seen As New List(Of String)
         For i = 1 To 3
-            Answer(Of Form92)(Sub(d)
-                                  seen.Add(MSG.Info)
-                                  MSG.Answer = value
-                                  d.Close()
-                              End Sub)
+            AnswerMsg(value, seen)
         Next
         Return seen
     End Function

@@ -67,9 +67,10 @@ Public Module Harness
         End SyncLock
     End Sub
 
-    ''' <summary>The next message box (Form92) answers with the given value (Grund.JA, NEIN, OK, ABBRUCH).</summary>
-    Public Sub AnswerMsg(value As Integer)
+    ''' <summary>The next message box (Form92) answers with the given value (Grund.JA, NEIN, OK, ABBRUCH); its text goes to seen.</summary>
+    Public Sub AnswerMsg(value As Integer, Optional seen As List(Of String) = Nothing)
         Answer(Of NORMETO.Form92)(Sub(f)
+                                      seen?.Add(NORMETO.Grund.MSG.Info)
                                       NORMETO.Grund.MSG.Answer = value
                                       f.Close()
                                   End Sub)

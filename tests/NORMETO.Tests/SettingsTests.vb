@@ -60,7 +60,7 @@ Public Class SettingsTests
         UI(Sub() Invoke(f, "Menu_NormetoSetSave_Click", f, EventArgs.Empty))
         Grund.ASet.f7_GebTage = 7
         ImportExportTests.AnswerFile(f.OpenDialog, adat)
-        DatabaseTests.Msg()
+        AnswerMsg(Grund.OK)
         UI(Sub() Invoke(f, "Menu_NormetoSetOpen_Click", f, EventArgs.Empty))
         Again()
         Assert.Equal(21, Grund.ASet.f7_GebTage)
@@ -70,8 +70,8 @@ Public Class SettingsTests
     Public Sub ResetBringsBackTheDefaults()
         Dim f = WithRecords("Anna Muster")
         Grund.ASet.f7_GebTage = 21
-        DatabaseTests.Msg(Grund.JA)
-        DatabaseTests.Msg()
+        AnswerMsg(Grund.JA)
+        AnswerMsg(Grund.OK)
         UI(Sub() Invoke(f, "Menu_NormetoRefresh_Click", f, EventArgs.Empty))
         Again()
         Assert.Equal(7, Grund.ASet.f7_GebTage)
