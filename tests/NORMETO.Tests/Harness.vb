@@ -28,6 +28,10 @@ Public Module Harness
 
     Public Function UI(Of T)(job As Func(Of T)) As T
         If UiThread Is Nothing Then
+            ' A restart hands the program to adrlon.exe, which starts a new normeto.exe: as their
+            ' subreaper the test host stays the parent of both, and Fresh and the run's end end them.
+            prctl(PR_SET_CHILD_SUBREAPER, 1, 0, 0, 0)
+            AddHandler AppDomain.CurrentDomain.ProcessExit, Sub() EndStarted()
             UiThread = New Thread(AddressOf Pump) With {.IsBackground = True}
             UiThread.SetApartmentState(ApartmentState.STA)
             UiThread.Start()
@@ -122,6 +126,42 @@ Public Module Harness
                   End Function)
     End Function
 
+    Private Const PR_SET_CHILD_SUBREAPER As Integer = 36
+    Private Declare Function prctl Lib "libc" (opt As Integer, arg2 As Long, arg3 As Long, arg4 As Long, arg5 As Long) As Integer
+    Private Declare Function kill Lib "libc" (pid As Integer, sig As Integer) As Integer
+    Private Declare Function waitpid Lib "libc" (pid As Integer, ByRef status As Integer, options As Integer) As Integer
+
+    ''' <summary>Ends every process the tests caused to start (the test host's descendants), by its id.</summary>
+    Private Sub EndStarted()
+        Dim parentOf As New Dictionary(Of Integer, Integer)
+        For Each d In Directory.GetDirectories("/proc")
+            Dim pid As Integer
+            If Not Integer.TryParse(Path.GetFileName(d), pid) Then Continue For
+            Try
+                Dim stat = File.ReadAllText(d & "/stat")
+                parentOf(pid) = CInt(stat.Substring(stat.LastIndexOf(")"c) + 2).Split(" "c)(1))
+            Catch ex As IOException
+            End Try
+        Next
+        Dim started As New List(Of Integer) From {Process.GetCurrentProcess().Id}
+        Dim i = 0
+        Do While i < started.Count
+            Dim parent = started(i)
+            started.AddRange(parentOf.Where(Function(p) p.Value = parent).Select(Function(p) p.Key))
+            i += 1
+        Loop
+        started.RemoveAt(0)
+        For Each pid In started
+            kill(pid, 9)
+        Next
+        ' Each ended process is reaped once it has come to the test host (its parent or subreaper).
+        Dim until = Now.AddSeconds(5)
+        Do While started.Count > 0 AndAlso Now < until
+            started.RemoveAll(Function(pid) waitpid(pid, 0, 1) = pid OrElse Not Directory.Exists("/proc/" & pid))
+            Thread.Sleep(20)
+        Loop
+    End Sub
+
     ''' <summary>Closes the main window and wipes the data folder, settings and registry entries.</summary>
     Public Sub Fresh()
         UI(Sub()
@@ -132,6 +172,7 @@ Public Module Harness
                    NORMETO.My.MyProject.Forms.Form1 = Nothing
                End If
            End Sub)
+        EndStarted()
         For Each d In {"Normeto6 - Datenbank", ".config/Normeto6", "Desktop"}
             If Directory.Exists(Path.Combine(Home, d)) Then Directory.Delete(Path.Combine(Home, d), True)
         Next
