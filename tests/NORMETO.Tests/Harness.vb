@@ -131,7 +131,7 @@ Public Module Harness
     Private Declare Function kill Lib "libc" (pid As Integer, sig As Integer) As Integer
     Private Declare Function waitpid Lib "libc" (pid As Integer, ByRef status As Integer, options As Integer) As Integer
 
-    ''' <summary>Ends every process the tests caused to start (the test host's descendants), by its id.</summary>
+    ''' <summary>Ends every program instance the tests caused to start (the test host's descendants), by its id.</summary>
     Private Sub EndStarted()
         Dim parentOf As New Dictionary(Of Integer, Integer)
         For Each d In Directory.GetDirectories("/proc")
@@ -151,6 +151,14 @@ Public Module Harness
             i += 1
         Loop
         started.RemoveAt(0)
+        ' Program instances (a mono process running an .exe) are ended; the tests' own servers stay.
+        started.RemoveAll(Function(pid)
+                              Try
+                                  Return Not File.ReadAllText("/proc/" & pid & "/cmdline").Split(ChrW(0)).Any(Function(a) a.EndsWith(".exe"))
+                              Catch ex As IOException
+                                  Return True
+                              End Try
+                          End Function)
         For Each pid In started
             kill(pid, 9)
         Next
