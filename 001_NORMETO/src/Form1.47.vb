@@ -119,6 +119,7 @@ Partial Public Class Form1
                 .DrawString(MyStr, MyFont, Brushes.Gainsboro, New Point(MyBM.Width / 2 - (MySiz.Width / C_mm / 2), MyBM.Height / 2 - (MySiz.Height / C_mm / 2)))
                 .DrawString(MyStr, MyFont, Brushes.White, New Point(MyBM.Width / 2 - (MySiz.Width / C_mm / 2) - 2, MyBM.Height / 2 - (MySiz.Height / C_mm / 2) - 2))
             End With
+            grag.Dispose()
 
             'Rotate and Draw
             If ASet.f26_Water45 Then    'kein Z.

@@ -75,6 +75,16 @@ Public Class PrintTests
     End Sub
 
     <Fact>
+    Public Sub ThreeRecordsArePrintedWithAWatermark()
+        Dim f = ImportExportTests.WithTwoRecords()
+        NewRec(f, "Dritte")
+        UI(Sub() NORMETO.Grund.ASet.f1_Printer = "PDF")
+        ImportExportTests.AnswerForm4(Sub(d) d.But_SET.PerformClick())
+        AnswerForm26(Sub(d) d.TextWater.Text = "Entwurf")
+        Assert.Contains("Dritte", Printed(f, Sub() f.Menu_Print.PerformClick()))
+    End Sub
+
+    <Fact>
     Public Sub GroupListIsPrinted()
         Dim f = ImportExportTests.WithTwoRecords()
         UI(Sub() NORMETO.Grund.ASet.f1_Printer = "PDF")
