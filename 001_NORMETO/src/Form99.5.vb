@@ -150,7 +150,9 @@ Partial Public Class Form99
                     Case "pWebsite"
                         If i11 > 0 Then
                             For i12 = 1 To DATA(T1).pWANZ
-                                DATA(T1).pPWeb(i12).Whois = Replace_TXT(DATA(T1).pPWeb(i12).Whois, STXT, ETXT)
+                                If i12 = i11 Then
+                                    DATA(T1).pPWeb(i12).Whois = Replace_TXT(DATA(T1).pPWeb(i12).Whois, STXT, ETXT)
+                                End If
                             Next
                         End If
 
@@ -192,7 +194,9 @@ Partial Public Class Form99
                     Case "gWebsite"
                         If i11 > 0 Then
                             For i12 = 1 To DATA(T1).gWANZ
-                                DATA(T1).gGWEB(i12).Whois = Replace_TXT(DATA(T1).gGWEB(i12).Whois, STXT, ETXT)
+                                If i12 = i11 Then
+                                    DATA(T1).gGWEB(i12).Whois = Replace_TXT(DATA(T1).gGWEB(i12).Whois, STXT, ETXT)
+                                End If
                             Next
                         End If
 

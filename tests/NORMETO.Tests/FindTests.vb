@@ -124,21 +124,36 @@ Public Class FindTests
                               Invoke(f, "But_GTelefon_Click", Nothing, EventArgs.Empty)
                               Invoke(f, "But_GWeb_Click", Nothing, EventArgs.Empty)
                           End Sub)
+        Dim f99 = Search(m, "alt")
+        Assert.Equal(3, UI(Function() f99.ListE.Items.Count))
+        ReplaceHits(f99, "neu")
+        Assert.Equal("neu 99", DATA(1).gGTelefon(1).Whois)
+        Assert.Equal("www.neu.example", DATA(1).gGWEB(1).Whois)
+        Assert.Equal("neu GmbH", DATA(1).gFirma)
+    End Sub
+
+    <Fact>
+    Public Sub ReplaceLeavesTheUntickedSecondWebsite()
+        Dim m = Start()
+        NewRec(m, "Anna", Sub(f) f.ComboPWeb.Items.AddRange({"www.alt.example", "alt.example.org"}))
+        Dim f99 = Search(m, "alt")
+        UI(Sub() f99.ListE.Items(1).Checked = False)
+        ReplaceHits(f99, "neu")
+        Assert.Equal({"www.neu.example", "alt.example.org"}, {DATA(1).pPWeb(1).Whois, DATA(1).pPWeb(2).Whois})
+    End Sub
+
+    ''' <summary>Replaces the ticked hits of f99 by text, with the backup a replace needs, and closes f99.</summary>
+    Private Shared Sub ReplaceHits(f99 As Form99, text As String)
         Directory.CreateDirectory(Path.Combine(Home, "bkp"))
         ASet.f7_BackNO = False
         ASet.f7_BackupFolder = Path.Combine(Home, "bkp") & "/"
         ASet.f7_BackupAnz = 2
-        Dim f99 = Search(m, "alt")
-        Assert.Equal(3, UI(Function() f99.ListE.Items.Count))
         AnswerMsg(OK)
         UI(Sub()
-               f99.ComboE.Text = "neu"
+               f99.ComboE.Text = text
                f99.ButE.PerformClick()
+               f99.Close()
            End Sub)
-        Assert.Equal("neu 99", DATA(1).gGTelefon(1).Whois)
-        Assert.Equal("www.neu.example", DATA(1).gGWEB(1).Whois)
-        Assert.Equal("neu GmbH", DATA(1).gFirma)
-        UI(Sub() f99.Close())
     End Sub
 
     <Fact>
