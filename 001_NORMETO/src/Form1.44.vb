@@ -595,6 +595,7 @@ Raus:
                   anz += 1
                   ReDim Preserve tn(anz)
                   tn(anz) = Grund.TER(w)
+                  If tn(anz).Interval > 0 Then Interval = True
                End If
             End If
          Next
@@ -611,8 +612,8 @@ Raus:
          Next
          Array.Sort(KeySort, Grund.TER)
          Grund.DataCal_Edit = True
-         ' Entries with an interval can fill several rows, so the list is rebuilt. Otherwise the
-         ' rows are patched in place.
+         ' Entries with an interval fill several rows, so the list is rebuilt when the removed or a
+         ' kept entry has one. Otherwise the rows are patched in place.
          If Interval Then
             ListCal_Load(False)
          Else

@@ -194,6 +194,21 @@ Public Class CalendarTests
     End Sub
 
     <Fact>
+    Public Sub DeletingAOneOffLeavesTheRepeatRowsOnTheirSeries()
+        Dim f = Cal()
+        NewEntry(f, Now, Sub(d)
+                             d.TB1.Text = "Miete"
+                             d.CB1.SelectedIndex = 2
+                         End Sub)
+        NewEntry(f, Now, Sub(d) d.TB1.Text = "Zahnarzt")
+        Pick(f, Function(i) i.SubItems(2).Text = "Zahnarzt")
+        AnswerMsg(JA)
+        UI(Sub() Invoke(f, "Intern_CalDelete"))
+        Pick(f, Function(i) i.Tag.ToString.StartsWith("+"))
+        Assert.Equal("Miete", TER(Form81_Index).Name)
+    End Sub
+
+    <Fact>
     Public Sub DeleteOldRemovesSingleEntriesOlderThanAYear()
         Dim f = Cal()
         For Each e In {("Alt", -400, 0), ("Serie", -400, 1), ("Neu", 0, 0)}
