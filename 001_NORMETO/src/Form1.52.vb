@@ -176,6 +176,13 @@ Partial Public Class Form1
                             If File.Exists(NewFolder & "normeto.dll") = True Then File.Delete(NewFolder & "normeto.dll")
                             File.Copy(ExeFolder & "normeto.dll", NewFolder & "normeto.dll")
                         End If
+                        ' What the build puts beside normeto.exe for it to run (dllmap, binding redirects).
+                        For Each PFile As String In {"normeto.exe.config", "adrlre.exe.config", "libwinapi.so", "System.Resources.Extensions.dll", "System.Memory.dll", "System.Buffers.dll", "System.Numerics.Vectors.dll", "System.Runtime.CompilerServices.Unsafe.dll"}
+                            If File.Exists(ExeFolder & PFile) = True Then
+                                If File.Exists(NewFolder & PFile) = True Then File.Delete(NewFolder & PFile)
+                                File.Copy(ExeFolder & PFile, NewFolder & PFile)
+                            End If
+                        Next
                         ' FileMode.Create overwrites any existing normeto.pdf.
                         Dim bw2 As New BinaryWriter(New FileStream(NewFolder & "normeto.pdf", FileMode.Create))
                         bw2.Write(My.Resources.normeto)

@@ -102,7 +102,7 @@ Public Class Form71
                 ret1 = MSG_SHOW(CType(Me, Form), 1, 1, 1, "Der Ordner " & ANF & FolderDialog.SelectedPath & ANF & " ist schreibgeschützt und kann nicht für die Datenbank verwendet werden!", "")
             Else
                 Pfad = AddBackS(FolderDialog.SelectedPath)
-                If InStr(ASet.f7_BackupFolder, Pfad) > 0 Then
+                If InStr(ASet.f7_BackupFolder.Replace("\", "/"), Pfad.Replace("\", "/")) > 0 Then
                     ret1 = MSG_SHOW(CType(Me, Form), 1, 3, 1, "Nach Ihrer Auswahl ist der Datenbank-Ordner im Backup-Ordner oder einem Unterordner des Backup-Ordners. Bitte wählen Sie einen anderen Zielordner für die Datenbank aus!", "")
                 Else
                     ' VB strings have no escapes, so this matches a literal double backslash, as

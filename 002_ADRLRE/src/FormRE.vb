@@ -627,7 +627,8 @@ Public Class FormRE
             Database_Restore_SaveBkpfile(BpFile)
             If Err.Number = 0 Then
                 MSG_SHOW(Me, 1, 1, 1, "Die Wiederherstellung wurde erfolgreich abgeschlossen!", "")
-                OpenDocument(ExeFolder & ExeFile, False)
+                ' Mono finds normeto.exe.config only beside a path with the system's separators.
+                OpenDocument((ExeFolder & ExeFile).Replace("\"c, Path.DirectorySeparatorChar), False)
                 Close()
             End If
         Else

@@ -87,6 +87,35 @@ Public Class AdrlreTests
     End Sub
 
     <Fact>
+    Public Sub AdrlreStartsTheBuiltProgramAfterTheRestore()
+        Dim f = Start()
+        NewRec(f, "Vorher")
+        Backup(f)
+        UI(Sub() f.Close())
+        Dim since = Now
+        ' The program folder of the test run: the built normeto.exe with its .config and DLLs.
+        Assert.Contains("erfolgreich", Restore(ReadFrom(Grund.ExeFolder), "Normeto_20000101_0000"))
+        Dim started As Process = Nothing
+        Do Until started IsNot Nothing OrElse Now > since.AddSeconds(30)
+            Threading.Thread.Sleep(200)
+            ' Under Mono every program's process is named "mono-sgen": it is found by its command line.
+            started = Process.GetProcesses().FirstOrDefault(Function(p)
+                                                                Try
+                                                                    Return p.StartTime >= since.AddSeconds(-1) AndAlso
+                                                                        File.ReadAllText("/proc/" & p.Id & "/cmdline").Replace("\", "/").Contains((Grund.ExeFolder & "normeto.exe").Replace("\", "/"))
+                                                                Catch
+                                                                    Return False
+                                                                End Try
+                                                            End Function)
+        Loop
+        Assert.NotNull(started)
+        ' Without its .config the program ends in Form1's constructor; it still runs some seconds on.
+        Dim ended = started.WaitForExit(10000)
+        If Not ended Then started.Kill()
+        Assert.False(ended)
+    End Sub
+
+    <Fact>
     Public Sub AdrlreLeavesTheDatabaseAloneWhenTheBackupDoesNotDecrypt()
         Dim f = Start()
         NewRec(f, "Bleibt")

@@ -278,6 +278,27 @@ Public Class DatabaseTests
     End Sub
 
     <Fact>
+    Public Sub BackupFolderIsRefusedAsDatabaseFolder()
+        Dim f = WithRecords("Anna Muster")
+        Dim bkp = Path.Combine(Home, "Normeto6 - Backup")
+        Directory.CreateDirectory(bkp)
+        Dim seen As New List(Of String)
+        Dim kept As String = Nothing
+        Answer(Of Form71)(Sub(d)
+                              ImportExportTests.AnswerFile(d.FolderDialog, bkp)
+                              d.BeginInvoke(Sub()
+                                                Invoke(d, "But_Daten_Click", d, EventArgs.Empty)
+                                                kept = d.TextDaten.Text
+                                                d.Close()
+                                            End Sub)
+                          End Sub)
+        AnswerMsg(Grund.OK, seen)
+        UI(Sub() Invoke(f, "Menu_EditDatabaseFolder_Click", f, EventArgs.Empty))
+        Assert.Contains(seen, Function(m) m.Contains("im Backup-Ordner"))
+        Assert.Equal(Grund.DataFolder, kept)
+    End Sub
+
+    <Fact>
     Public Sub OpenAnotherDatabaseSavesAndHandsOverToItsLauncher()
         Dim f = WithRecords("Anna Muster")
         Dim other = Path.Combine(Home, "Zweite") & "/"
@@ -317,6 +338,10 @@ Public Class DatabaseTests
         Assert.Equal("Kalender", File.ReadAllText(Path.Combine(copy, Grund.CalFile)))
         Assert.True(File.Exists(Path.Combine(copy, "adb", Grund.DataFile)))
         Assert.True(File.Exists(Path.Combine(copy, "normeto.pdf")))
+        ' The build's files beside normeto.exe that it needs to start (dllmap, binding redirects).
+        For Each n In {"normeto.exe.config", "adrlre.exe.config", "System.Resources.Extensions.dll", "System.Memory.dll", "libwinapi.so"}
+            Assert.True(File.Exists(Path.Combine(copy, n)), n)
+        Next
         f = Again()
         Grund.ASet.f7_BackupFolder = ""
         Assert.True(UI(Function() CBool(Invoke(f, "Setting_OpenAsByte", Path.Combine(copy, Grund.SettingsFile), False))))
