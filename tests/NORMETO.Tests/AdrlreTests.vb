@@ -110,9 +110,8 @@ Public Class AdrlreTests
         Loop
         Assert.NotNull(started)
         ' Without its .config the program ends in Form1's constructor; it still runs some seconds on.
-        Dim ended = started.WaitForExit(10000)
-        If Not ended Then started.Kill()
-        Assert.False(ended)
+        ' The harness ends it by its id at the next test.
+        Assert.False(started.WaitForExit(10000))
     End Sub
 
     <Fact>
