@@ -442,7 +442,7 @@ Partial Public Class Form1
                                         iCheckNewVersion += 1
                                     Else
                                         ' *** UPDATE
-                                        If iCheckNewVersion = 0 And CInt(mDEXT(3)) > MyVersion(3) And CInt(mDEXT(2)) = MyVersion(2) Then
+                                        If iCheckNewVersion = 0 And CInt(mDEXT(3)) > MyVersion(3) And CInt(mDEXT(2)) = MyVersion(2) And CInt(mDEXT(1)) = MyVersion(1) Then
                                             iCheckNewVersion += 1
                                         End If
                                     End If
