@@ -158,12 +158,13 @@ Partial Public Class Form1
         Return True
     End Function
 
+    Private Restore_WriteFailed As Boolean
     Private Sub OpenID_FilebyByte(oWrite As Boolean, oPath As String)
         On Error Resume Next
 
         Dim KZ As String = OpenID_STR()
         Dim KL As Integer = OpenID_INT()
-        If KZ = "+" And KL > 0 Then
+        If KZ = "+" And (KL > 0 Or KL = -1) Then
             Dim FName As String = OpenID_STR()
             Dim iDummy As Integer = OpenID_INT()
             iDummy = OpenID_INT()
@@ -174,7 +175,7 @@ Partial Public Class Form1
             s1 = OpenID_STR()
             s1 = OpenID_STR()
             Dim ByteDaten() As Byte = New Byte(KL) {}
-            Stream_OPEN.Read(ByteDaten, 0, ByteDaten.Length)
+            If Stream_OPEN.Read(ByteDaten, 0, ByteDaten.Length) < ByteDaten.Length Then Err.Raise(62)
             If oWrite AndAlso IsPlainFileName(FName) Then
                 If IO.File.Exists(oPath & FName) Then IO.File.Delete(oPath & FName)
                 Dim oFilestream As New IO.FileStream(oPath & FName,
@@ -184,6 +185,7 @@ Partial Public Class Form1
                 oFilestream.Close()
             End If
         End If
+        If Err.Number <> 0 And oWrite Then Restore_WriteFailed = True
         On Error GoTo 0
     End Sub
 
