@@ -769,8 +769,6 @@ Partial Public Class Form1
                         ' is no longer held open at that point.
                         Stream_OPEN.Flush() : Stream_OPEN.Close()
 
-                        Setting_OpenAsByte = True
-
                     End If
 
                 End If
