@@ -37,8 +37,8 @@ Partial Public Class Form1
 
 
         ' On Error Resume Next makes every failing statement below, including writes, deletes and
-        ' the copy, continue silently. The only failure check is Err.Number before returning True,
-        ' so an error left in Err by any earlier step blocks a True result.
+        ' the copy, continue silently. Err.Number is checked before the encryption (which clears Err)
+        ' and again before returning True, so an error left in Err by any earlier step blocks both.
         On Error Resume Next
         ' aa is never changed in this function, so every If aa block always runs. The nesting only
         ' groups slots and never leaves any out.
@@ -723,9 +723,10 @@ Partial Public Class Form1
 
         'verschluesseln von zipFile => saveFile
 
-        If Database_Crypt(AES_Setting, DefaultAESPass, True, FileZip, FileSave) = True Then
-            ' Only replaces setSave when encryption reported success and the encrypted output
-            ' exists. A failed encryption leaves the user's existing settings file untouched.
+        If Err.Number = 0 AndAlso Database_Crypt(AES_Setting, DefaultAESPass, True, FileZip, FileSave) = True Then
+            ' Only replaces setSave when no write error was recorded, encryption reported
+            ' success and the encrypted output exists. A failed write or encryption leaves the
+            ' user's existing settings file untouched.
             If File.Exists(FileSave) Then
 
                 If System.IO.File.Exists(setSave) Then
