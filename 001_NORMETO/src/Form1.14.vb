@@ -575,7 +575,7 @@ Partial Public Class Form1
             SaveID_STR("")
 
             ' -------- GUID spenden
-            Registry.CurrentUser.CreateSubKey(RegistryKey_NORMETO)
+            Registry.CurrentUser.CreateSubKey(RegistryKey_NORMETO).Close()
             Dim key As Microsoft.Win32.RegistryKey = Registry.CurrentUser.OpenSubKey(RegistryKey_NORMETO, True)
             Grund.SpenderKeyName = CStr(key.GetValue("DonateKey", ""))
             key.Close()
@@ -598,7 +598,7 @@ Partial Public Class Form1
             Stream_WRITE.Close()
 
 
-            If File.Exists(tempUSB) Then
+            If File.Exists(tempUSB) And Err.Number = 0 Then
 
                 ' The same 40 is passed to Database_Crypt_IsAESFile when backups are pruned and
                 ' when a restore is chosen. A change here must be mirrored there, or new backups
@@ -992,6 +992,10 @@ Partial Public Class Form1
                 Else
                     MSG_SHOW(Me, 1, 3, 1, "Das Backup " & Grund.ANF & Grund.GetFileNameOfPath(OpenDialog.FileName) & Grund.ANF & " kann NICHT für die Wiederherstellung verwendet werden." & vbCrLf & vbCrLf &
                      "Das Backup besitzt ein ungültiges Format.", "")
+                    If ShowInfo Then
+                        Status_Set()
+                        Status_PanelInfo_Off(0, False)
+                    End If
                     Exit Sub
                 End If
 
