@@ -50,6 +50,7 @@ Partial Public Class Form1
             VERSION = OpenID_STR()    'Calendar
             Form76KeyName = OpenID_STR()    '  key name
             '
+            Restore_WriteFailed = False
             OpenID_FilebyByte(True, TmpFolder)
             OpenID_FilebyByte(True, TmpFolder)
             OpenID_FilebyByte(True, TmpFolder)
@@ -59,6 +60,15 @@ Partial Public Class Form1
             '
             Stream_OPEN.Flush()
             Stream_OPEN.Close()
+            '
+            If Err.Number <> 0 Or Restore_WriteFailed Then
+                Form76KeyName = ""
+                SafeDelete_FolderInAll(TmpFolder)
+                SafeDelete(TmpFileName)
+                Cursor = Cursors.Default
+                MSG_SHOW(Me, 1, 3, 1, "Das Backup " & ANF & GetFileNameOfPath(BpFile) & ANF & " konnte nicht wiederhergestellt werden." & vbNewLine & "An Ihrer Datenbank wurden keine Änderungen vorgenommen.", "")
+                Exit Sub
+            End If
             '
             Status_PanelInfo("Wiederherstellung", 0)
             Status_SetInfo("Wiederherstellung erfolgreich!", "")
