@@ -629,8 +629,10 @@ Partial Public Class Form1
                     Stream_OPEN.Flush()
                     Stream_OPEN.Close()
                 End If
-                ' Only the copy is deleted here. TempDB is left for the files step.
+                ' The copy is deleted here. TempDB is kept only when the files step still needs it.
                 If System.IO.File.Exists(TempDes) Then System.IO.File.Delete(TempDes)
+                If Err.Number > 0 Or bErr Or Not ImportAlrx_File Then AlrxTmpFile = ""
+                If AlrxTmpFile <> TempDB AndAlso System.IO.File.Exists(TempDB) Then System.IO.File.Delete(TempDB)
             Else
                 ImportAlrx_File = False
             End If
