@@ -553,7 +553,8 @@ Partial Public Class Form1
                 For i = 1 To DataSumme
                     If DATA(i).FotoBytes IsNot Nothing And DATA(i).MARK = True Then
                         ' Every photo is re-encoded as JPEG, whatever format its bytes hold.
-                        Dim Image1 As Image = Image.FromStream(New MemoryStream(DATA(i).FotoBytes))
+                        Dim MS1 As New MemoryStream(DATA(i).FotoBytes)
+                        Dim Image1 As Image = Image.FromStream(MS1)
                         ' Records with the same BEZ map to the same file, so the later one
                         ' replaces the earlier.
                         Dim tPath As String = AddBackS(tFolder) & FileExactName(DATA(i).BEZ) & ".jpg"
@@ -561,6 +562,8 @@ Partial Public Class Form1
                         ' GDI+ takes the path as it is, so the separator is the system's own.
                         Image1.Save(tPath.Replace("\", IO.Path.DirectorySeparatorChar), System.Drawing.Imaging.ImageFormat.Jpeg)
                         File.SetAttributes(tPath, FileAttributes.Archive)
+                        Image1.Dispose()
+                        MS1.Dispose()
                     End If
                     ' The first error stops the loop, and files already saved stay in the folder.
                     If Err.Number > 0 Then
