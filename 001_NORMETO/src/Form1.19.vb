@@ -18,10 +18,10 @@ Partial Public Class Form1
         ss = ASet.f4_CsvTrenner
         ExportCSV = True
 
-        ' If the file is in use, nothing is written. The function still returns True here because
-        ' no error is raised.
+        ' If the file is in use, nothing is written and the function returns False.
         If FileInUse(tPathFile) = True Then
             MSG_SHOW(Me, 1, 3, 1, "Der Zugriff auf die Datei " & ANF & tPathFile & ANF & " wurde verweigert!" & " Der Zugriff wird durch ein anderes Programm gesperrt.", "")
+            ExportCSV = False
         Else
             If IO.File.Exists(tPathFile) Then
                 IO.File.Delete(tPathFile)
@@ -36,6 +36,11 @@ Partial Public Class Form1
 
             ' The header and the data rows below must list the columns in the same order. A column
             ' added or moved in one place must be changed in the other too.
+            If tAll = True Then
+                For z = 1 To DataSumme
+                    DATA(z).MARK = True
+                Next
+            End If
             msFMT = "Datensatz" & ss & "Gruppe" & ss & "Ort (Gruppe)" & ss & "Status" & ss
             msFMT = msFMT & "Anrede" & ss & "Vorname" & ss & "Name" & ss & "Ortsteil" & ss & "Straße-Nr." & ss
             msFMT = msFMT & "PLZ" & ss & "Wohnort" & ss & "Land/Region" & ss & "Plus Code" & ss
@@ -59,7 +64,7 @@ Partial Public Class Form1
             msFMT = msFMT & "Bemerkung" & ss & "Ordner" & ss & "Tags" & ss
             msFMT = msFMT & DataFeldBez1 & ss & DataFeldBez2 & ss & DataFeldBez3 & ss & DataFeldBez4 & ss & DataFeldBez5 & ss & DataFeldBez6 & ss & DataFeldBez7 & ss & DataFeldBez8 & ss & DataFeldBez9 & ss & DataFeldBez10 & ss
             msFMT = msFMT & DataFeldBez11 & ss & DataFeldBez12 & ss & DataFeldBez13 & ss & DataFeldBez14 & ss & DataFeldBez15 & ss & DataFeldBez16 & ss & DataFeldBez17 & ss & DataFeldBez18 & ss
-            msFMT = msFMT.TrimEnd(":"c)
+            If msFMT.EndsWith(ss) Then msFMT = msFMT.Substring(0, msFMT.Length - ss.Length)
 
             myStreamWriterCSVTelefon.WriteLine(msFMT)
 
@@ -249,8 +254,8 @@ Partial Public Class Form1
         Select Case IDx
             Case 1
                 For z = 1 To DataSumme
-                    ' Only records with MARK = True count here, even when the caller exports all
-                    ' records.
+                    ' Only records with MARK = True count here; the caller marks all records first
+                    ' when it exports all records.
                     If DATA(z).MARK = True And aa < DATA(z).pTANZ Then aa = DATA(z).pTANZ
                 Next
             Case 2
