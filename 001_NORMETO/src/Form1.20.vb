@@ -157,8 +157,8 @@ Partial Public Class Form1
                                 End If
                             Next
 
-                            ' VCF.Bemerkung is only set for notes flagged as UTF-8
-                            ' quoted-printable by the last NOTE header.
+                            ' Notes flagged as UTF-8 quoted-printable by the last NOTE header are
+                            ' decoded; other notes are stored as plain text.
                             If vcAnl = True Then
                                 If vcBemerkung <> "" Then
                                     ' Joining the chunks can put a soft-break "=" right before the
@@ -167,6 +167,10 @@ Partial Public Class Form1
                                     vcBemerkung = vcBemerkung.Replace("==", "=")
                                     vcBemerkung = VCard_Utf8_String(vcBemerkung)
                                     VCF.Bemerkung = vcBemerkung.Replace("XX", vbNewLine)
+                                End If
+                            Else
+                                If vcBemerkung <> "" Then
+                                    VCF.Bemerkung = vcBemerkung
                                 End If
                             End If
 
