@@ -56,6 +56,8 @@ Partial Public Class Form1
 
                     If id > 0 Then
 
+                        imp = 0
+
                         ' The stored key is kept if there is one, and the import key is taken only
                         ' when the stored key is empty. If both are empty, the next step creates a
                         ' GUID, so every matched contact ends up with a key.
@@ -366,7 +368,7 @@ Partial Public Class Form1
                         DATA(id).ART = GetDataSymbol(DATA, id)
                         DATA(id).PRO = GetDataByteFile(id)
 
-                        ' imp counts changes for the whole import, not per contact. The change
+                        ' imp counts changes for this contact only. The change
                         ' stamp is written as 14 digits (year, month, day, hour, minute, second),
                         ' so it sorts correctly as text.
                         If imp > 0 Then
@@ -506,6 +508,9 @@ Partial Public Class Form1
                         VCard_Base64ToBytes = ms.ToArray
                     End If
 
+                    ms.Dispose()
+                    VCimage.Dispose()
+
                 End If
 
             End If
@@ -567,6 +572,7 @@ Partial Public Class Form1
         VCF.pFax = ""
         VCF.gFirma = ""
         VCF.gAbteilung = ""
+        VCF.gStrasseNr = ""
         VCF.gPost = ""
         VCF.gPLZ = ""
         VCF.gORT = ""
@@ -635,7 +641,7 @@ Partial Public Class Form1
         Dim fStr As String
 
         ' The result starts as True but only stays True if the file contains "CHARSET=utf-8"
-        ' (case-sensitive) and none of the listed characters; an explicit Windows-1252 charset
+        ' (in any case) and none of the listed characters; an explicit Windows-1252 charset
         ' returns False at once.
         IsUTF8_File = True
 
@@ -648,7 +654,7 @@ Partial Public Class Form1
         If fStr.Contains("CHARSET=Windows-1252") Then
             IsUTF8_File = False
         Else
-            If Not fStr.Contains("CHARSET=utf-8") Then IsUTF8_File = False
+            If fStr.IndexOf("CHARSET=utf-8", StringComparison.OrdinalIgnoreCase) < 0 Then IsUTF8_File = False
             ' A UTF-8 file stores these letters as two bytes each, so when the file is read byte
             ' by byte they never show up as a single character like this; finding one means the
             ' file uses a single-byte encoding.
