@@ -274,9 +274,10 @@ Partial Public Class Form1
 
                     ' The stored photo is re-encoded as JPEG whatever its original format, so the
                     ' JPEG type in every PHOTO variant matches the data.
-                    Dim ThisFoto As Image = Image.FromStream(New MemoryStream(DATA(ID).FotoBytes))
+                    Using fotoStream As New MemoryStream(DATA(ID).FotoBytes), ThisFoto As Image = Image.FromStream(fotoStream)
 
-                    ThisFoto.Save(mstream, System.Drawing.Imaging.ImageFormat.Jpeg)
+                        ThisFoto.Save(mstream, System.Drawing.Imaging.ImageFormat.Jpeg)
+                    End Using
                     Dim arrImage As Byte() = mstream.ToArray()
 
                     If arrImage.Length > 0 Then
@@ -297,8 +298,8 @@ Partial Public Class Form1
                         For i = 1 To fLine.Length
                             outLine = outLine & fLine.Substring(i - 1, 1)
                             oi = oi + 1
-                            If oi = 76 Then
-                                outLine = outLine & vbNewLine
+                            If oi = 76 And i < fLine.Length Then
+                                outLine = outLine & vbNewLine & " "
                                 oi = 0
                             End If
                             If i = fLine.Length Then
@@ -394,7 +395,7 @@ Partial Public Class Form1
             VCard_Handy(FileVCF)
         End If
 
-        If Ok = False And Err.Number > 0 Then
+        If Ok = False Or Err.Number > 0 Then
             Ok = False
             If System.IO.File.Exists(FileVCF) Then
                 System.IO.File.Delete(FileVCF)
