@@ -303,13 +303,17 @@ Partial Public Class Form1
                     tVergleich(qS) = tColor(tZ)
                 End If
             Next
-            ' If no entry matches, tColor and tCOL stay unchanged. DataSave is set whenever at
+            ' If no entry matches, tColor is emptied and tCOL becomes 0. DataSave is set whenever at
             ' least one entry survives, even if none was removed. Example: tCOL 3 with two groups
             ' still present gives tCOL 2.
             If qS > 0 Then
                 tCOL = qS
                 ReDim tColor(0 To tCOL)
                 tColor = tVergleich
+                DataSave = True
+            Else
+                tCOL = 0
+                ReDim tColor(0)
                 DataSave = True
             End If
             qS = 0
