@@ -184,6 +184,7 @@ Partial Public Class Form1
                             bestFontSize = x1
                             Exit Do
                         End If
+                        testFont.Dispose()
                         ' Repeatedly subtracting 0.1F in Single drifts, so later sizes are near,
                         ' not exact, tenths.
                         x1 -= 0.1F
@@ -331,9 +332,9 @@ Partial Public Class Form1
                             itmA3.SubItems(1).ForeColor = ASet.f7_Color4
                             itmA3.SubItems(2).ForeColor = ASet.f7_Color7
                             If ASet.f7_chkClient = True Then
-                                If Intern_WebCheck(Safe(PosS).sUrl) = True Then
+                                If Intern_WebCheck(Safe(PosS).sUrl) = False Then
                                     itmA3.SubItems(1).ForeColor = ASet.f7_Color4
-                                    itmA3.SubItems(2).ForeColor = ASet.f7_Color7
+                                    itmA3.SubItems(2).ForeColor = ASet.f7_Color2
                                 End If
                             End If
                             itmA3.Tag = "#_#L" & Safe(PosS).KEY
