@@ -22,12 +22,12 @@ Partial Public Class Form1
         If DataFeldSet4 > 0 And DataFeldSet4 < 6 And DATA(ID).Feld4 <> "" Then pFSET += 1
         If DataFeldSet5 > 0 And DataFeldSet5 < 6 And DATA(ID).Feld5 <> "" Then pFSET += 1
         If DataFeldSet6 > 0 And DataFeldSet6 < 6 And DATA(ID).Feld6 <> "" Then pFSET += 1
-        If DataFeldSet7 > 0 And DataFeldSet1 < 6 And DATA(ID).Feld7 <> "" Then pFSET += 1
-        If DataFeldSet8 > 0 And DataFeldSet2 < 6 And DATA(ID).Feld8 <> "" Then pFSET += 1
-        If DataFeldSet9 > 0 And DataFeldSet3 < 6 And DATA(ID).Feld9 <> "" Then pFSET += 1
-        If DataFeldSet10 > 0 And DataFeldSet4 < 6 And DATA(ID).Feld10 <> "" Then pFSET += 1
-        If DataFeldSet11 > 0 And DataFeldSet5 < 6 And DATA(ID).Feld11 <> "" Then pFSET += 1
-        If DataFeldSet12 > 0 And DataFeldSet6 < 6 And DATA(ID).Feld12 <> "" Then pFSET += 1
+        If DataFeldSet7 > 0 And DataFeldSet7 < 6 And DATA(ID).Feld7 <> "" Then pFSET += 1
+        If DataFeldSet8 > 0 And DataFeldSet8 < 6 And DATA(ID).Feld8 <> "" Then pFSET += 1
+        If DataFeldSet9 > 0 And DataFeldSet9 < 6 And DATA(ID).Feld9 <> "" Then pFSET += 1
+        If DataFeldSet10 > 0 And DataFeldSet10 < 6 And DATA(ID).Feld10 <> "" Then pFSET += 1
+        If DataFeldSet11 > 0 And DataFeldSet11 < 6 And DATA(ID).Feld11 <> "" Then pFSET += 1
+        If DataFeldSet12 > 0 And DataFeldSet12 < 6 And DATA(ID).Feld12 <> "" Then pFSET += 1
         ' Any shown extra field forces the block to render, even with no numbers, mails or
         ' websites.
         If pFSET > 0 Then pANZ = 1
