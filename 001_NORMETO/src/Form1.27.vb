@@ -26,13 +26,13 @@ Partial Public Class Form1
         If ASet.f7_chkBank = True Then
             If DATA(ID).IBAN Is Nothing = False Then ZNR += DATA(ID).IBAN.Length
             If DATA(ID).BIC Is Nothing = False Then ZNR += DATA(ID).BIC.Length
-            ZNR += DATA(ID).Bank.Length + DATA(ID).Mandat.Length
+            ZNR += Len(DATA(ID).Bank) + Len(DATA(ID).Mandat)
         Else
             If DATA(ID).BLZ Is Nothing = False Then ZNR += DATA(ID).BLZ.Length
             If DATA(ID).Konto Is Nothing = False Then ZNR += DATA(ID).Konto.Length
             If DATA(ID).IBAN Is Nothing = False Then ZNR += DATA(ID).IBAN.Length
             If DATA(ID).BIC Is Nothing = False Then ZNR += DATA(ID).BIC.Length
-            ZNR += DATA(ID).Bank.Length + DATA(ID).Mandat.Length
+            ZNR += Len(DATA(ID).Bank) + Len(DATA(ID).Mandat)
         End If
 
         Dim ZN As Integer
@@ -112,9 +112,9 @@ Partial Public Class Form1
                 ListFile_FeldVor(14, ID)
                 If DATA(ID).IBAN Is Nothing = False Then
                     ' The prefix is fixed whatever the length. For example, a 22-character IBAN
-                    ' ending in 3000 shows as "XXXX XXXX 3000". The cut position comes from the
-                    ' secure value's own Length.
-                    lvi = New ListViewItem(New String() {"Bank:", "IBAN:", "XXXX XXXX " & SecureToString(DATA(ID).IBAN, 0).Substring(DATA(ID).IBAN.Length - 4, 4)}, 0) With {
+                    ' ending in 3000 shows as "XXXX XXXX 3000". At most the last four characters
+                    ' of the value are shown.
+                    lvi = New ListViewItem(New String() {"Bank:", "IBAN:", "XXXX XXXX " & Strings.Right(SecureToString(DATA(ID).IBAN, 0), 4)}, 0) With {
                         .Tag = "IBAN",
                         .UseItemStyleForSubItems = False
                     }
@@ -131,7 +131,7 @@ Partial Public Class Form1
                 If DATA(ID).BIC Is Nothing = False Then
                     ' The BIC is masked the same way. An 11-character BIC shows only its last four
                     ' characters after the fixed prefix.
-                    lvi = New ListViewItem(New String() {"Bank:", "BIC:", "XXXX XXXX " & SecureToString(DATA(ID).BIC, 0).Substring(DATA(ID).BIC.Length - 4, 4)}, 0) With {
+                    lvi = New ListViewItem(New String() {"Bank:", "BIC:", "XXXX XXXX " & Strings.Right(SecureToString(DATA(ID).BIC, 0), 4)}, 0) With {
                         .Tag = "BIC",
                         .UseItemStyleForSubItems = False
                     }
@@ -174,9 +174,11 @@ Partial Public Class Form1
                         End With
                         ListFile.Items.AddRange(New ListViewItem() {lvi})
                     End If
-                    ListFile_FeldNach(17, ID)
+                End If
+                ListFile_FeldNach(17, ID)
 
-                    ListFile_FeldVor(18, ID)
+                ListFile_FeldVor(18, ID)
+                If ASet.f7_chkBank = False Then
                     If DATA(ID).Konto Is Nothing = False Then
                         lvi = New ListViewItem(New String() {"Bank:", "Konto-Nr.:", "XXXX XXXX " & SecureToString(DATA(ID).Konto, 0).Substring(DATA(ID).Konto.Length - 4, 4)}, 0) With {
                             .Tag = "Konto",
@@ -189,8 +191,8 @@ Partial Public Class Form1
                         End With
                         ListFile.Items.AddRange(New ListViewItem() {lvi})
                     End If
-                    ListFile_FeldNach(18, ID)
                 End If
+                ListFile_FeldNach(18, ID)
 
             Else
                 ListFile_FeldVor(13, ID)
