@@ -81,7 +81,7 @@ Partial Public Class Form1
                                     If Not Grund.Safe(i1).sUrl = "" Then
                                         Grund.OpenDocument(Grund.Safe(i1).sUrl, True)
                                     Else
-                                        Windows.Forms.Clipboard.SetText(Grund.Safe(i1).sUrl)
+                                        Windows.Forms.Clipboard.Clear()
                                     End If
                                 Case "SCat"
                                     Windows.Forms.Clipboard.SetText(Grund.Safe(i1).sCat)
