@@ -386,6 +386,7 @@ Partial Public Class Form1
             ' 0. The Case 3 counter can reuse it.
             If DataIndex > 0 And DataIndex <= DataSumme And clipVal = False Then
                 Clipboard.Clear()
+                Zell = ""
                 If GoogleSearch = True Then
                     ' A web search only takes the address selection. In every other mode this call
                     ' just leaves the clipboard cleared.
@@ -402,8 +403,11 @@ Partial Public Class Form1
                             ' If a record has no photo, nothing is copied and the clipboard stays
                             ' empty.
                             If DATA(DataIndex).FotoBytes IsNot Nothing Then
-                                Dim returnImage As Image = Bitmap.FromStream(New MemoryStream(DATA(DataIndex).FotoBytes))
+                                Dim fotoStream As New MemoryStream(DATA(DataIndex).FotoBytes)
+                                Dim returnImage As Image = Bitmap.FromStream(fotoStream)
                                 Clipboard.SetImage(returnImage)
+                                returnImage.Dispose()
+                                fotoStream.Dispose()
                             End If
                         Case 3 'Listview
                             Dim LVWert As String
