@@ -14,7 +14,9 @@ Partial Public Class Form1
         Foto_Load = True
         FotoBox.Image = Nothing : FotoBox.Tag = Nothing
         FotoBox.Enabled = False
+        Dim oldBig As Image = FotoBig.Image
         FotoBig.Image = Nothing : FotoBig.Tag = Nothing
+        If oldBig IsNot Nothing Then oldBig.Dispose()
         FotoBig.Visible = False
         Dim bW As Integer = FotoBox.Width
         Dim bH As Integer
@@ -93,7 +95,8 @@ Partial Public Class Form1
             'LOAD & COPY
             If DATA(ID).TodesTag <> "" Then 'Grayscale
                 ' Deceased persons, meaning a non-empty TodesTag, are shown in grayscale.
-                bx = Image_GrayScale(bx)
+                Dim bxG As Image = Image_GrayScale(bx)
+                If bxG IsNot Nothing AndAlso bxG IsNot bx Then bx.Dispose() : bx = bxG
             End If
             g.DrawImage(bx, New Rectangle(FotoX, FotoY, FotoW, FotoH))
             ' A photo with a side of exactly 800 pixels gets the foto_minsize_8 mark in the
@@ -108,7 +111,9 @@ Partial Public Class Form1
             ' The border is drawn last so that it lies over the photo's edges.
             g.DrawRectangle(p1, 0, 0, bW - 1, bH - 1)
         End Using
+        If bx IsNot Nothing Then bx.Dispose()
         ' FotoB is kept because Foto_Alpha redraws from it.
+        If FotoB IsNot Nothing AndAlso FotoB IsNot bV Then FotoB.Dispose()
         FotoB = bV
         If Grund.ASet.f1_DarkMode Then
             FotoBox.BackColor = Color.FromArgb(38, 38, 38)
@@ -390,7 +395,9 @@ Partial Public Class Form1
             FotoBig.Width = bW
             FotoBig.Height = bH
 
+            Dim oldBigImg As Image = FotoBig.Image
             FotoBig.Image = bxV
+            If oldBigImg IsNot Nothing AndAlso oldBigImg IsNot bxV Then oldBigImg.Dispose()
             FotoBig.Tag = DATA(ID).FotoName
 
             Dim Sv As String = ""
@@ -401,6 +408,7 @@ Partial Public Class Form1
             ' size.
             ToolTippN.SetToolTip(FotoBig, Sv & uImage.Width & " x " & uImage.Height & " Pixel" & vbCrLf &
                                  Grund.ByteToString(DATA(ID).FotoBytes.Length, True, False)) 'Bytes 
+            uImage.Dispose()
 
 
         End If
