@@ -279,7 +279,7 @@ Partial Public Class Form1
                                 End Select
                                 Select Case Grund.DATA(IndexA).gEANZ
                                     Case 0 : ZAH(ZAHAnz).gEmail1 = ""
-                                    Case 1 : ZAH(ZAHAnz).gEmail1 = Grund.DATA(IndexA).gGEmail(1).Whois
+                                    Case Else : ZAH(ZAHAnz).gEmail1 = Grund.DATA(IndexA).gGEmail(1).Whois
                                 End Select
 
                                 ZAH(ZAHAnz).FotoName = Grund.DATA(IndexA).FotoName
@@ -438,7 +438,7 @@ Partial Public Class Form1
                         If SOI(x) > 0 Then Have += 1
                     Next
                     If Have > 0 Then
-                        Array.Sort(SOI, ZAH)
+                        Array.Sort(SOI, ZAH, 1, ZAHAnz)
                         ' ListGrpSortAZ means descending here. The reversal covers only 1..ZAHAnz,
                         ' the range the list is filled from.
                         If ListGrpSortAZ Then Array.Reverse(ZAH, 1, ZAHAnz)
