@@ -308,7 +308,8 @@ Partial Public Class Form1
             If DATA(uIndex).TodesTag <> "" Then
                 ' The photo is centred in the area above the strip. A 96x48 photo in a 96x80 area
                 ' is drawn at y = 40 - 24 = 16.
-                fBitmap = Image_GrayScale(fBitmap) : NewImage.DrawImage(fBitmap, New Rectangle(CInt((intThuW / 2) - (iWidth / 2)), CInt((intThuH / 2) - (iHeight / 2)), iWidth, iHeight))
+                Dim gBitmap As Image = Image_GrayScale(fBitmap) : NewImage.DrawImage(gBitmap, New Rectangle(CInt((intThuW / 2) - (iWidth / 2)), CInt((intThuH / 2) - (iHeight / 2)), iWidth, iHeight))
+                If gBitmap IsNot Nothing AndAlso gBitmap IsNot fBitmap Then gBitmap.Dispose()
             Else
                 NewImage.DrawImage(fBitmap, New Rectangle(CInt((intThuW / 2) - (iWidth / 2)), CInt((intThuH / 2) - (iHeight / 2)), iWidth, iHeight))
             End If
@@ -389,6 +390,7 @@ Partial Public Class Form1
 
                         NewImage.TextRenderingHint = Drawing.Text.TextRenderingHint.AntiAlias
                         NewImage.DrawString(strGebTag, fFont, drawBrush, drawRect)
+                        fFont.Dispose()
 
                     End If
 
@@ -435,6 +437,7 @@ Partial Public Class Form1
 
                     NewImage.TextRenderingHint = Drawing.Text.TextRenderingHint.AntiAlias
                     NewImage.DrawString(strGRP, drawFont, drawFormat, drawPoint)
+                    drawFont.Dispose() : drawFormat.Dispose()
 
                 End If
 
@@ -468,6 +471,9 @@ Partial Public Class Form1
             If ASet.f1_ListGrpIconSize <> 1 Then NewImage.DrawRectangle(dPen, 0, 0, intThuW - 1, intThuH - 1)
 
         End Using
+
+        dBrush.Dispose() : dTextB.Dispose() : drawBrush.Dispose() : dPen.Dispose()
+        If fBitmap IsNot Nothing Then fBitmap.Dispose()
 
         ListGrpGetFoto = ListGrpGetFoto_New
         ListGrpGetFoto_New = Nothing
