@@ -41,7 +41,7 @@ Partial Public Class Form1
                     ' An empty postcode becomes 0, so it sorts ahead of every positive postcode.
                     ' The string is converted implicitly to Integer, which drops leading zeros:
                     ' "01067" becomes 1067.
-                    If ZAH(ZAHAnz).PLZ_Wohnort <> "" _
+                    If ZAH(ZAHAnz).PLZ_Wohnort <> "" AndAlso IsZahl(ZAH(ZAHAnz).PLZ_Wohnort) = True _
                     Then SOI(ZAHAnz) = ZAH(ZAHAnz).PLZ_Wohnort _
                     Else SOI(ZAHAnz) = 0
 
