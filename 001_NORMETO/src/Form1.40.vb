@@ -139,6 +139,8 @@ Partial Public Class Form1
         On Error GoTo 0
     End Sub
 
+    Private ListGrpAllOwnFont As Font
+
     ''' <summary>
     ''' Views 0 and 4 take their size from f1_ListGrpIconSize 1..4 (8.25, 9, 10, 11 pt). Any other
     ''' size value leaves the font as it was. View 4 always ends at 8.25 pt. All other views use
@@ -168,6 +170,19 @@ Partial Public Class Form1
         Else
             ListGrpAll.Font = FontList                              ' als Listenansicht
         End If
+
+        Dim NewFont As Font = ListGrpAll.Font
+        If NewFont Is FI10 OrElse NewFont Is FI14 OrElse NewFont Is FI16 OrElse NewFont Is FI18 Then
+            If ListGrpAllOwnFont IsNot Nothing Then ListGrpAllOwnFont.Dispose()
+            ListGrpAllOwnFont = NewFont
+        ElseIf ListGrpAllOwnFont IsNot Nothing AndAlso ListGrpAllOwnFont IsNot NewFont Then
+            ListGrpAllOwnFont.Dispose()
+            ListGrpAllOwnFont = Nothing
+        End If
+        If FI10 IsNot NewFont Then FI10.Dispose()
+        If FI14 IsNot NewFont Then FI14.Dispose()
+        If FI16 IsNot NewFont Then FI16.Dispose()
+        If FI18 IsNot NewFont Then FI18.Dispose()
 
     End Sub
 
