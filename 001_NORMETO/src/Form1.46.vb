@@ -38,6 +38,7 @@ Partial Public Class Form1
           ch = True
         End If
     End Select
+    If Not ch Then Cursor = Cursors.Default
     Debug.Print(" |" & System.Reflection.MethodBase.GetCurrentMethod.Name & " - " & OnePrintData)
     Debug.Print(" |PrintListGrpAll - " & PrintListGrpAll)
     Debug.Print(" |Form26OK -        " & Form26OK)
@@ -172,12 +173,13 @@ Partial Public Class Form1
       ' The device offset is converted to millimetres as offset * 25.4 / dpi. For example, 100
       ' units at 600 dpi gives 4.23, which rounds to 4 mm.
       PageSZ.Left = CInt(Win32Api.GetDeviceCaps(DCA, PHYSICALOFFSETX) * 25.4 / Win32Api.GetDeviceCaps(DCA, LOGPIXELSX))
-      PageSZ.Top = CInt(Win32Api.GetDeviceCaps(DCA, PHYSICALOFFSETX) * 25.4 / Win32Api.GetDeviceCaps(DCA, LOGPIXELSX))
+      PageSZ.Top = CInt(Win32Api.GetDeviceCaps(DCA, PHYSICALOFFSETY) * 25.4 / Win32Api.GetDeviceCaps(DCA, LOGPIXELSY))
       ' Indexes 4 and 6 are HORZSIZE and VERTSIZE, the physical page size in millimetres.
       PageSZ.Width = Win32Api.GetDeviceCaps(DCA, 4)
       PageSZ.Height = Win32Api.GetDeviceCaps(DCA, 6)
       ' The handle must be released before the Graphics object can be used again.
       DC.ReleaseHdc(DCA)
+      DC.Dispose()
       PageSO = PageSZ
       ' Only when both offsets are under 2 mm, a 2 mm margin is added on each side. For example,
       ' width 210 becomes 206.
