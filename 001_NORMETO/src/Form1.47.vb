@@ -105,9 +105,11 @@ Partial Public Class Form1
                 Dim MyF As New Drawing.Font("Arial Black", MyFontSize, FontStyle.Bold)
                 MySiz = e.Graphics.MeasureString(MyStr, MyF)
                 If MySiz.Width > (PageSZ.Width - (PageLeft * 2)) Or MyFontSize = 150 Then
+                    MyFont.Dispose()
                     MyFont = MyF
                     Exit For
                 End If
+                MyF.Dispose()
             Next
             'Use MyFont
             Dim grag As Graphics = Graphics.FromImage(MyBM)
@@ -120,6 +122,7 @@ Partial Public Class Form1
                 .DrawString(MyStr, MyFont, Brushes.White, New Point(MyBM.Width / 2 - (MySiz.Width / C_mm / 2) - 2, MyBM.Height / 2 - (MySiz.Height / C_mm / 2) - 2))
             End With
             grag.Dispose()
+            MyFont.Dispose()
 
             'Rotate and Draw
             If ASet.f26_Water45 Then    'kein Z.
@@ -146,8 +149,12 @@ Partial Public Class Form1
             If Not DataP(IL).FotoBytes Is Nothing Then
                 fDrw = Image.FromStream(New MemoryStream(DataP(IL).FotoBytes))
 
+                Dim fOld As Image = fDrw
                 fDrw = Grund.ImageResizeToPrintSize(fDrw)    'Für FG
+                If Not fOld Is fDrw Then fOld.Dispose()
+                fOld = fDrw
                 If ASet.f26_Gray Then fDrw = Grund.Image_GrayScale(fDrw)
+                If Not fOld Is fDrw Then fOld.Dispose()
 
                 ' fX/fY are half the photo size in mm, e.g. 200 px gives CInt(26.4) = 26. The
                 ' photo is drawn at that half size.
@@ -291,6 +298,7 @@ Partial Public Class Form1
                                 Dim FontNR As New Font("MS Sans Serif", 8.25, FontStyle.Regular)
                                 Dim nrSZ As SizeF = e.Graphics.MeasureString(IL.ToString, FontNR)
                                 e.Graphics.DrawString(IL.ToString, FontNR, Brushes.Black, New Point(PageSZ.Width / 2 - (nrSZ.Width / 2), PageTop))
+                                FontNR.Dispose()
                             End If
                         End If
 
@@ -346,6 +354,7 @@ Partial Public Class Form1
 
             '#################################################################################################################
 
+            If Not fDrw Is Nothing Then fDrw.Dispose()
             If PageNew Then
                 If ASet.f7_chkWav Then My.Computer.Audio.Play(My.Resources.wav_print_page, AudioPlayMode.Background)
                 Exit For
@@ -438,6 +447,13 @@ Partial Public Class Form1
             Print_Close()
         End If
 
+        Zins1.Dispose()
+        CR_Font.Dispose()
+        FontDatName.Dispose()
+        FontStrasse.Dispose()
+        FontDatInfo.Dispose()
+        FontRegular.Dispose()
+        FontSmal.Dispose()
         On Error GoTo 0
     End Sub
 
