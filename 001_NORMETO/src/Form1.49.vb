@@ -26,14 +26,15 @@ Partial Public Class Form1
                 Dim x, y As Single
                 x = tBitmap.Width
                 y = tBitmap.Height
-                Using g As Graphics = Graphics.FromImage(tBitmap)
+                Using src As New Bitmap(tBitmap), g As Graphics = Graphics.FromImage(tBitmap)
                     g.InterpolationMode = Drawing2D.InterpolationMode.HighQualityBicubic
+                    g.Clear(Color.Transparent)
                     ' Other angles turn about the centre, e.g. a 200 x 100 bitmap about (100, 50).
                     ' The size stays the same, so corners that turn outside it are cut off.
                     g.TranslateTransform(x / 2, y / 2)
                     g.RotateTransform(tAngle)
                     g.TranslateTransform(-x / 2, -y / 2)
-                    g.DrawImage(tBitmap, New Point(0, 0))
+                    g.DrawImage(src, 0, 0, x, y)
                 End Using
 
         End Select
@@ -197,6 +198,7 @@ Partial Public Class Form1
 
         Me.Cursor = Cursors.WaitCursor
 
+        Dim merkTitle As String = Me.Text
         Me.Text = "Adress Little" & " " & "-" & " " & "Ausdruck in Arbeit ..."
         PrintCon.Cursor = Cursors.WaitCursor
 
@@ -207,7 +209,15 @@ Partial Public Class Form1
         ' The preview can leave its own controller on the document (Mono does), so the printer's
         ' is set again.
         PrintDoc.PrintController = New PrintControllerWithStatusDialog(New StandardPrintController)
+        Err.Clear()
         PrintDoc.Print()
+        If Err.Number <> 0 Then
+            Me.Text = merkTitle
+            Me.Cursor = Cursors.Default
+            PrintCon.Cursor = Cursors.Default
+            MSG_SHOW(Me, 1, 1, 1, "Der Ausdruck konnte nicht ausgeführt werden." & vbCrLf & vbCrLf & Err.Description, "")
+            Exit Sub
+        End If
 
         Print_Close()
         Me.Cursor = Cursors.Default
@@ -326,7 +336,7 @@ Partial Public Class Form1
         Dim s As Integer = PrintCon.StartPage
         s -= 1
         If s < 0 Then
-            s = PageID
+            s = PageID - 1
         End If
         PrintCon.StartPage = s
         ToolPrintCO_Page.Text = "Seite " & CStr(PrintCon.StartPage + 1)
@@ -550,9 +560,9 @@ Partial Public Class Form1
             Split1.SplitterDistance = ASet.f1_Split1
 
             ' Places the splitter so the lower panel sits at its minimum size, e.g. height 600,
-            ' minimum 150, splitter width 4 gives 454. Panel2MinSize is set first because the
+            ' minimum 150, splitter width 4 gives 446. Panel2MinSize is set first because the
             ' distance is computed from it.
-            Split2.SplitterDistance = Split2.Height - Split2.Panel2MinSize + Split2.SplitterWidth
+            Split2.SplitterDistance = Split2.Height - Split2.Panel2MinSize - Split2.SplitterWidth
 
             TreeView1.Focus()
             If Spender = False And DataSumme > 0 Then
@@ -627,7 +637,7 @@ Partial Public Class Form1
             DATA(DataSumme).BEZ = DATA(DataIndex).BEZ & " (Kopie)"
             ' The tree path is built before Data_Sort moves the new entry to another index, and is
             ' used afterwards to select the copy's node.
-            Dim sc As String = DATA(DataSumme).GRA & AddBackS(DATA(DataSumme).BEZ)
+            Dim sc As String = AddBackS(DATA(DataSumme).GRA) & AddBackS(DATA(DataSumme).BEZ)
 
             If Not DATA(DataIndex).FotoBytes Is Nothing Then
                 With DATA(DataSumme)
