@@ -458,14 +458,14 @@ Partial Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' Random.Next excludes its upper bound, so the result is 1 to DataSumme - 1. For example,
-    ''' DataSumme 5 gives 1-4. DataSumme 1 gives 1, and a value below 1 throws. Randomize seeds only
+    ''' Random.Next excludes its upper bound, so DataSumme + 1 gives 1 to DataSumme. For example,
+    ''' DataSumme 5 gives 1-5. DataSumme 0 or less gives 0. Randomize seeds only
     ''' VB Rnd, not this Random.
     ''' </summary>
     Private Function RndIndex() As Integer
         Randomize()
         Dim RndI As New Random
-        RndIndex = RndI.Next(1, DataSumme)
+        If DataSumme > 0 Then RndIndex = RndI.Next(1, DataSumme + 1)
     End Function
 
     Private Sub Split1_SplitterMoved(ByVal sender As System.Object, ByVal e As System.Windows.Forms.SplitterEventArgs) Handles Split1.SplitterMoved
@@ -593,6 +593,7 @@ Partial Public Class Form1
         Next
 
         NestKeyB.Close()
+        NestKeyA.Close()
         rk.Close()
 
         ' The db subkeys are copied only when the value copy raised no error.
@@ -640,6 +641,7 @@ Partial Public Class Form1
                 Next
 
                 NestKeyB.Close()
+                NestKeyA.Close()
                 rk.Close()
             Next
 
@@ -657,7 +659,7 @@ Partial Public Class Form1
         Dim RRestDrive As String = ""
 
         ' Creating the key first means OpenSubKey finds it even on a first start.
-        Registry.CurrentUser.CreateSubKey(RegistryKey_NORMETO)
+        Registry.CurrentUser.CreateSubKey(RegistryKey_NORMETO).Close()
         RRegkey = Registry.CurrentUser.OpenSubKey(RegistryKey_NORMETO, True)
 
         RRestDrive = CType(RRegkey.GetValue("LastFolder", ""), String)
