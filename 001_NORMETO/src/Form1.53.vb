@@ -575,10 +575,12 @@ Partial Public Class Form1
 
 				'--- Bild Datei? Nein = normeto_lnk48 ---
 				Dim img As System.Drawing.Image
+				Dim imgStream As System.IO.MemoryStream = Nothing
 
 				If DATA(DataIndex).FotoBytes IsNot Nothing Then
 					'--- Ja ---
-					img = System.Drawing.Image.FromStream(New System.IO.MemoryStream(DATA(DataIndex).FotoBytes))
+					imgStream = New System.IO.MemoryStream(DATA(DataIndex).FotoBytes)
+					img = System.Drawing.Image.FromStream(imgStream)
 				Else
 					img = My.Resources.normeto_lnk48
 				End If
@@ -644,6 +646,10 @@ Partial Public Class Form1
 					End If
 				End Using
 				IconLnk.ConvertPNGtoICO(newBMP, IconFolder & CHPHOTO_ID)
+				If newBMP IsNot Nothing Then newBMP.Dispose()
+				If icon20 IsNot Nothing Then icon20.Dispose()
+				If img IsNot Nothing Then img.Dispose()
+				If imgStream IsNot Nothing Then imgStream.Dispose()
 
 				If Err.Number = 0 Then
 					CreateShortcut(DesktopDir & LabelEdit, ANF & AC & ANF, CHPHOTO_ID, ANF & BEZNAME & ANF, "Adress Little Verknüpfung", AddBackS(My.Application.Info.DirectoryPath))
@@ -698,7 +704,7 @@ Partial Public Class Form1
 				' In this folder layout, the shortcut points at the program instead of the data
 				' file. It is created only if that program file exists.
 				If AC.Contains("\adb\normeto.adbx") Then
-					TG = AC.Replace("\adb\normeto.adbx", "adrlon.exe")
+					TG = AC.Replace("\adb\normeto.adbx", "\adrlon.exe")
 					If File.Exists(TG) Then CreateShortcut(DesktopDir & LabelEdit, ANF & TG & ANF, "", "", "Adress Little Datenbank laden", AddBackS(DataFolder))
 				Else
 					CreateShortcut(DesktopDir & LabelEdit, ANF & AC & ANF, "", "", "Adress Little Datenbank laden", AddBackS(DataFolder))
