@@ -42,10 +42,9 @@ Partial Public Class Form1
                                     Exit Sub
                                 End If
 
-                                ' Case-insensitive substring test. A target whose path contains
-                                ' the dragged group's path is refused, which covers the group
-                                ' itself and everything inside it.
-                                If InStr(dragNode.FullPath, newNode.FullPath, CompareMethod.Text) > 0 Then
+                                ' Case-insensitive path test. A target that is the dragged group
+                                ' itself or lies anywhere inside it is refused.
+                                If String.Equals(dragNode.FullPath, newNode.FullPath, StringComparison.CurrentCultureIgnoreCase) OrElse dragNode.FullPath.StartsWith(newNode.FullPath & treeView.PathSeparator, StringComparison.CurrentCultureIgnoreCase) Then
                                     TreeDragIsRun = False
                                     e.Effect = DragDropEffects.None
                                     Exit Sub
@@ -430,6 +429,7 @@ Partial Public Class Form1
         If Err.Number <> 0 Then
             Exit Sub
         End If
+        FotoObject.Dispose()
 
         ' The steps run in order: store the photo, reload the file list for the current record,
         ' then mark the photo.
@@ -468,6 +468,7 @@ Partial Public Class Form1
             MSG_SHOW(Me, 1, 1, 1, "Die angegeben Datei " & ANF & pFilename & ANF & " kann für ein Foto nicht verwendet werden. Das Format der Datei ist unbekannt oder die Datei ist beschädigt.", "")
             Exit Sub
         End If
+        FotoObject.Dispose()
 
         ' FotoTyp is 1 for jpg/jpeg, 2 for png and 4 for every other extension, which includes bmp
         ' and tif.
@@ -578,7 +579,7 @@ Partial Public Class Form1
             ' Nur eine Datei 
             If UBound(DropFile) < 1 Then
                 If DropFile(0) IsNot Nothing Then
-                    CopyFileShell(DropFile(0), aKopie)
+                    If Not CopyFileShell(DropFile(0), aKopie) Then Exit Sub
                 End If
             Else
 
@@ -588,7 +589,7 @@ Partial Public Class Form1
                     ' nulls.
                     aMehrFach &= DropFile(i) & Chr(0)
                 Next
-                CopyFileShell(aMehrFach, aKopie)
+                If Not CopyFileShell(aMehrFach, aKopie) Then Exit Sub
             End If
 
         End If
@@ -630,7 +631,7 @@ Partial Public Class Form1
             ' SHFileOperation expects the source list to end in two nulls. Trailing nulls are
             ' trimmed first so exactly two follow, for example "a\0b\0" becomes "a\0b\0\0".
             .pFrom = SourceFile.TrimEnd(ControlChars.NullChar) + vbNullChar + vbNullChar     'Source folder
-            .pTo = DestPath   'Destination folder
+            .pTo = DestPath.TrimEnd(ControlChars.NullChar) + vbNullChar + vbNullChar   'Destination folder
             ' Flag 1 is set only when the given string already contains two adjacent nulls.
             If SourceFile.Contains(vbNullChar + vbNullChar) Then
                 .fFlags = .fFlags Or 1     'MultiDestFiles
