@@ -68,7 +68,7 @@ Partial Public Class Form1
                             Case "gMobil"
                                 Zfeld = "gMANZ" & CStr(Num)
                             Case "gEmail"
-                                Zfeld = "gMANZ" & CStr(Num)
+                                Zfeld = "gEANZ" & CStr(Num)
                             Case "gWebsite"
                                 Zfeld = "gWANZ" & CStr(Num)
                             ' Any prefix not listed above, including "pTelefon", falls through to
