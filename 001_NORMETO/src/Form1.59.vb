@@ -456,11 +456,13 @@ Partial Public Class Form1
                 If DATA(DataIndex).FotoBytes IsNot Nothing Then
                     ' The stored bytes are decoded and re-encoded as JPEG whatever format they
                     ' were stored in.
-                    MyIMG = Image.FromStream(New IO.MemoryStream(DATA(DataIndex).FotoBytes))
+                    Dim MS As New IO.MemoryStream(DATA(DataIndex).FotoBytes)
+                    MyIMG = Image.FromStream(MS)
                     MyIMG.Save(SaveDialog.FileName, Drawing.Imaging.ImageFormat.Jpeg)
                     ' Errors are suppressed in this handler, so Err.Number is checked to highlight
                     ' the file only after a successful save.
                     If Err.Number = 0 Then Call OpenDocument_Mark(SaveDialog.FileName)
+                    MyIMG.Dispose() : MS.Dispose()
                 End If
             End If
         End If
