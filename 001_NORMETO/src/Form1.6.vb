@@ -66,7 +66,7 @@ Partial Public Class Form1
             aKey.SetValue("AppArt", "Setup", Microsoft.Win32.RegistryValueKind.String)
         End If
         'Citrix prüfen ...
-        If FolderIsNet(RXX(aIDX).App) Then
+        If FolderIsNet(ExeFolder) Then
             aKey.SetValue("AppNetWork", "-1", Microsoft.Win32.RegistryValueKind.String)
         Else
             aKey.SetValue("AppNetWork", "0", Microsoft.Win32.RegistryValueKind.String)
@@ -96,6 +96,7 @@ Partial Public Class Form1
                         If zWert <> "" Then
                             If zWert = DataFolder Then
                                 A = aIDX
+                                key1.Close()
                                 GoTo XEND
                             End If
                         End If
@@ -155,7 +156,7 @@ XEND:
     Private Sub AutoStartRegistry_OpenAllVersion()
         On Error Resume Next
         'Angaben laden ...
-        Dim CreateSubKeyNormeto As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.CreateSubKey(RegistryKey_NORMETO & "dbopen\")
+        Microsoft.Win32.Registry.CurrentUser.CreateSubKey(RegistryKey_NORMETO & "dbopen\").Close()
         Dim aKey_Init As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey(RegistryKey_NORMETO & "dbopen\", True)
         Dim zWert As String = ""
         zWert = aKey_Init.GetValue("AppAllViewOpen", "")
@@ -164,6 +165,7 @@ XEND:
             aKey_Init.Close()
         Else
             ASet.f14_View = 0
+            aKey_Init.Close()
         End If
         If Err().Number > 0 Then ASet.f14_View = 0
         On Error GoTo 0
@@ -172,7 +174,7 @@ XEND:
     Private Sub AutoStartRegistry_SaveAllVersion()
         On Error Resume Next
         'Letzte Speicherung ...
-        Dim xCreateSubKeyNormeto As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.CreateSubKey(RegistryKey_NORMETO & "dbopen\")
+        Microsoft.Win32.Registry.CurrentUser.CreateSubKey(RegistryKey_NORMETO & "dbopen\").Close()
         Dim xKey_Init As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey(RegistryKey_NORMETO & "dbopen\", True)
         xKey_Init.SetValue("LastRegKeySave", Format(Now, "dd.MM.yyyy HH:mm"), Microsoft.Win32.RegistryValueKind.String)
         xKey_Init.Close()
@@ -183,14 +185,14 @@ XEND:
         yKey_Init.Close()
 
         'NEdC - Schlüsselzeiten vom Anwendername ...
-        Dim vCreateSubKeyAesNormeto As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.CreateSubKey(RegistryKey_NORMETO & "aes256\")
+        Microsoft.Win32.Registry.CurrentUser.CreateSubKey(RegistryKey_NORMETO & "aes256\").Close()
         Dim J As Integer
         Dim aKey_aes As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey(RegistryKey_NORMETO & "aes256\", True)
+        Dim Random1 As New Random()
         For J = 1 To 10
             Randomize()
-            Dim Random1 As New Random()
             Dim aAnf As String = Random1.Next(1000000, 1999999).ToString.Substring(1, 6)
-            Dim Random2 As New Random()
+            Dim Random2 As Random = Random1
             Dim aEnd As String = Random2.Next(1000000, 1999999).ToString.Substring(1, 6)
             Dim aKey As String = TextHide(Guid.NewGuid.ToString.ToUpper, zDataRegistry.Substring(2, 14))
             'Schlüssel eintragen ...
@@ -306,6 +308,8 @@ XEND:
             If key1.ValueCount > 128 Then
                 key1.Close()
                 Microsoft.Win32.Registry.CurrentUser.DeleteSubKeyTree(aKey, False)
+            Else
+                key1.Close()
             End If
         End If
         On Error GoTo 0
@@ -326,6 +330,7 @@ XEND:
         If key1 Is Nothing Or Err().Number > 0 Then
             aRetOut = False
         End If
+        If key1 IsNot Nothing Then key1.Close()
 
         On Error GoTo 0
         Return aRetOut
