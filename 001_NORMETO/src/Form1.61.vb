@@ -173,7 +173,7 @@ Partial Public Class Form1
             Contx_Fav1.Text = ""
             Contx_Fav1.Visible = False
             Menu_Fav1.Image = Nothing
-            Contx_Fav2.Image = Nothing
+            Contx_Fav1.Image = Nothing
         End If
 
         If ASet.f1_fav2 <> "" Then
