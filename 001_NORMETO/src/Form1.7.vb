@@ -122,8 +122,13 @@ Partial Public Class Form1
                 ' The lock file is reopened and its handle kept in TempFolder_FREE until
                 ' TempFolder_END_LOCK. While it stays open, other processes can read the file but
                 ' not write it.
+                Err.Clear()
                 FileOpen(Grund.TempFolder_FREE, TempFolderLock, OpenMode.Binary, OpenAccess.Write, OpenShare.LockWrite)
-                TempFolder_NOWRITE = False
+                If Err.Number = 0 Then
+                    TempFolder_NOWRITE = False
+                Else
+                    Grund.TempFolder_FREE = 0
+                End If
             End If
         End If
         On Error GoTo 0
@@ -166,7 +171,9 @@ Partial Public Class Form1
                             Grund.DataFolder_FREE = FreeFile()
                             ' The handle stays open until DataFolder_END_LOCK. A value of 0 tells
                             ' that method there is nothing to close.
+                            Err.Clear()
                             FileOpen(Grund.DataFolder_FREE, DataFolder_Lock, OpenMode.Binary, OpenAccess.Write, OpenShare.LockWrite)
+                            If Err.Number <> 0 Then Grund.DataFolder_FREE = 0
                         Else
                             Grund.DataFolder_FREE = 0
                         End If
@@ -214,7 +221,9 @@ Partial Public Class Form1
                                 Grund.BackupFolder_FREE = FreeFile()
                                 ' The handle stays open until BackupFolder_END_LOCK. A value of 0
                                 ' tells that method there is nothing to close.
+                                Err.Clear()
                                 FileOpen(Grund.BackupFolder_FREE, BackupFolder_Lock, OpenMode.Binary, OpenAccess.Write, OpenShare.LockWrite)
+                                If Err.Number <> 0 Then Grund.BackupFolder_FREE = 0
                             Else
                                 Grund.BackupFolder_FREE = 0
                             End If
