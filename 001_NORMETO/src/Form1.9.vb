@@ -692,7 +692,8 @@ Partial Public Class Form1
                             End If
                         End If
                     End If
-                    DataSave = False
+                    ' The lock calls below clear Err, so an error here is kept in FeErrCode.
+                    If Err.Number <> 0 Then FeErrCode = True
                 Else
                     FeErrCode = True
                 End If
@@ -706,7 +707,7 @@ Partial Public Class Form1
                 TempFolder_END_LOCK()
                 TempFolder_START_LOCK()
             End If
-            DataSave = False
+            If Err.Number = 0 And FeErrCode = False Then DataSave = False
             Me.Cursor = Cursors.Default
             If Err.Number > 0 Or FeErrCode = True Then
                 Messung_StartZeit(99, False)
