@@ -334,12 +334,9 @@ Public Class Form14
         End If
     End Sub
     Private Sub ListView1_KeyPress(sender As Object, e As KeyPressEventArgs) Handles ListView1.KeyPress
-        e.Handled = True
         If Asc(e.KeyChar) = Keys.Return Then
-            If Not Form14Exe = "" Then
-                Form14OK = True
-                Me.Close()
-            End If
+            e.Handled = True
+            Call Intern_OpenDB()
         End If
     End Sub
     '
