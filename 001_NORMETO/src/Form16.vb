@@ -28,7 +28,7 @@ Public Class Form16
                 If Form2.RtfBox.SelectionLength > 0 Then
                     MerkColor = Form2.RtfBox.SelectionColor
                 Else
-                    MerkColor = Color.Black
+                    MerkColor = Form2.RtfBox.SelectionColor
                 End If
                 But_Def.Visible = False
                 Me.ClientSize = New Size(ClientSize.Width, LabCopyright.Top - 4)
@@ -65,8 +65,8 @@ Public Class Form16
     Private Sub Form16_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
         InWork = False
 
-        ' The bar setting is saved on every close, including a cancel.
-        ASet.f7_RgbBar = CheckRgb.Checked
+        ' In bar mode the bar setting is saved on every close that applies no colour, including a cancel.
+        If Form16View = 0 AndAlso SetColor = False Then ASet.f7_RgbBar = CheckRgb.Checked
 
         ' Nothing was applied (Escape, Abbrechen or title-bar close), so the hover preview is
         ' undone by restoring the colour saved at load.
@@ -233,8 +233,8 @@ Public Class Form16
                     End If
                 End If
             Case 1
-                ' This is the selection colour captured at load, or black when nothing was
-                ' selected.
+                ' This is the selection colour captured at load, or the insertion colour when
+                ' nothing was selected.
                 Dim SetColor As Color = MerkColor
 
                 Dim CodeNumberImgXY As New Point
