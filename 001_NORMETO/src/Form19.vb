@@ -101,7 +101,7 @@ Public Class Form19
                             End If
                         Else
                             TextGRPSP = Grund.AddBackS(TextGRP.Text.Trim)
-                            TRDgelID = TextGRA.Text & TextGRPSP
+                            TRDgelID = Grund.Tree_NoBez(Grund.AddBackS(iNode.FullPath), False) & TextGRPSP
                             If TRDgelID <> "" And Grund.TreeGRA <> TRDgelID Then
                                 ' InStr with CompareMethod.Text ignores case. A name containing
                                 ' the trash name or Grund.ROOTDB anywhere blocks OK.
@@ -612,13 +612,13 @@ Public Class Form19
         Form19_Refresh()
     End Sub
     ''' <summary>
-    ''' Enter calls the OK handler directly, whatever the state of But_SET.Enabled. Handled
+    ''' Enter calls the OK handler directly, but only while But_SET is enabled. Handled
     ''' suppresses the key.
     ''' </summary>
     Private Sub TextGRP_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TextGRP.KeyPress
         If Asc(e.KeyChar) = 13 Then
             e.Handled = True
-            But_SET_Click(TextGRP, e)
+            If But_SET.Enabled Then But_SET_Click(TextGRP, e)
         End If
     End Sub
 
