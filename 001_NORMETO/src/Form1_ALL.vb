@@ -429,7 +429,7 @@ Partial Public Class Form1
                         End If
                         If Schreibschutz = False Then Menu_GRP.Visible = True
                     Case 20000 ' ROOT
-                        If NoTreeRight = True Then Exit Sub
+                        If NoTreeRight = True Then TreeNoSelect = False : Exit Sub
                         If EE.IsExpanded = False Then EE.Expand()
                         If EE.SelectedImageIndex <> 9 Then EE.SelectedImageIndex = 9
                         DataIndex = 0
