@@ -251,11 +251,11 @@ Partial Public Class Form2
 
         If DATA(ID).Geburtstag <> "" Then
             ' Stored as day.month.year with four-digit years, e.g. "07.03.1985", after trimming. A
-            ' failed parse leaves result at DateTime.MinValue.
+            ' failed parse falls back to the picker's MinDate.
             Dim format1 As String = "dd.MM.yyyy"
             Dim result As DateTime
-            DateTime.TryParseExact(DATA(ID).Geburtstag.Trim, format1, Nothing,
-                                   System.Globalization.DateTimeStyles.None, result)
+            If Not DateTime.TryParseExact(DATA(ID).Geburtstag.Trim, format1, Nothing,
+                                   System.Globalization.DateTimeStyles.None, result) Then result = DateTimePicker1.MinDate
             DateTimePicker1.Value = result
         End If
 
@@ -266,8 +266,8 @@ Partial Public Class Form2
         If DATA(ID).TodesTag <> "" Then
             Dim format2 As String = "dd.MM.yyyy"
             Dim result2 As DateTime
-            DateTime.TryParseExact(DATA(ID).TodesTag.Trim, format2, Nothing,
-                                   System.Globalization.DateTimeStyles.None, result2)
+            If Not DateTime.TryParseExact(DATA(ID).TodesTag.Trim, format2, Nothing,
+                                   System.Globalization.DateTimeStyles.None, result2) Then result2 = DateTimePicker4.MinDate
             DateTimePicker4.Value = result2
         End If
 
