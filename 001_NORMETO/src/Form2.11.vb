@@ -453,7 +453,12 @@ Partial Public Class Form2
         Dim sFolder As String = ASet.f2_FotoFolder
         If OpenDialog.ShowDialog = DialogResult.OK Then
             '
+            Err.Clear()
             Form28FotoByte = File.ReadAllBytes(OpenDialog.FileName)  ' Read the file to a byte array
+            If Err.Number <> 0 Then
+                Me.Cursor = Cursors.Default
+                Exit Sub
+            End If
             Form28Left = Me.Left ' Form-Left setzen
             Form28Top = Me.Top ' Form-Top setzen
             Form28Width = Me.Width ' Form-Width setzen
@@ -533,6 +538,7 @@ Partial Public Class Form2
                     Dim img As Image = Image.FromStream(New MemoryStream(TempFotoBytes))
                     ' Saved as JPEG whatever the stored photo type is.
                     img.Save(SaveDialog.FileName, Imaging.ImageFormat.Jpeg)
+                    img.Dispose()
                     '
                     Call OpenDocument_Mark(SaveDialog.FileName) ' Datei markieren
                     Dim sFolder As String = AddBackS(FolderPathOnly(SaveDialog.FileName))
@@ -700,8 +706,10 @@ Partial Public Class Form2
             Dim myPen As Pen
             myPen = New Pen(ASet.f7_Color0, 2)
             Gr.DrawRectangle(myPen, 1, -1, aw - 2, ah)
+            myPen.Dispose()
 
         End Using
+        IMG.Dispose()
 
         ''
         If Err().Number = 0 Then
