@@ -31,7 +31,9 @@ Partial Public Class Form2
             ' The item Tag holds the FF index of the photo. A value of 0 means none, which is why
             ' the handlers test FotoIndex > 0.
             FotoIndex = e.Item.Tag
+            Dim OldImage As Image = IconShow.Image
             IconShow.Image = ListPro_IconShow_GetImage(FotoIndex)
+            If OldImage IsNot Nothing AndAlso OldImage IsNot IconShow.Image Then OldImage.Dispose()
         Else
             FotoIndex = 0
         End If
@@ -66,10 +68,11 @@ Partial Public Class Form2
         ' The old folder is kept so the folder list is reloaded only when the photo folder
         ' actually changes.
         Dim OPATH As String = ASet.f2_FotoFolder
-        ' The record and the f2_FotoFolder setting both take the folder of the chosen file.
-        DATA(DataIndex).FotoOrgPath = AddBackS(FolderPathOnly(FF(ID).FsFullPathFile))
-        ASet.f2_FotoFolder = DATA(DataIndex).FotoOrgPath
         Form28FotoByte = System.IO.File.ReadAllBytes(FF(ID).FsFullPathFile)
+        If Err.Number > 0 Then
+            On Error GoTo 0
+            Exit Sub
+        End If
         Form28Left = Left
         Form28Top = Top
         Form28Width = Width
@@ -81,6 +84,9 @@ Partial Public Class Form2
         Form28 = Nothing
         ' The photo is added only when Form28 was confirmed.
         If Form28OK Then
+            ' The record and the f2_FotoFolder setting both take the folder of the chosen file.
+            DATA(DataIndex).FotoOrgPath = AddBackS(FolderPathOnly(FF(ID).FsFullPathFile))
+            ASet.f2_FotoFolder = DATA(DataIndex).FotoOrgPath
             Foto_PicAdd(FF(ID).FsFullPathFile)
             If OPATH <> ASet.f2_FotoFolder Then ListFoto_Folder()
         End If
