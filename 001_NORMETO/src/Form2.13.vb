@@ -131,7 +131,7 @@ Partial Public Class Form2
                     ' LinkEdit and ButOK_Reihe are flags set outside this method. Each adds one
                     ' change while it is True.
                     Case "TabLnk"
-                        If Grund.Form2View Then Text63.ForeColor = Grund.ASet.f7_Color2
+                        If Grund.Form2View Then Text63.ForeColor = Grund.ASet.f7_Color2 : Text66.ForeColor = Grund.ASet.f7_Color2
                         If LinkEdit Then Nummer += 1
                         If ButOK_Reihe = True Then Nummer += 1
 
@@ -185,6 +185,7 @@ Partial Public Class Form2
                             ComboGTelefon.ForeColor = Grund.ASet.f7_Color2
                             ComboGMobil.ForeColor = Grund.ASet.f7_Color2
                             Text43.ForeColor = Grund.ASet.f7_Color2
+                            Text45.ForeColor = Grund.ASet.f7_Color2
                             ComboGMail.ForeColor = Grund.ASet.f7_Color2
                             ComboGWeb.ForeColor = Grund.ASet.f7_Color2
 
