@@ -50,8 +50,8 @@ Partial Public Class Form2
         But_OK_AN()
     End Sub
     Private Sub Text08_TextChanged(sender As Object, e As EventArgs) Handles Text08.TextChanged
-        ' Only Text08 is tested here.
-        If Text08.Text = "" Then
+        ' The PlusCode rule here is the same as in the Text04, Text06 and Text07 handlers.
+        If Text04.Text <> "" And Text06.Text <> "" And Text07.Text <> "" And Text08.Text = "" Then
             But_PlusCodeView.Visible = True
         Else
             But_PlusCodeView.Visible = False
