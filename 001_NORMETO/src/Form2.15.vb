@@ -532,9 +532,12 @@ Partial Public Class Form2
                 ' The clipboard is cleared first, so no earlier data in other formats stays beside
                 ' the new text.
                 Clipboard.Clear()
+                Err.Clear()
                 Clipboard.SetText(fText.SelectedText)
-                fText.SelectedText = ""
-                MarkSet = True
+                If Err.Number = 0 Then
+                    fText.SelectedText = ""
+                    MarkSet = True
+                End If
             End If
         End If
         ' Menu_Set runs even when nothing was cut. After a cut the selection is empty.
