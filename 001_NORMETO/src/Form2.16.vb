@@ -24,7 +24,7 @@ Partial Public Class Form2
 
     Private Sub SelCopyRichBox(ByRef fRich As RichTextBox)
         On Error Resume Next
-        If RtfBox.SelectionLength > 0 Then
+        If fRich.SelectionLength > 0 Then
             fRich.Copy()
             Menu_Set(fRich.SelectedText)
         End If
@@ -102,9 +102,10 @@ Partial Public Class Form2
                 MarkSet = True
 
                 Clipboard.Clear()
+                Err.Clear()
                 Clipboard.SetText(cText.SelectedText)
 
-                cText.SelectedText = ""
+                If Err.Number = 0 Then cText.SelectedText = ""
             End If
         End If
 
@@ -362,12 +363,13 @@ Partial Public Class Form2
                     End Select
                 Else
                     '          Wort nach einem Blank groß schreiben
-                    If FileText.Text.Length > 1 And FileText.Text.Substring(FileText.Text.Length - 1, 1) = " " Then
+                    If FileText.SelectionStart > 1 AndAlso FileText.Text.Substring(FileText.SelectionStart - 1, 1) = " " Then
                         Select Case Asc(e.KeyChar)
                             Case 97 To 122, 252, 228, 246
                                 e.Handled = True
-                                FileText.Text = FileText.Text & e.KeyChar.ToString.ToUpper
-                                FileText.SelectionStart = FileText.Text.Length
+                                Dim iPos As Integer = FileText.SelectionStart
+                                FileText.Text = FileText.Text.Remove(iPos, FileText.SelectionLength).Insert(iPos, e.KeyChar.ToString.ToUpper)
+                                FileText.SelectionStart = iPos + 1
 
                         End Select
                     End If
@@ -442,12 +444,13 @@ Partial Public Class Form2
                     End Select
                 Else
                     '          Wort nach einem Blank groß schreiben
-                    If ComboBox1.Text.Length > 1 And ComboBox1.Text.Substring(ComboBox1.Text.Length - 1, 1) = " " Then
+                    If ComboBox1.SelectionStart > 1 AndAlso ComboBox1.Text.Substring(ComboBox1.SelectionStart - 1, 1) = " " Then
                         Select Case Asc(e.KeyChar)
                             Case 97 To 122, 252, 228, 246
                                 e.Handled = True
-                                ComboBox1.Text = ComboBox1.Text & e.KeyChar.ToString.ToUpper
-                                ComboBox1.SelectionStart = ComboBox1.Text.Length
+                                Dim iPos As Integer = ComboBox1.SelectionStart
+                                ComboBox1.Text = ComboBox1.Text.Remove(iPos, ComboBox1.SelectionLength).Insert(iPos, e.KeyChar.ToString.ToUpper)
+                                ComboBox1.SelectionStart = iPos + 1
 
                         End Select
                     End If
@@ -490,12 +493,13 @@ Partial Public Class Form2
                     End Select
                 Else
                     '          Wort nach einem Blank groß schreiben
-                    If Text01.Text.Length > 1 And Text01.Text.Substring(Text01.Text.Length - 1, 1) = " " Then
+                    If Text01.SelectionStart > 1 AndAlso Text01.Text.Substring(Text01.SelectionStart - 1, 1) = " " Then
                         Select Case Asc(e.KeyChar)
                             Case 97 To 122, 252, 228, 246
                                 e.Handled = True
-                                Text01.Text = Text01.Text & e.KeyChar.ToString.ToUpper
-                                Text01.SelectionStart = Text01.Text.Length
+                                Dim iPos As Integer = Text01.SelectionStart
+                                Text01.Text = Text01.Text.Remove(iPos, Text01.SelectionLength).Insert(iPos, e.KeyChar.ToString.ToUpper)
+                                Text01.SelectionStart = iPos + 1
 
                         End Select
                     End If
@@ -541,12 +545,13 @@ Partial Public Class Form2
                     End Select
                 Else
                     '          Wort nach einem Blank groß schreiben
-                    If Text02.Text.Length > 1 And Text02.Text.Substring(Text02.Text.Length - 1, 1) = " " Then
+                    If Text02.SelectionStart > 1 AndAlso Text02.Text.Substring(Text02.SelectionStart - 1, 1) = " " Then
                         Select Case Asc(e.KeyChar)
                             Case 97 To 122, 252, 228, 246
                                 e.Handled = True
-                                Text02.Text = Text02.Text & e.KeyChar.ToString.ToUpper
-                                Text02.SelectionStart = Text02.Text.Length
+                                Dim iPos As Integer = Text02.SelectionStart
+                                Text02.Text = Text02.Text.Remove(iPos, Text02.SelectionLength).Insert(iPos, e.KeyChar.ToString.ToUpper)
+                                Text02.SelectionStart = iPos + 1
 
                         End Select
                     End If
@@ -589,12 +594,13 @@ Partial Public Class Form2
                     End Select
                 Else
                     '          Wort nach einem Blank groß schreiben
-                    If Text03.Text.Length > 1 And Text03.Text.Substring(Text03.Text.Length - 1, 1) = " " Then
+                    If Text03.SelectionStart > 1 AndAlso Text03.Text.Substring(Text03.SelectionStart - 1, 1) = " " Then
                         Select Case Asc(e.KeyChar)
                             Case 97 To 122, 252, 228, 246
                                 e.Handled = True
-                                Text03.Text = Text03.Text & e.KeyChar.ToString.ToUpper
-                                Text03.SelectionStart = Text03.Text.Length
+                                Dim iPos As Integer = Text03.SelectionStart
+                                Text03.Text = Text03.Text.Remove(iPos, Text03.SelectionLength).Insert(iPos, e.KeyChar.ToString.ToUpper)
+                                Text03.SelectionStart = iPos + 1
 
                         End Select
                     End If
@@ -637,12 +643,13 @@ Partial Public Class Form2
                     End Select
                 Else
                     '          Wort nach einem Blank groß schreiben
-                    If Text04.Text.Length > 1 And Text04.Text.Substring(Text04.Text.Length - 1, 1) = " " Then
+                    If Text04.SelectionStart > 1 AndAlso Text04.Text.Substring(Text04.SelectionStart - 1, 1) = " " Then
                         Select Case Asc(e.KeyChar)
                             Case 97 To 122, 252, 228, 246
                                 e.Handled = True
-                                Text04.Text = Text04.Text & e.KeyChar.ToString.ToUpper
-                                Text04.SelectionStart = Text04.Text.Length
+                                Dim iPos As Integer = Text04.SelectionStart
+                                Text04.Text = Text04.Text.Remove(iPos, Text04.SelectionLength).Insert(iPos, e.KeyChar.ToString.ToUpper)
+                                Text04.SelectionStart = iPos + 1
 
                         End Select
                     End If
@@ -686,12 +693,13 @@ Partial Public Class Form2
                     End Select
                 Else
                     '          Wort nach einem Blank groß schreiben
-                    If Text06.Text.Length > 1 And Text06.Text.Substring(Text06.Text.Length - 1, 1) = " " Then
+                    If Text06.SelectionStart > 1 AndAlso Text06.Text.Substring(Text06.SelectionStart - 1, 1) = " " Then
                         Select Case Asc(e.KeyChar)
                             Case 97 To 122, 252, 228, 246
                                 e.Handled = True
-                                Text06.Text = Text06.Text & e.KeyChar.ToString.ToUpper
-                                Text06.SelectionStart = Text06.Text.Length
+                                Dim iPos As Integer = Text06.SelectionStart
+                                Text06.Text = Text06.Text.Remove(iPos, Text06.SelectionLength).Insert(iPos, e.KeyChar.ToString.ToUpper)
+                                Text06.SelectionStart = iPos + 1
 
                         End Select
                     End If
@@ -735,12 +743,13 @@ Partial Public Class Form2
                     End Select
                 Else
                     '          Wort nach einem Blank groß schreiben
-                    If Text07.Text.Length > 1 And Text07.Text.Substring(Text07.Text.Length - 1, 1) = " " Then
+                    If Text07.SelectionStart > 1 AndAlso Text07.Text.Substring(Text07.SelectionStart - 1, 1) = " " Then
                         Select Case Asc(e.KeyChar)
                             Case 97 To 122, 252, 228, 246
                                 e.Handled = True
-                                Text07.Text = Text07.Text & e.KeyChar.ToString.ToUpper
-                                Text07.SelectionStart = Text07.Text.Length
+                                Dim iPos As Integer = Text07.SelectionStart
+                                Text07.Text = Text07.Text.Remove(iPos, Text07.SelectionLength).Insert(iPos, e.KeyChar.ToString.ToUpper)
+                                Text07.SelectionStart = iPos + 1
 
                         End Select
                     End If
@@ -798,12 +807,13 @@ Partial Public Class Form2
                     End Select
                 Else
                     '          Wort nach einem Blank groß schreiben
-                    If ComboBox4.Text.Length > 1 And ComboBox4.Text.Substring(ComboBox4.Text.Length - 1, 1) = " " Then
+                    If ComboBox4.SelectionStart > 1 AndAlso ComboBox4.Text.Substring(ComboBox4.SelectionStart - 1, 1) = " " Then
                         Select Case Asc(e.KeyChar)
                             Case 97 To 122, 252, 228, 246
                                 e.Handled = True
-                                ComboBox4.Text = ComboBox4.Text & e.KeyChar.ToString.ToUpper
-                                ComboBox4.SelectionStart = ComboBox4.Text.Length
+                                Dim iPos As Integer = ComboBox4.SelectionStart
+                                ComboBox4.Text = ComboBox4.Text.Remove(iPos, ComboBox4.SelectionLength).Insert(iPos, e.KeyChar.ToString.ToUpper)
+                                ComboBox4.SelectionStart = iPos + 1
 
                         End Select
                     End If
