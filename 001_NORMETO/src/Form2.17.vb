@@ -56,17 +56,17 @@ Partial Public Class Form2
                             Text40.SelectionStart = Text40.Text.Length
                     End Select
                 Else ' Erstes Zeichen durch Großgeschriebenes ersetzen
-                    ' Only reached with non-empty text, so the Substring on the last character
-                    ' stays in range even though And evaluates both sides. Length above 1 keeps a
-                    ' lone space from triggering. The check looks at the end of the text, not the
-                    ' caret, and the capital is appended at the end: "Bad " plus "h" gives "Bad
-                    ' H".
-                    If Text40.Text.Length > 1 And Text40.Text.Substring(Text40.Text.Length - 1, 1) = " " Then
+                    ' AndAlso keeps the Substring in range. A caret above 1 keeps a lone leading
+                    ' space from triggering. The check looks at the character before the caret,
+                    ' and the capital replaces the selection at the caret: "Bad " plus "h" gives
+                    ' "Bad H".
+                    If Text40.SelectionStart > 1 AndAlso Text40.Text.Substring(Text40.SelectionStart - 1, 1) = " " Then
                         Select Case Asc(e.KeyChar)
                             Case 97 To 122, 252, 228, 246
                                 e.Handled = True
-                                Text40.Text = Text40.Text & e.KeyChar.ToString.ToUpper
-                                Text40.SelectionStart = Text40.Text.Length
+                                Dim iPos As Integer = Text40.SelectionStart
+                                Text40.Text = Text40.Text.Remove(iPos, Text40.SelectionLength).Insert(iPos, e.KeyChar.ToString.ToUpper)
+                                Text40.SelectionStart = iPos + 1
                         End Select
                     End If
                 End If
@@ -92,12 +92,13 @@ Partial Public Class Form2
                             Text41.SelectionStart = Text41.Text.Length
                     End Select
                 Else ' Erstes Zeichen durch Großgeschriebenes ersetzen
-                    If Text41.Text.Length > 1 And Text41.Text.Substring(Text41.Text.Length - 1, 1) = " " Then
+                    If Text41.SelectionStart > 1 AndAlso Text41.Text.Substring(Text41.SelectionStart - 1, 1) = " " Then
                         Select Case Asc(e.KeyChar)
                             Case 97 To 122, 252, 228, 246
                                 e.Handled = True
-                                Text41.Text = Text41.Text & e.KeyChar.ToString.ToUpper
-                                Text41.SelectionStart = Text41.Text.Length
+                                Dim iPos As Integer = Text41.SelectionStart
+                                Text41.Text = Text41.Text.Remove(iPos, Text41.SelectionLength).Insert(iPos, e.KeyChar.ToString.ToUpper)
+                                Text41.SelectionStart = iPos + 1
                         End Select
                     End If
                 End If
@@ -170,12 +171,13 @@ Partial Public Class Form2
                             Text45.SelectionStart = Text45.Text.Length
                     End Select
                 Else ' Erstes Zeichen durch Großgeschriebenes ersetzen
-                    If Text45.Text.Length > 1 And Text45.Text.Substring(Text45.Text.Length - 1, 1) = " " Then
+                    If Text45.SelectionStart > 1 AndAlso Text45.Text.Substring(Text45.SelectionStart - 1, 1) = " " Then
                         Select Case Asc(e.KeyChar)
                             Case 97 To 122, 252, 228, 246
                                 e.Handled = True
-                                Text45.Text = Text45.Text & e.KeyChar.ToString.ToUpper
-                                Text45.SelectionStart = Text45.Text.Length
+                                Dim iPos As Integer = Text45.SelectionStart
+                                Text45.Text = Text45.Text.Remove(iPos, Text45.SelectionLength).Insert(iPos, e.KeyChar.ToString.ToUpper)
+                                Text45.SelectionStart = iPos + 1
                         End Select
                     End If
                 End If
@@ -218,12 +220,13 @@ Partial Public Class Form2
                             Text48.SelectionStart = Text48.Text.Length
                     End Select
                 Else ' Erstes Zeichen durch Großgeschriebenes ersetzen
-                    If Text48.Text.Length > 1 And Text48.Text.Substring(Text48.Text.Length - 1, 1) = " " Then
+                    If Text48.SelectionStart > 1 AndAlso Text48.Text.Substring(Text48.SelectionStart - 1, 1) = " " Then
                         Select Case Asc(e.KeyChar)
                             Case 97 To 122, 252, 228, 246
                                 e.Handled = True
-                                Text48.Text = Text48.Text & e.KeyChar.ToString.ToUpper
-                                Text48.SelectionStart = Text48.Text.Length
+                                Dim iPos As Integer = Text48.SelectionStart
+                                Text48.Text = Text48.Text.Remove(iPos, Text48.SelectionLength).Insert(iPos, e.KeyChar.ToString.ToUpper)
+                                Text48.SelectionStart = iPos + 1
                         End Select
                     End If
                 End If
@@ -273,12 +276,13 @@ Partial Public Class Form2
                             Text70.SelectionStart = Text70.Text.Length
                     End Select
                 Else ' Erstes Zeichen durch Großgeschriebenes ersetzen
-                    If Text70.Text.Length > 1 And Text70.Text.Substring(Text70.Text.Length - 1, 1) = " " Then
+                    If Text70.SelectionStart > 1 AndAlso Text70.Text.Substring(Text70.SelectionStart - 1, 1) = " " Then
                         Select Case Asc(e.KeyChar)
                             Case 97 To 122, 252, 228, 246
                                 e.Handled = True
-                                Text70.Text = Text70.Text & e.KeyChar.ToString.ToUpper
-                                Text70.SelectionStart = Text70.Text.Length
+                                Dim iPos As Integer = Text70.SelectionStart
+                                Text70.Text = Text70.Text.Remove(iPos, Text70.SelectionLength).Insert(iPos, e.KeyChar.ToString.ToUpper)
+                                Text70.SelectionStart = iPos + 1
                         End Select
                     End If
                 End If
@@ -336,12 +340,13 @@ Partial Public Class Form2
                             Text65.SelectionStart = Text65.Text.Length
                     End Select
                 Else ' Erstes Zeichen durch Großgeschriebenes ersetzen
-                    If Text65.Text.Length > 1 And Text65.Text.Substring(Text65.Text.Length - 1, 1) = " " Then
+                    If Text65.SelectionStart > 1 AndAlso Text65.Text.Substring(Text65.SelectionStart - 1, 1) = " " Then
                         Select Case Asc(e.KeyChar)
                             Case 97 To 122, 252, 228, 246
                                 e.Handled = True
-                                Text65.Text = Text65.Text & e.KeyChar.ToString.ToUpper
-                                Text65.SelectionStart = Text65.Text.Length
+                                Dim iPos As Integer = Text65.SelectionStart
+                                Text65.Text = Text65.Text.Remove(iPos, Text65.SelectionLength).Insert(iPos, e.KeyChar.ToString.ToUpper)
+                                Text65.SelectionStart = iPos + 1
                         End Select
                     End If
                 End If
@@ -366,12 +371,13 @@ Partial Public Class Form2
                             Text62.SelectionStart = Text62.Text.Length
                     End Select
                 Else ' Erstes Zeichen durch Großgeschriebenes ersetzen
-                    If Text62.Text.Length > 1 And Text62.Text.Substring(Text62.Text.Length - 1, 1) = " " Then
+                    If Text62.SelectionStart > 1 AndAlso Text62.Text.Substring(Text62.SelectionStart - 1, 1) = " " Then
                         Select Case Asc(e.KeyChar)
                             Case 97 To 122, 252, 228, 246
                                 e.Handled = True
-                                Text62.Text = Text62.Text & e.KeyChar.ToString.ToUpper
-                                Text62.SelectionStart = Text62.Text.Length
+                                Dim iPos As Integer = Text62.SelectionStart
+                                Text62.Text = Text62.Text.Remove(iPos, Text62.SelectionLength).Insert(iPos, e.KeyChar.ToString.ToUpper)
+                                Text62.SelectionStart = iPos + 1
                         End Select
                     End If
                 End If
@@ -443,7 +449,7 @@ Partial Public Class Form2
         ' to DataPortableLnk.
         If DataPortable = True Then
             If Not Directory.Exists(DataPortableLnk & FileText.Text.Trim) Then Call Directory.CreateDirectory(DataPortableLnk & FileText.Text.Trim)
-            Text63.Text = AddBackS("Portable:\" & DATA(DataIndex).BEZ)
+            Text63.Text = AddBackS("Portable:\" & FileText.Text.Trim)
         Else
             ' Start point is the last chosen documents folder if it still exists, else
             ' WinDocFolder. An existing folder already set for this contact overrides both, so
@@ -503,12 +509,13 @@ Partial Public Class Form2
                             EditText1.SelectionStart = EditText1.Text.Length
                     End Select
                 Else ' Erstes Zeichen durch Großgeschriebenes ersetzen
-                    If EditText1.Text.Length > 1 And EditText1.Text.Substring(EditText1.Text.Length - 1, 1) = " " Then
+                    If EditText1.SelectionStart > 1 AndAlso EditText1.Text.Substring(EditText1.SelectionStart - 1, 1) = " " Then
                         Select Case Asc(e.KeyChar)
                             Case 97 To 122, 252, 228, 246
                                 e.Handled = True
-                                EditText1.Text = EditText1.Text & e.KeyChar.ToString.ToUpper
-                                EditText1.SelectionStart = EditText1.Text.Length
+                                Dim iPos As Integer = EditText1.SelectionStart
+                                EditText1.Text = EditText1.Text.Remove(iPos, EditText1.SelectionLength).Insert(iPos, e.KeyChar.ToString.ToUpper)
+                                EditText1.SelectionStart = iPos + 1
                         End Select
                     End If
                 End If
@@ -536,12 +543,13 @@ Partial Public Class Form2
                             EditText2.SelectionStart = EditText2.Text.Length
                     End Select
                 Else ' Erstes Zeichen durch Großgeschriebenes ersetzen
-                    If EditText2.Text.Length > 1 And EditText2.Text.Substring(EditText2.Text.Length - 1, 1) = " " Then
+                    If EditText2.SelectionStart > 1 AndAlso EditText2.Text.Substring(EditText2.SelectionStart - 1, 1) = " " Then
                         Select Case Asc(e.KeyChar)
                             Case 97 To 122, 252, 228, 246
                                 e.Handled = True
-                                EditText2.Text = EditText2.Text & e.KeyChar.ToString.ToUpper
-                                EditText2.SelectionStart = EditText2.Text.Length
+                                Dim iPos As Integer = EditText2.SelectionStart
+                                EditText2.Text = EditText2.Text.Remove(iPos, EditText2.SelectionLength).Insert(iPos, e.KeyChar.ToString.ToUpper)
+                                EditText2.SelectionStart = iPos + 1
                         End Select
                     End If
                 End If
@@ -569,12 +577,13 @@ Partial Public Class Form2
                             EditText3.SelectionStart = EditText3.Text.Length
                     End Select
                 Else ' Erstes Zeichen durch Großgeschriebenes ersetzen
-                    If EditText3.Text.Length > 1 And EditText3.Text.Substring(EditText3.Text.Length - 1, 1) = " " Then
+                    If EditText3.SelectionStart > 1 AndAlso EditText3.Text.Substring(EditText3.SelectionStart - 1, 1) = " " Then
                         Select Case Asc(e.KeyChar)
                             Case 97 To 122, 252, 228, 246
                                 e.Handled = True
-                                EditText3.Text = EditText3.Text & e.KeyChar.ToString.ToUpper
-                                EditText3.SelectionStart = EditText3.Text.Length
+                                Dim iPos As Integer = EditText3.SelectionStart
+                                EditText3.Text = EditText3.Text.Remove(iPos, EditText3.SelectionLength).Insert(iPos, e.KeyChar.ToString.ToUpper)
+                                EditText3.SelectionStart = iPos + 1
                         End Select
                     End If
                 End If
