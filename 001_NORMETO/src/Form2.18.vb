@@ -41,16 +41,17 @@ Partial Public Class Form2
                         Case Else
                     End Select
                 Else
-                    ' Only the last character of the whole text is checked, not the one before the
-                    ' caret, and the capital is always appended at the end. Example: "Max "
-                    ' followed by m gives "Max M". A text that is just one space (length 1) is not
-                    ' followed by a capital.
-                    If EditText4.Text.Length > 1 And EditText4.Text.Substring(EditText4.Text.Length - 1, 1) = " " Then
+                    ' Only the character before the caret is checked, and the capital replaces any
+                    ' selection at the caret. Example: "Max "
+                    ' followed by m gives "Max M". A caret right after a single leading space
+                    ' (position 1) is not followed by a capital.
+                    If EditText4.SelectionStart > 1 AndAlso EditText4.Text.Substring(EditText4.SelectionStart - 1, 1) = " " Then
                         Select Case Asc(e.KeyChar)
                             Case 97 To 122, 228, 246, 252 'a-z,ä,ö,ü
                                 e.Handled = True
-                                EditText4.Text = EditText4.Text & e.KeyChar.ToString.ToUpper
-                                EditText4.SelectionStart = EditText4.Text.Length
+                                Dim iPos As Integer = EditText4.SelectionStart
+                                EditText4.Text = EditText4.Text.Remove(iPos, EditText4.SelectionLength).Insert(iPos, e.KeyChar.ToString.ToUpper)
+                                EditText4.SelectionStart = iPos + 1
                             Case Else
                         End Select
                     End If
@@ -80,12 +81,13 @@ Partial Public Class Form2
                         Case Else
                     End Select
                 Else
-                    If EditText5.Text.Length > 1 And EditText5.Text.Substring(EditText5.Text.Length - 1, 1) = " " Then
+                    If EditText5.SelectionStart > 1 AndAlso EditText5.Text.Substring(EditText5.SelectionStart - 1, 1) = " " Then
                         Select Case Asc(e.KeyChar)
                             Case 97 To 122, 228, 246, 252 'a-z,ä,ö,ü
                                 e.Handled = True
-                                EditText5.Text = EditText5.Text & e.KeyChar.ToString.ToUpper
-                                EditText5.SelectionStart = EditText5.Text.Length
+                                Dim iPos As Integer = EditText5.SelectionStart
+                                EditText5.Text = EditText5.Text.Remove(iPos, EditText5.SelectionLength).Insert(iPos, e.KeyChar.ToString.ToUpper)
+                                EditText5.SelectionStart = iPos + 1
                             Case Else
                         End Select
                     End If
@@ -116,12 +118,13 @@ Partial Public Class Form2
                         Case Else
                     End Select
                 Else
-                    If EditText6.Text.Length > 1 And EditText6.Text.Substring(EditText6.Text.Length - 1, 1) = " " Then
+                    If EditText6.SelectionStart > 1 AndAlso EditText6.Text.Substring(EditText6.SelectionStart - 1, 1) = " " Then
                         Select Case Asc(e.KeyChar)
                             Case 97 To 122, 228, 246, 252 'a-z,ä,ö,ü
                                 e.Handled = True
-                                EditText6.Text = EditText6.Text & e.KeyChar.ToString.ToUpper
-                                EditText6.SelectionStart = EditText6.Text.Length
+                                Dim iPos As Integer = EditText6.SelectionStart
+                                EditText6.Text = EditText6.Text.Remove(iPos, EditText6.SelectionLength).Insert(iPos, e.KeyChar.ToString.ToUpper)
+                                EditText6.SelectionStart = iPos + 1
                             Case Else
                         End Select
                     End If
@@ -152,12 +155,13 @@ Partial Public Class Form2
                         Case Else
                     End Select
                 Else
-                    If Text80.Text.Length > 1 And Text80.Text.Substring(Text80.Text.Length - 1, 1) = " " Then
+                    If Text80.SelectionStart > 1 AndAlso Text80.Text.Substring(Text80.SelectionStart - 1, 1) = " " Then
                         Select Case Asc(e.KeyChar)
                             Case 97 To 122, 228, 246, 252 'a-z,ä,ö,ü
                                 e.Handled = True
-                                Text80.Text = Text80.Text & e.KeyChar.ToString.ToUpper
-                                Text80.SelectionStart = Text80.Text.Length
+                                Dim iPos As Integer = Text80.SelectionStart
+                                Text80.Text = Text80.Text.Remove(iPos, Text80.SelectionLength).Insert(iPos, e.KeyChar.ToString.ToUpper)
+                                Text80.SelectionStart = iPos + 1
                             Case Else
                         End Select
                     End If
@@ -187,12 +191,13 @@ Partial Public Class Form2
                         Case Else
                     End Select
                 Else
-                    If Text81.Text.Length > 1 And Text81.Text.Substring(Text81.Text.Length - 1, 1) = " " Then
+                    If Text81.SelectionStart > 1 AndAlso Text81.Text.Substring(Text81.SelectionStart - 1, 1) = " " Then
                         Select Case Asc(e.KeyChar)
                             Case 97 To 122, 228, 246, 252 'a-z,ä,ö,ü
                                 e.Handled = True
-                                Text81.Text = Text81.Text & e.KeyChar.ToString.ToUpper
-                                Text81.SelectionStart = Text81.Text.Length
+                                Dim iPos As Integer = Text81.SelectionStart
+                                Text81.Text = Text81.Text.Remove(iPos, Text81.SelectionLength).Insert(iPos, e.KeyChar.ToString.ToUpper)
+                                Text81.SelectionStart = iPos + 1
                             Case Else
                         End Select
                     End If
@@ -222,12 +227,13 @@ Partial Public Class Form2
                         Case Else
                     End Select
                 Else
-                    If Text82.Text.Length > 1 And Text82.Text.Substring(Text82.Text.Length - 1, 1) = " " Then
+                    If Text82.SelectionStart > 1 AndAlso Text82.Text.Substring(Text82.SelectionStart - 1, 1) = " " Then
                         Select Case Asc(e.KeyChar)
                             Case 97 To 122, 228, 246, 252 'a-z,ä,ö,ü
                                 e.Handled = True
-                                Text82.Text = Text82.Text & e.KeyChar.ToString.ToUpper
-                                Text82.SelectionStart = Text82.Text.Length
+                                Dim iPos As Integer = Text82.SelectionStart
+                                Text82.Text = Text82.Text.Remove(iPos, Text82.SelectionLength).Insert(iPos, e.KeyChar.ToString.ToUpper)
+                                Text82.SelectionStart = iPos + 1
                             Case Else
                         End Select
                     End If
@@ -257,12 +263,13 @@ Partial Public Class Form2
                         Case Else
                     End Select
                 Else
-                    If Text83.Text.Length > 1 And Text83.Text.Substring(Text83.Text.Length - 1, 1) = " " Then
+                    If Text83.SelectionStart > 1 AndAlso Text83.Text.Substring(Text83.SelectionStart - 1, 1) = " " Then
                         Select Case Asc(e.KeyChar)
                             Case 97 To 122, 228, 246, 252 'a-z,ä,ö,ü
                                 e.Handled = True
-                                Text83.Text = Text83.Text & e.KeyChar.ToString.ToUpper
-                                Text83.SelectionStart = Text83.Text.Length
+                                Dim iPos As Integer = Text83.SelectionStart
+                                Text83.Text = Text83.Text.Remove(iPos, Text83.SelectionLength).Insert(iPos, e.KeyChar.ToString.ToUpper)
+                                Text83.SelectionStart = iPos + 1
                             Case Else
                         End Select
                     End If
@@ -292,12 +299,13 @@ Partial Public Class Form2
                         Case Else
                     End Select
                 Else
-                    If Text84.Text.Length > 1 And Text84.Text.Substring(Text84.Text.Length - 1, 1) = " " Then
+                    If Text84.SelectionStart > 1 AndAlso Text84.Text.Substring(Text84.SelectionStart - 1, 1) = " " Then
                         Select Case Asc(e.KeyChar)
                             Case 97 To 122, 228, 246, 252 'a-z,ä,ö,ü
                                 e.Handled = True
-                                Text84.Text = Text84.Text & e.KeyChar.ToString.ToUpper
-                                Text84.SelectionStart = Text84.Text.Length
+                                Dim iPos As Integer = Text84.SelectionStart
+                                Text84.Text = Text84.Text.Remove(iPos, Text84.SelectionLength).Insert(iPos, e.KeyChar.ToString.ToUpper)
+                                Text84.SelectionStart = iPos + 1
                             Case Else
                         End Select
                     End If
@@ -328,12 +336,13 @@ Partial Public Class Form2
                         Case Else
                     End Select
                 Else
-                    If Text85.Text.Length > 1 And Text85.Text.Substring(Text85.Text.Length - 1, 1) = " " Then
+                    If Text85.SelectionStart > 1 AndAlso Text85.Text.Substring(Text85.SelectionStart - 1, 1) = " " Then
                         Select Case Asc(e.KeyChar)
                             Case 97 To 122, 228, 246, 252 'a-z,ä,ö,ü
                                 e.Handled = True
-                                Text85.Text = Text85.Text & e.KeyChar.ToString.ToUpper
-                                Text85.SelectionStart = Text85.Text.Length
+                                Dim iPos As Integer = Text85.SelectionStart
+                                Text85.Text = Text85.Text.Remove(iPos, Text85.SelectionLength).Insert(iPos, e.KeyChar.ToString.ToUpper)
+                                Text85.SelectionStart = iPos + 1
                             Case Else
                         End Select
                     End If
@@ -364,12 +373,13 @@ Partial Public Class Form2
                         Case Else
                     End Select
                 Else
-                    If Text90.Text.Length > 1 And Text90.Text.Substring(Text90.Text.Length - 1, 1) = " " Then
+                    If Text90.SelectionStart > 1 AndAlso Text90.Text.Substring(Text90.SelectionStart - 1, 1) = " " Then
                         Select Case Asc(e.KeyChar)
                             Case 97 To 122, 228, 246, 252 'a-z,ä,ö,ü
                                 e.Handled = True
-                                Text90.Text = Text90.Text & e.KeyChar.ToString.ToUpper
-                                Text90.SelectionStart = Text90.Text.Length
+                                Dim iPos As Integer = Text90.SelectionStart
+                                Text90.Text = Text90.Text.Remove(iPos, Text90.SelectionLength).Insert(iPos, e.KeyChar.ToString.ToUpper)
+                                Text90.SelectionStart = iPos + 1
                             Case Else
                         End Select
                     End If
@@ -399,12 +409,13 @@ Partial Public Class Form2
                         Case Else
                     End Select
                 Else
-                    If Text91.Text.Length > 1 And Text91.Text.Substring(Text91.Text.Length - 1, 1) = " " Then
+                    If Text91.SelectionStart > 1 AndAlso Text91.Text.Substring(Text91.SelectionStart - 1, 1) = " " Then
                         Select Case Asc(e.KeyChar)
                             Case 97 To 122, 228, 246, 252 'a-z,ä,ö,ü
                                 e.Handled = True
-                                Text91.Text = Text91.Text & e.KeyChar.ToString.ToUpper
-                                Text91.SelectionStart = Text91.Text.Length
+                                Dim iPos As Integer = Text91.SelectionStart
+                                Text91.Text = Text91.Text.Remove(iPos, Text91.SelectionLength).Insert(iPos, e.KeyChar.ToString.ToUpper)
+                                Text91.SelectionStart = iPos + 1
                             Case Else
                         End Select
                     End If
@@ -434,12 +445,13 @@ Partial Public Class Form2
                         Case Else
                     End Select
                 Else
-                    If Text92.Text.Length > 1 And Text92.Text.Substring(Text92.Text.Length - 1, 1) = " " Then
+                    If Text92.SelectionStart > 1 AndAlso Text92.Text.Substring(Text92.SelectionStart - 1, 1) = " " Then
                         Select Case Asc(e.KeyChar)
                             Case 97 To 122, 228, 246, 252 'a-z,ä,ö,ü
                                 e.Handled = True
-                                Text92.Text = Text92.Text & e.KeyChar.ToString.ToUpper
-                                Text92.SelectionStart = Text92.Text.Length
+                                Dim iPos As Integer = Text92.SelectionStart
+                                Text92.Text = Text92.Text.Remove(iPos, Text92.SelectionLength).Insert(iPos, e.KeyChar.ToString.ToUpper)
+                                Text92.SelectionStart = iPos + 1
                             Case Else
                         End Select
                     End If
@@ -469,12 +481,13 @@ Partial Public Class Form2
                         Case Else
                     End Select
                 Else
-                    If Text93.Text.Length > 1 And Text93.Text.Substring(Text93.Text.Length - 1, 1) = " " Then
+                    If Text93.SelectionStart > 1 AndAlso Text93.Text.Substring(Text93.SelectionStart - 1, 1) = " " Then
                         Select Case Asc(e.KeyChar)
                             Case 97 To 122, 228, 246, 252 'a-z,ä,ö,ü
                                 e.Handled = True
-                                Text93.Text = Text93.Text & e.KeyChar.ToString.ToUpper
-                                Text93.SelectionStart = Text93.Text.Length
+                                Dim iPos As Integer = Text93.SelectionStart
+                                Text93.Text = Text93.Text.Remove(iPos, Text93.SelectionLength).Insert(iPos, e.KeyChar.ToString.ToUpper)
+                                Text93.SelectionStart = iPos + 1
                             Case Else
                         End Select
                     End If
@@ -504,12 +517,13 @@ Partial Public Class Form2
                         Case Else
                     End Select
                 Else
-                    If Text94.Text.Length > 1 And Text94.Text.Substring(Text94.Text.Length - 1, 1) = " " Then
+                    If Text94.SelectionStart > 1 AndAlso Text94.Text.Substring(Text94.SelectionStart - 1, 1) = " " Then
                         Select Case Asc(e.KeyChar)
                             Case 97 To 122, 228, 246, 252 'a-z,ä,ö,ü
                                 e.Handled = True
-                                Text94.Text = Text94.Text & e.KeyChar.ToString.ToUpper
-                                Text94.SelectionStart = Text94.Text.Length
+                                Dim iPos As Integer = Text94.SelectionStart
+                                Text94.Text = Text94.Text.Remove(iPos, Text94.SelectionLength).Insert(iPos, e.KeyChar.ToString.ToUpper)
+                                Text94.SelectionStart = iPos + 1
                             Case Else
                         End Select
                     End If
@@ -540,12 +554,13 @@ Partial Public Class Form2
                         Case Else
                     End Select
                 Else
-                    If Text95.Text.Length > 1 And Text95.Text.Substring(Text95.Text.Length - 1, 1) = " " Then
+                    If Text95.SelectionStart > 1 AndAlso Text95.Text.Substring(Text95.SelectionStart - 1, 1) = " " Then
                         Select Case Asc(e.KeyChar)
                             Case 97 To 122, 228, 246, 252 'a-z,ä,ö,ü
                                 e.Handled = True
-                                Text95.Text = Text95.Text & e.KeyChar.ToString.ToUpper
-                                Text95.SelectionStart = Text95.Text.Length
+                                Dim iPos As Integer = Text95.SelectionStart
+                                Text95.Text = Text95.Text.Remove(iPos, Text95.SelectionLength).Insert(iPos, e.KeyChar.ToString.ToUpper)
+                                Text95.SelectionStart = iPos + 1
                             Case Else
                         End Select
                     End If
