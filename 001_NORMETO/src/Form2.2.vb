@@ -7,9 +7,9 @@ Partial Public Class Form2
         Dim doIt As Boolean = True
         Debug.Print("               ")
         Debug.Print(" |" & System.Reflection.MethodInfo.GetCurrentMethod.Name)
-        ' From here until On Error GoTo 0, a failing step is skipped and loading carries on with
-        ' the next line.
-        On Error Resume Next
+        ' From here until On Error GoTo 0, a failing step stops loading, shows a message and
+        ' closes the form.
+        On Error GoTo LoadFehler
 
         Me.Width = ASet.f2_Width
         Me.Height = ASet.f2_Height
@@ -156,6 +156,14 @@ Partial Public Class Form2
         TimerStart.Enabled = True
         Form1.Cursor = Cursors.Default
         On Error GoTo 0
+        Exit Sub
+LoadFehler:
+        Form1.Cursor = Cursors.Default
+        Me.Cursor = Cursors.Default
+        MSG_SHOW(Me, 1, 3, 1, "Der Datensatz konnte nicht geladen werden." & vbCrLf & Err.Description, "")
+        ' FormClosing cancels every close until isStartFull is set, and no discard question is due.
+        isStartFull = True : But_NoQuestion_Closing = True
+        Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
     End Sub
     Private Sub Form2_Load_Plus()
 
