@@ -422,7 +422,7 @@ Partial Public Class Form2
     End Sub
 
     Private Sub Text66_LostFocus(sender As Object, e As EventArgs) Handles Text66.LostFocus
-        Lab_Other.Visible = False
+        Lab_Lnk.Visible = False
     End Sub
 
     Private Sub Text66_GotFocus(sender As Object, e As EventArgs) Handles Text66.GotFocus
