@@ -95,13 +95,18 @@ Partial Public Class Form2
 #End Region
 
 #Region "/ FotoLabel kurz aufleuchten lassen, wenn neues Fotos angefügt wird /"
+    Private AniF_Run As Integer
+
     Private Async Sub Animation_AddFoto()
         ' Shows the label after 400 ms, hides it after 1000 ms. AniF_Exit is only checked after a
         ' phase, so stopping can take up to 1 s.
         LabLeft.Visible = False
+        AniF_Run = AniF_Run + 1
+        Dim myRun As Integer = AniF_Run
         Do
             If AniF_ZZ = True Then
                 Await Task.Delay(400)
+                If myRun <> AniF_Run Then Exit Do
                 LabLeft.Visible = True
                 AniF_ZZ = False
                 If AniF_Exit = True Then
@@ -110,6 +115,7 @@ Partial Public Class Form2
                 End If
             Else
                 Await Task.Delay(1000)
+                If myRun <> AniF_Run Then Exit Do
                 AniF_ZZ = True
                 LabLeft.Visible = False
                 If AniF_Exit = True Then
@@ -186,7 +192,7 @@ Partial Public Class Form2
                 If FFAnz >= 2000 Then Exit For      ' maximale ListbookCount
                 If FotoListFolderESC = True Then Exit For
             Next
-            If FFAnz > 1 Then
+            If FFAnz > 0 Then
                 Dim MerkNL(FFAnz) As String
                 Dim MerkNlDate(FFAnz) As DateTime
                 Dim MerkNL_length(FFAnz) As Long
