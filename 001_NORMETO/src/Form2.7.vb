@@ -191,7 +191,7 @@ Partial Public Class Form2
     End Sub
 
     Private Sub ListLnk_BeforeLabelEdit(sender As Object, e As LabelEditEventArgs) Handles ListLnk.BeforeLabelEdit
-        LinkRen = e.Label
+        LinkRen = ListLnk.Items.Item(e.Item).Text
         ' The rename button stays disabled while a label edit is in progress and is re-enabled in
         ' AfterLabelEdit.
         But_LnkRen.Enabled = False
@@ -200,7 +200,7 @@ Partial Public Class Form2
     Private Sub ListLnk_AfterLabelEdit(sender As Object, e As LabelEditEventArgs) Handles ListLnk.AfterLabelEdit
         ' Only a changed label marks the links as edited and enables OK; an unchanged label
         ' cancels the edit.
-        If LinkRen <> e.Label Then
+        If e.Label IsNot Nothing AndAlso LinkRen <> e.Label Then
             LinkEdit = True
             But_OK_AN()
             ListLnk.Refresh()
