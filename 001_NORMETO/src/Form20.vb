@@ -218,7 +218,7 @@ Public Class Form20
             a = ListView1.Items.Count - 1
             ' b ends as the one-based position of the last row equal to the typed text, or 0.
             For Z As Integer = 0 To a
-                If ListView1.Items.Item(Z).SubItems(0).Text = TextEdit.Text Then b = Z + 1
+                If ListView1.Items.Item(Z).SubItems(0).Text = TextEdit.Text.Trim() Then b = Z + 1
             Next
             If b > 0 Then
                 ListView1.Items(b - 1).Selected = True
@@ -268,7 +268,7 @@ Public Class Form20
             ' text that no other row already has.
             If Lindex > 0 And Lindex <= ListView1.Items.Count Then
                 For a = 0 To Me.ListView1.Items.Count - 1
-                    If ListView1.Items.Item(a).Text = TextEdit.Text Then
+                    If ListView1.Items.Item(a).Text = TextEdit.Text.Trim() Then
                         b = a + 1
                         Exit For
                     End If
@@ -286,7 +286,7 @@ Public Class Form20
                     But_Add.Enabled = False
                 End If
             Else
-                But_Add.Enabled = True
+                But_Add.Enabled = ListView1.Items.Count <= 9
                 But_Edit.Enabled = False
             End If
         Else
@@ -313,7 +313,7 @@ Public Class Form20
         ' entry.
         If Asc(e.KeyChar) = 34 Then e.Handled = True
         If Asc(e.KeyChar) = 59 Then e.Handled = True
-        If Asc(e.KeyChar) = 13 Then Call Intern_ButAdd()
+        If Asc(e.KeyChar) = 13 And But_Add.Enabled Then Call Intern_ButAdd()
     End Sub
     ''' <summary>
     ''' When the selection moves, the old row's deselect event fires before the new row's select, so
