@@ -307,10 +307,13 @@ Partial Public Class Form21
             ' The folder is remembered as soon as the dialog is confirmed, even if the save below
             ' fails.
             ASet.f2_FotoFolder = Path.GetDirectoryName(SaveDialog.FileName)
-            Dim Img As Image = Image.FromStream(New MemoryStream(DATA(DataIndex).FotoBytes))
+            Dim FotoStream As New MemoryStream(DATA(DataIndex).FotoBytes)
+            Dim Img As Image = Image.FromStream(FotoStream)
             ' The photo is decoded from the stored bytes and always written as JPEG, whatever
             ' format the bytes hold.
             Img.Save(SaveDialog.FileName, Imaging.ImageFormat.Jpeg)
+            Img.Dispose()
+            FotoStream.Dispose()
             If ASet.f7_chkMarkExplorer = True Then OpenDocument_Mark(SaveDialog.FileName)
         End If
         ' Err.Number is only set when a step after the dialog failed; a cancelled dialog shows no
@@ -438,7 +441,10 @@ Partial Public Class Form21
             FileOpen(fnr, SaveDialog.FileName, OpenMode.Binary, OpenAccess.Write)
             FilePut(fnr, fCopy)
             FileClose(fnr)
-            If ASet.f7_chkMarkExplorer = True Then OpenDocument(SaveDialog.FileName, False)
+            If ASet.f7_chkMarkExplorer = True Then OpenDocument_Mark(SaveDialog.FileName)
+        End If
+        If Err.Number > 0 Then
+            MSG_SHOW(Me, 1, 3, 1, "Die Liste " & ANF & SaveDialog.FileName & ANF & " konnte nicht korrekt gespeichert werden.", "")
         End If
 
         On Error GoTo 0
