@@ -92,16 +92,15 @@ Partial Public Class Form21
             ' counted, and most sections below are skipped.
             For i = 1 To DataSumme
                 If DATA(i).FotoBytes IsNot Nothing Then
-                    ' UBound is the highest index, one less than the byte count, so a 1,000-byte
-                    ' photo adds 999 to iii. SafeFiiles counts the records that hold a photo at
-                    ' all.
-                    iii = iii + UBound(DATA(i).FotoBytes)
+                    ' Length is the byte count, so a 1,000-byte photo adds 1,000 to iii.
+                    ' SafeFiiles counts the records that hold a photo at all.
+                    iii = iii + DATA(i).FotoBytes.Length
                     SafeFiiles += 1
                 End If
                 If DATA(i).DatOrdner <> "" Then
                     ' Only folders that exist right now are counted. Missing ones are reported by
                     ' the check further down.
-                    If Directory.Exists(DATA(i).DatOrdner) Then LnkAnz += 1
+                    If Directory.Exists(If(DataPortable, Replace(DATA(i).DatOrdner, "Portable:\", DataPortableLnk), DATA(i).DatOrdner)) Then LnkAnz += 1
                 End If
                 ' Records in the trash are recognised by a group path starting with "Papierkorb\",
                 ' and the test is case-sensitive. Their sizes from GetDataByteFile are added to
