@@ -21,6 +21,8 @@ Partial Public Class Form21
             With gImg
                 .DrawImage(ImageB, New Rectangle(18, 18, ImageB.Width, ImageB.Height))
             End With
+            gImg.Dispose()
+            ImageB.Dispose()
 
         End If
         FotoB = Foto_Resize(aImg)
