@@ -1,6 +1,7 @@
 Partial Public Class Form21
     Inherits System.Windows.Forms.Form
 
+    Private MenuS_NormalColor As Color = Color.Empty
 
     ''' <summary>
     ''' Fills the detail list for the record at DataIndex and colours the window from its status and
@@ -65,11 +66,14 @@ Partial Public Class Form21
                 Lab_STA.BackColor = STA_Beige
         End Select
 
-        ' Only records whose group starts with "Papierkorb\" set the grey. Otherwise MenuS keeps
-        ' whatever BackColor it already has, and the next two lines copy that colour to the tool
-        ' strip and the form.
+        ' Only records whose group starts with "Papierkorb\" set the grey. Otherwise MenuS gets
+        ' back the colour it had before the grey, and the next two lines copy that colour to the
+        ' tool strip and the form.
         If DATA(NR).GRA.StartsWith("Papierkorb\") Then
+            If MenuS.BackColor <> Color.FromArgb(204, 204, 204) Then MenuS_NormalColor = MenuS.BackColor
             MenuS.BackColor = Color.FromArgb(204, 204, 204)
+        ElseIf Not MenuS_NormalColor.IsEmpty AndAlso MenuS.BackColor = Color.FromArgb(204, 204, 204) Then
+            MenuS.BackColor = MenuS_NormalColor
         End If
         ' Must follow the recycle-bin check so the tool strip and form take the final menu colour.
         ToolS.BackColor = MenuS.BackColor
