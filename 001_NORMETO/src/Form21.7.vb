@@ -103,7 +103,9 @@ Partial Public Class Form21
         Using g = Graphics.FromImage(zielImage)
             g.Clear(FotoBox.BackColor)
             g.DrawImage(quellImage, New Rectangle(0, 0, quellImage.Width, quellImage.Height))
-            g.FillRectangle(New SolidBrush(Color.FromArgb(fRGB, FotoBox.BackColor)), New Rectangle(0, 0, quellImage.Width, quellImage.Height))
+            Using br As New SolidBrush(Color.FromArgb(fRGB, FotoBox.BackColor))
+                g.FillRectangle(br, New Rectangle(0, 0, quellImage.Width, quellImage.Height))
+            End Using
         End Using
 
         ' Any error raised under Resume Next, including a bad fRGB, gives the placeholder picture
