@@ -10,6 +10,7 @@ Public Class Form28
     Private Edit_Rotate As Integer
     Private Ani_Exit As Boolean
     Private Ani_ZZ As Boolean
+    Private Ani_Gen As Integer
     Private ClipSet As Boolean '  MARK IMG
     ''' <summary>
     ''' Drag anchor in FotoBox client coordinates.
@@ -474,6 +475,7 @@ Public Class Form28
             Cut_Img = Nothing
 
             Ani_Exit = True
+            ClipSet = False
 
             FotoBox.Refresh()
 
@@ -568,6 +570,8 @@ Public Class Form28
             dash.DashPattern = dashValues
 
             circle.DrawRectangle(dash, Biat)
+            dash.Dispose()
+            circle.Dispose()
 
         End If
 
@@ -686,6 +690,8 @@ Public Class Form28
                 Dim pn As New Pen(Color.DarkOrange, 2)
                 Dim gx As Graphics = FotoBox.CreateGraphics()
                 gx.DrawRectangle(pn, Band)
+                gx.Dispose()
+                pn.Dispose()
 
                 ' Band is reused: from here it holds the region in image pixels, not box pixels.
                 ' Example with the numbers above: scale 1000 / 622 = 1.608, so oL - PBL = 100 and
@@ -793,21 +799,26 @@ Public Class Form28
 
     Private Async Sub Animation_Cut()
 
+        Ani_Gen += 1
+        Dim MyGen As Integer = Ani_Gen
+
         LabCut.Visible = False
 
         ' Ani_Exit is only checked between the 400 ms waits, so the blinking stops up to one step
         ' later.
-        Do Until Ani_Exit = True
+        Do Until Ani_Exit = True Or MyGen <> Ani_Gen
 
             If Ani_ZZ = True Then
 
                 Await Task.Delay(400)
+                If MyGen <> Ani_Gen Then Exit Sub
                 LabCut.Visible = True
                 Ani_ZZ = False
 
             Else
 
                 Await Task.Delay(400)
+                If MyGen <> Ani_Gen Then Exit Sub
                 Ani_ZZ = True
                 LabCut.Visible = False
 
