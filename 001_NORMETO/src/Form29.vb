@@ -123,7 +123,9 @@ Public Class Form29
         ' Each change starts again from MerkImage, not from the photo currently shown, so changes
         ' never stack. Dividing by 100 maps the slider range -100..100 onto -1..1 (50 gives 0.5).
         ' The hidden third bar stays at 1000, so gamma is 1.0.
+        Dim OldImage As Image = NORMETO.Form28.FotoBox.Image
         NORMETO.Form28.FotoBox.Image = SetFoto_Gamma(MerkImage, Me.HScrollBar1.Value / 100, Me.HScrollBar2.Value / 100, Me.HScrollBar3.Value / 1000)
+        If OldImage IsNot Nothing AndAlso OldImage IsNot MerkImage AndAlso OldImage IsNot NORMETO.Form28.FotoBox.Image Then OldImage.Dispose()
         Me.Lab1.Text = Me.HScrollBar1.Value.ToString
         Me.Lab2.Text = Me.HScrollBar2.Value.ToString
         ' OK becomes available after the first change. Reset is enabled only while a slider is off
