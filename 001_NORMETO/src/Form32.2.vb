@@ -91,9 +91,9 @@ Partial Public Class Form32
         ' The start panel appears only when no entries exist. It is placed 40 pixels above
         ' centre.
         If sAnz = 0 Then
-            PanelStart.Top = CInt((Me.ClientSize.Height / 2) - (PanelFav.Height / 2))
+            PanelStart.Top = CInt((Me.ClientSize.Height / 2) - (PanelStart.Height / 2))
             PanelStart.Top -= 40
-            PanelStart.Left = CInt((Me.ClientSize.Width / 2) - (PanelFav.Width / 2))
+            PanelStart.Left = CInt((Me.ClientSize.Width / 2) - (PanelStart.Width / 2))
             PanelStart.Visible = True
         End If
 
