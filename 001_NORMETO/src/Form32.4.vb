@@ -61,6 +61,7 @@ Partial Public Class Form32
 
                             Dim cString As String
                             Dim fh As String = ";"
+                            Err.Clear()
                             If System.IO.File.Exists(pDatei) = True Then System.IO.File.Delete(pDatei)
                             Dim fStream As New System.IO.FileStream(pDatei, System.IO.FileMode.Create)
                             ' On .NET Framework, Encoding.Default is the system ANSI code page.
@@ -107,9 +108,12 @@ Partial Public Class Form32
                                         ' The stored bytes are re-encoded as PNG whatever their
                                         ' format. Base64 without line breaks keeps each icon on
                                         ' the same CSV line.
-                                        iImages = Image.FromStream(New System.IO.MemoryStream(Safe(k).sBytes))
+                                        Dim SourceMemory As New System.IO.MemoryStream(Safe(k).sBytes)
+                                        iImages = Image.FromStream(SourceMemory)
 
                                         iImages.Save(ImageMemory, System.Drawing.Imaging.ImageFormat.Png)
+                                        iImages.Dispose()
+                                        SourceMemory.Dispose()
                                         Dim bArray() As Byte = ImageMemory.ToArray()
 
                                         If bArray.Length > 0 Then
@@ -137,7 +141,7 @@ Partial Public Class Form32
                             xWriter.Close()
 
                             'Test ob File vorhanden:
-                            If IO.File.Exists(pDatei) = True Then
+                            If IO.File.Exists(pDatei) = True And Err().Number = 0 Then
                                 ' SetAttributes replaces all attributes, so the file ends up with
                                 ' only Archive set.
                                 System.IO.File.SetAttributes(pDatei, System.IO.FileAttributes.Archive)
@@ -145,8 +149,8 @@ Partial Public Class Form32
                             Else
                                 'Nicht vorhanden, ERROR:
                                 If Err().Number > 0 Then
-                                    ' This branch only runs when the file does not exist and an
-                                    ' error was recorded.
+                                    ' This branch runs when an error was recorded, whether or not
+                                    ' the file exists.
                                     SafeDelete(pDatei)
                                     MSG_SHOW(Me, 1, 3, 1, "Der Export konnte nicht korrekt abgeschlossen werden.", "")
                                 End If
@@ -186,12 +190,13 @@ Partial Public Class Form32
 
                             Dim cString As String
                             ' Chrome format writes only name, url, username and password,
-                            ' comma-separated and unquoted. The column layout therefore depends on
-                            ' the values containing no comma or line break.
+                            ' comma-separated. Values with a comma, quote or line break are
+                            ' quoted so the column layout is kept.
                             Dim fh As String = ","
+                            Err.Clear()
                             If System.IO.File.Exists(pDatei) = True Then System.IO.File.Delete(pDatei)
                             Dim fStream As New System.IO.FileStream(pDatei, System.IO.FileMode.Create)
-                            Dim xWriter As New System.IO.StreamWriter(fStream, System.Text.Encoding.Default)
+                            Dim xWriter As New System.IO.StreamWriter(fStream, New System.Text.UTF8Encoding(False))
                             xWriter.NewLine = vbCrLf
 
                             'Überschrift:
@@ -199,10 +204,10 @@ Partial Public Class Form32
                             xWriter.WriteLine(cString)
 
                             For k = 1 To sAnz
-                                cString = Safe(k).sName & fh &
-                                    Safe(k).sUrl & fh &
-                                    Safe(k).SUser & fh &
-                                    SecureToString(Safe(k).sPass, 0)
+                                cString = CsvField(Safe(k).sName) & fh &
+                                    CsvField(Safe(k).sUrl) & fh &
+                                    CsvField(Safe(k).SUser) & fh &
+                                    CsvField(SecureToString(Safe(k).sPass, 0))
 
                                 xWriter.WriteLine(cString)
 
@@ -211,7 +216,7 @@ Partial Public Class Form32
                             xWriter.Close()
 
                             'Test ob File vorhanden:
-                            If IO.File.Exists(pDatei) = True Then
+                            If IO.File.Exists(pDatei) = True And Err().Number = 0 Then
                                 System.IO.File.SetAttributes(pDatei, System.IO.FileAttributes.Archive)
                                 OpenDocument_Mark(pDatei)
                             Else
@@ -229,6 +234,14 @@ Partial Public Class Form32
         End If
         On Error GoTo 0
     End Sub
+
+    Private Function CsvField(ByVal xValue As String) As String
+        If xValue Is Nothing Then Return ""
+        If xValue.IndexOfAny(New Char() {","c, """"c, ControlChars.Cr, ControlChars.Lf}) >= 0 Then
+            Return """" & xValue.Replace("""", """""") & """"
+        End If
+        Return xValue
+    End Function
 
     ''' <summary>
     ''' sEDate and FavNET are not reset and keep their previous values.
@@ -447,6 +460,7 @@ Partial Public Class Form32
         If My.Computer.Network.Ping(ff, 1000) Then
             ' The arguments mean no credentials, no progress UI, a 500 ms timeout, and overwrite
             ' allowed. Success is only detected through Err under Resume Next.
+            Err.Clear()
             My.Computer.Network.DownloadFile(IconUrl, Iconfile, "", "", False, 500, True)
             'Test-Err():
             If Err().Number = 0 Then
@@ -455,6 +469,7 @@ Partial Public Class Form32
                 Safe(xID).sBytes = Nothing
             End If
         Else
+            Err.Clear()
             My.Computer.Network.DownloadFile(IconUrl, Iconfile, "", "", False, 500, True)
             'Test-Err():
             If Err().Number = 0 Then
@@ -463,6 +478,7 @@ Partial Public Class Form32
                 Safe(xID).sBytes = Nothing
             End If
         End If
+        SafeDelete(Iconfile)
         On Error GoTo 0
     End Sub
 
@@ -489,6 +505,7 @@ Partial Public Class Form32
                     'Test der Funktion: Speicherung des Eigenschaftswertes:
                     If Err().Number = 0 And Not ImageMemory Is Nothing And Not iIcon Is Nothing Then Safe(xDD).sBytes = Favicon_Resize(ImageMemory.ToArray())
                     ImageMemory.Close()
+                    tBMP.Dispose()
 
                     ' If no usable icon came back, the entry stores the safe_Null image as PNG, so
                     ' it still ends up with bytes. In that case Pic_Url stays empty.
