@@ -199,6 +199,7 @@ Partial Public Class Form32
             l.PageUnit = GraphicsUnit.Pixel
             Dim q As Integer
             q = l.MeasureString(ListSafe.Items(i).SubItems(xCol).Text, ListSafe.Font).Width
+            l.Dispose()
             If q > colmax Then
                 colmax = q
             End If
@@ -615,6 +616,7 @@ Partial Public Class Form32
             l.PageUnit = GraphicsUnit.Pixel
             Dim q As Integer
             q = l.MeasureString(ListCat.Items(i).Text, ListCat.Font).Width
+            l.Dispose()
             If q > colmax Then
                 colmax = q
             End If
