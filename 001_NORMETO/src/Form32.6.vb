@@ -554,7 +554,7 @@ Partial Public Class Form32
                 If Not TT.Text.Length > 60 Then
                     LabAni.Text = TT.Text.Replace(vbNewLine, " ")
                 Else
-                    LabAni.Text = TT.Text.Replace(vbNewLine, " ").Substring(0, 55)
+                    LabAni.Text = Strings.Left(TT.Text.Replace(vbNewLine, " "), 55)
                 End If
                 Dim ClipText As String = TT.Text
                 Clipboard.SetText(ClipText)
@@ -577,6 +577,7 @@ Partial Public Class Form32
                     Dim Pix As Integer
                     Do
                         Await Task.Delay(20)
+                        Anz += 1
                         Schritt = Anz
                         Select Case Schritt
                             Case 1 To 4
@@ -588,7 +589,7 @@ Partial Public Class Form32
                         End Select
                         LabAni.Top += Pix
                         If Pix < 40 Then
-                            LabAni.Left = xDiff - CInt(xDiff / yDiff * (LabAni.Top - yStart))
+                            LabAni.Left = xDiff + xStart - CInt(xDiff / yDiff * (LabAni.Top - yStart))
                         Else
                             ' Straight-line path from the label's start towards xStart. With start
                             ' Left 200, xStart 20 and yDiff 90, the label is at Left 120 after 40
