@@ -425,7 +425,7 @@ Public Class Form33
             Case True
                 SafeO.sName = TB1.Text.Trim
                 SafeO.SUser = TB2.Text.Trim
-                SafeO.sPass = StringToSecure(TB3.Text.Trim)
+                SafeO.sPass = StringToSecure(TB3.Text)
                 SafeO.sUrl = TB4.Text.Trim
                 SafeO.sInfo = TB5.Text.Trim
                 SafeO.sGDate = Format(Now(), "dd.MM.yyyy HH:mm")
@@ -620,6 +620,7 @@ Public Class Form33
             gfx.PageUnit = Drawing.GraphicsUnit.Pixel
 
             xB = CInt(gfx.MeasureString(ListK.Items(A).SubItems(xCol).Text, ListK.Font).Width)
+            gfx.Dispose()
             If xB > xX Then xX = xB
         Next
 
