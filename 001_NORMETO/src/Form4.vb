@@ -200,11 +200,9 @@ Public Class Form4
         Grund.ASet.f4_VcfOne = CheckVcf_OneFile.Checked
         Grund.ASet.f4_ListView = ListData.View
 
-        ' The list position is stored 1-based. When the VCF combo is hidden, 2 is stored.
+        ' The list position is stored 1-based. When the VCF combo is hidden, the stored value is kept.
         If ComboVcf_ID.Visible And ComboVcf_ID.Items.Count > 0 Then
             Grund.ASet.f4_VcfArt = (ComboVcf_ID.SelectedIndex + 1)
-        Else
-            Grund.ASet.f4_VcfArt = 2
         End If
 
         'Trennzeichen für CSV Export in Einstellungen speichern
@@ -221,9 +219,6 @@ Public Class Form4
                     Grund.ASet.f4_CsvTrenner = ComboTrenner.Text.Replace("Trennzeichen ", "")
             End Select
 
-        Else
-            ' An empty combo text means the CSV combo was never filled, so semicolon is stored.
-            Grund.ASet.f4_CsvTrenner = ";"
         End If
 
     End Sub
@@ -1152,7 +1147,7 @@ Public Class Form4
         If ListData.Items.Count > 0 Then
             ' Replacing the whole database is offered only when both the database and the import
             ' hold records and the file name does not contain ".vcf".
-            If Grund.Form4View = True And Grund.DataSumme > 0 And Grund.IMPOAnz > 0 And Grund.Form4FileImport.Contains(".vcf") = False Then But_Ad3.Visible = True
+            If Grund.Form4View = True And Grund.DataSumme > 0 And Grund.IMPOAnz > 0 And Grund.Form4FileImport.ToLower.Contains(".vcf") = False Then But_Ad3.Visible = True
             ListData.AutoResizeColumns(ColumnHeaderAutoResizeStyle.ColumnContent)
             ListData.AutoResizeColumns(ColumnHeaderAutoResizeStyle.HeaderSize)
         End If
@@ -1567,7 +1562,7 @@ Public Class Form4
 
         Dim nwidth As Integer
 
-        If AniRun Then AniRun = False : Exit Sub
+        If AniRun Then Exit Sub
 
         AniRun = True
 
