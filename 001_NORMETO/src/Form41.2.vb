@@ -189,7 +189,7 @@ Partial Public Class Form41
         On Error Resume Next
         FristLineGetString_CSV_Safe = ""
         Dim fline As String()
-        fline = My.Computer.FileSystem.ReadAllText(cfilename, System.Text.Encoding.Default).Split(vbCrLf)
+        fline = My.Computer.FileSystem.ReadAllText(cfilename, System.Text.Encoding.Default).Split(New String() {vbCrLf}, StringSplitOptions.None)
         If fline(0) IsNot Nothing Then
             ' If both "," and ";" occur in the first line, ";" wins. If neither occurs,
             ' TrennZeichen keeps its earlier value.
