@@ -189,7 +189,8 @@ Partial Public Class Form41
         inhalt = My.Computer.FileSystem.ReadAllText(cfilename, enc)
         ' Skips the header plus the two-character line break after it, since Mid is 1-based. For a
         ' 3-character header the body starts at character 6.
-        inhalt = Mid(inhalt, FirstLine.Length + 3, inhalt.Length - FirstLine.Length - 3)
+        inhalt = Mid(inhalt, FirstLine.Length + 3, inhalt.Length - FirstLine.Length - 2)
+        If inhalt <> "" And Not inhalt.EndsWith(vbCr) And Not inhalt.EndsWith(vbLf) Then inhalt &= vbCr
         y = inhalt.Length
         For s = 1 To y
             zeichen = ""
@@ -293,7 +294,7 @@ Partial Public Class Form41
                     ' CInt raises on non-numeric text. Under Resume Next, Err stays set, so this
                     ' row returns False and the import stops after it. The same applies to invalid
                     ' Base64 in the Icon column.
-                    Grund.SafeImpo(x).FavNET = CInt(Delete_Characters(fdata(s).BEZ))
+                    If Delete_Characters(fdata(s).BEZ) <> "" Then Grund.SafeImpo(x).FavNET = CInt(Delete_Characters(fdata(s).BEZ))
                 Case 12
                     Grund.SafeImpo(x).sCat = Delete_Characters(fdata(s).BEZ)
                 Case 13
@@ -347,12 +348,12 @@ Partial Public Class Form41
     End Function
 
     ''' <summary>
-    ''' Splitting on CR alone leaves a leading LF on every line after the first.
+    ''' Lines are split at CR LF, so no line keeps a stray LF.
     ''' </summary>
     Private Function FristLineGetString_CSV_Default(cfilename As String, cline As Integer) As String
         On Error Resume Next
         FristLineGetString_CSV_Default = ""
-        Dim zeilen() As String = My.Computer.FileSystem.ReadAllText(cfilename, System.Text.Encoding.Default).Split(ControlChars.Cr)
+        Dim zeilen() As String = My.Computer.FileSystem.ReadAllText(cfilename, System.Text.Encoding.Default).Split(New String() {vbCrLf}, StringSplitOptions.None)
         If zeilen(0) IsNot Nothing Then
             If zeilen(0).Contains(",") Then
                 TrennZeichen = ","
