@@ -39,6 +39,7 @@ Partial Public Class Form41
         Next i
 
         rR = My.Computer.FileSystem.ReadAllText(cfilename, System.Text.Encoding.Default)
+        If rR.Length > FirstLine.Length + 2 And Not (rR.EndsWith(vbCr) Or rR.EndsWith(vbLf)) Then rR = rR & vbCrLf
 
         ' Mid is 1-based, so starting at FirstLine.Length + 3 skips the header and its CR LF. The
         ' length leaves off the final character, so a file ending in CR LF loses only its LF.
@@ -64,8 +65,8 @@ Partial Public Class Form41
                 If rANF = True Then
                     rWert = rWert & rX
                 Else
-                    ' Only a CR ends a row. A last row without a CR is never passed to
-                    ' CSVReadFile_SetData_Default.
+                    ' Only a CR ends a row. A file without a closing line break gets a CR LF
+                    ' appended on reading, so its last row is passed to CSVReadFile_SetData_Default.
                     If rX = vbCr Then 'ENTER
                         j += 1
                         If j <= rAnz Or i = rLaenge Then
