@@ -14,6 +14,7 @@ Partial Public Class Form41
 
     Public Sub New()
         InitializeComponent()
+        Me.KeyPreview = True
     End Sub
 
     'Das Formular überschreibt den Löschvorgang, um die Komponentenliste zu bereinigen.
