@@ -584,6 +584,8 @@ Public Class Form5
         ' opened only then.
         If Err.Number = 0 Then
             OpenDocument(FileGeb, False)
+        Else
+            MSG_SHOW(Me, 1, 3, 1, "Die Datei " & ANF & FileGeb & ANF & " konnte nicht gespeichert werden! " & Err.Description, "")
         End If
         On Error GoTo 0
     End Sub
