@@ -467,11 +467,11 @@ Public Class Form51
 
                     ' Key slot 0 holds 0, while a yyyymmdd key such as 19801224 is larger, so
                     ' GEBView(0) stays first.
-                    Dim strArray(vGEB) As Single
+                    Dim strArray(vGEB) As Integer
                     Dim i As Integer
 
                     For i = 1 To vGEB
-                        strArray(i) = GEBView(i).GebDat
+                        strArray(i) = CInt(Mid(GEBView(i).GebTag, 7, 4) & Mid(GEBView(i).GebTag, 4, 2) & Mid(GEBView(i).GebTag, 1, 2))
                     Next
 
                     Array.Sort(strArray, GEBView)
@@ -812,7 +812,12 @@ Public Class Form51
         TextLine = ""
         sw.Close()
 
-        If Err.Number = 0 Then OpenDocument(FileGeb, False)
+        If Err.Number = 0 Then
+            OpenDocument(FileGeb, False)
+        Else
+            File.Delete(FileGeb)
+            MSG_SHOW(Me, 1, 3, 1, "Die Datei " & ANF & FileGeb & ANF & " konnte nicht gespeichert werden!", "")
+        End If
 
         On Error GoTo 0
 
