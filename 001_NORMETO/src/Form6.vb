@@ -90,6 +90,7 @@ Public Class Form6
         End Using
         Me.BackgroundImage = bmp
         bmp = Nothing
+        _borderPen1.Dispose()
 
         On Error GoTo 0
     End Sub
