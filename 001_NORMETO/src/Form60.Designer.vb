@@ -130,7 +130,7 @@ Partial Class Form60
         Me.Textbox1.ForeColor = System.Drawing.Color.RoyalBlue
         Me.Textbox1.Location = New System.Drawing.Point(75, 36)
         Me.Textbox1.MaxLength = 256
-        Me.Textbox1.Multiline = True
+        Me.Textbox1.Multiline = False
         Me.Textbox1.Name = "Textbox1"
         Me.Textbox1.PasswordChar = Global.Microsoft.VisualBasic.ChrW(42)
         Me.Textbox1.ShortcutsEnabled = False
