@@ -338,7 +338,7 @@ Public Class Form60
             If Grund.Form60USBKeyFile = True Then
                 If Textbox1.Text.Length > 7 Then Call Intern_OpenKeyFile_Dialog()
             Else
-                Call Intern_OK()
+                If Grund.AesOpenForm6 = False OrElse Textbox1.TextLength > 7 Then Call Intern_OK()
             End If
         End If
     End Sub
