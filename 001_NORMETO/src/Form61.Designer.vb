@@ -69,7 +69,7 @@ Partial Class Form61
         Me.TextBox1.ForeColor = System.Drawing.Color.Black
         Me.TextBox1.Location = New System.Drawing.Point(56, 27)
         Me.TextBox1.MaxLength = 256
-        Me.TextBox1.Multiline = True
+        Me.TextBox1.Multiline = False
         Me.TextBox1.Name = "TextBox1"
         Me.TextBox1.PasswordChar = Global.Microsoft.VisualBasic.ChrW(42)
         Me.TextBox1.Size = New System.Drawing.Size(342, 20)
@@ -84,7 +84,7 @@ Partial Class Form61
         Me.TextBox2.ForeColor = System.Drawing.Color.Black
         Me.TextBox2.Location = New System.Drawing.Point(56, 83)
         Me.TextBox2.MaxLength = 256
-        Me.TextBox2.Multiline = True
+        Me.TextBox2.Multiline = False
         Me.TextBox2.Name = "TextBox2"
         Me.TextBox2.PasswordChar = Global.Microsoft.VisualBasic.ChrW(42)
         Me.TextBox2.Size = New System.Drawing.Size(342, 20)
