@@ -455,6 +455,7 @@ Partial Public Class Form7
                     Grund.DataPassPP = Grund.StringToSecure("")
                     If Grund.SecurePP IsNot Nothing Then
                         Grund.SecurePP.Dispose()
+                        Grund.SecurePP = Nothing
                     End If
                 End If
             End If
