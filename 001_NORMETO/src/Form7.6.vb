@@ -250,14 +250,13 @@ Partial Public Class Form7
                     ComboFeld5.Text = "Standard"
                     ComboFeld6.Text = "Standard"
 
-                    ' The group-index reset also sets CoFeld1-6, to "Ausblenden", so both pages
-                    ' write the same controls.
-                    CoFeld1.Text = "vor"
-                    CoFeld2.Text = "vor"
-                    CoFeld3.Text = "vor"
-                    CoFeld4.Text = "vor"
-                    CoFeld5.Text = "vor"
-                    CoFeld6.Text = "vor"
+                    ' The position combos ComboPos1-6 are set back to "vor".
+                    ComboPos1.Text = "vor"
+                    ComboPos2.Text = "vor"
+                    ComboPos3.Text = "vor"
+                    ComboPos4.Text = "vor"
+                    ComboPos5.Text = "vor"
+                    ComboPos6.Text = "vor"
 
                     ComboFeld1.Visible = False
                     ComboFeld2.Visible = False
