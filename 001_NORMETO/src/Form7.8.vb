@@ -112,7 +112,7 @@ Partial Public Class Form7
 		' at y = x * 16, so "Quadrat" (x = 3) is read from y = 48.
 		Dim r As New Rectangle(0, x * 16, 96, 16)
 		Dim bmp As New Bitmap(r.Width, r.Height)
-		Using G As Graphics = Graphics.FromImage(bmp)
+		Using G As Graphics = Graphics.FromImage(bmp), src As Image = My.Resources.allsetf7
 			With G
 				Dim rdest As New Rectangle(0, 0, r.Width, r.Height)
 				Dim rsrc As Rectangle = r
@@ -120,7 +120,7 @@ Partial Public Class Form7
 				.InterpolationMode = Drawing2D.InterpolationMode.HighQualityBicubic
 				.PixelOffsetMode = Drawing2D.PixelOffsetMode.HighQuality
 				.CompositingQuality = Drawing2D.CompositingQuality.HighQuality
-				.DrawImage(My.Resources.allsetf7, rdest, rsrc, GraphicsUnit.Pixel)
+				.DrawImage(src, rdest, rsrc, GraphicsUnit.Pixel)
 				
 			End With
 		End Using
@@ -128,11 +128,14 @@ Partial Public Class Form7
 		' With On Error Resume Next active, any failure in the lookup or the drawing leaves
 		' Err.Number set. In that case the preview shows the cross image instead of a partly drawn
 		' strip.
+		Dim oldImg As Image = SkinView.Image
 		If Err.Number = 0 Then
 			SkinView.Image = bmp
 		Else
+			bmp.Dispose()
 			SkinView.Image = My.Resources.null_16_kreuz
 		End If
+		If oldImg IsNot Nothing Then oldImg.Dispose()
 		' Restores normal error handling so errors after this point are raised again.
 		On Error GoTo 0
 	End Sub
