@@ -28,6 +28,7 @@ Public Class Form74
         ' becomes true only through OK.
         InWork = True
         Form74OK = False
+        Me.KeyPreview = True
 
         If ASet.f1_DarkMode Then
             Me.BackColor = ASet.f7_Color0
@@ -195,8 +196,12 @@ Public Class Form74
                 Case 8
                     If Not e.Label = ASet.f7_Status8 Then ChangeC += 1
             End Select
-            ' Only the most recent edit decides. An edit back to the saved value disables OK even
-            ' if other entries were changed before.
+            ' The other entries count too, so OK stays enabled while any entry differs from its
+            ' saved value.
+            Dim Saved As String() = {ASet.f7_Status0, ASet.f7_Status1, ASet.f7_Status2, ASet.f7_Status3, ASet.f7_Status4, ASet.f7_Status5, ASet.f7_Status6, ASet.f7_Status7, ASet.f7_Status8}
+            For i As Integer = 0 To 8
+                If i <> LeIndex - 1 AndAlso ListSet.Items(i).Text <> Saved(i) Then ChangeC += 1
+            Next
             If ChangeC > 0 Then
                 But_OK.Enabled = True
             Else
