@@ -246,6 +246,7 @@ Public Class Form82
         '.
         If ASet.f8_CalGeb Then
             For j = 1 To DataSumme
+                Err.Clear()
                 ' Contacts with an empty birthday, with GebChkOFF set to "Y" or in the
                 ' "Papierkorb\" group are skipped.
                 If DATA(j).Geburtstag <> "" And DATA(j).GebChkOFF <> "Y" And Not DATA(j).GRA.StartsWith("Papierkorb\") Then
@@ -263,7 +264,7 @@ Public Class Form82
                     Else
                         vglAlter = Get_ExactAge(DATA(j).Geburtstag, vglLangdatum).ToString
                     End If
-                    If vglDatum = vglGeburtstag Then
+                    If Err.Number = 0 And vglDatum = vglGeburtstag Then
                         TerminZZ += 1
                         TMinShow += 1
                         ' Image 11 is imgcal26b, the last picture added in Load.
