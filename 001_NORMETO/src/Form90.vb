@@ -117,6 +117,8 @@ Public Class Form90
             With g_xxx
                 .DrawImage(bitmapImg, New Rectangle(2, 2, 16, 16))
             End With
+            g_xxx.Dispose()
+            bitmapImg.Dispose()
 
             PictureNORMETO.Image = bitmapXXX
 
@@ -307,7 +309,7 @@ Public Class Form90
                             Vers = Vers + 1
                         ElseIf CInt(read(2)) > VSX(2) And CInt(read(1)) = VSX(1) Then
                             Vers = Vers + 1
-                        ElseIf Vers = 0 And CInt(read(3)) > VSX(3) And CInt(read(2)) = VSX(2) Then
+                        ElseIf Vers = 0 And CInt(read(3)) > VSX(3) And CInt(read(2)) = VSX(2) And CInt(read(1)) = VSX(1) Then
                             Vers = Vers + 1
                         End If
 
@@ -344,7 +346,7 @@ Public Class Form90
                             IsUpdate = True
 
                         End If
-                        IsERRUpdate = False
+                        If Err.Number = 0 Then IsERRUpdate = False
                     End If
                 End If
             End If
@@ -454,6 +456,8 @@ Public Class Form90
     Private Sub BkDownlaod_RunWorkerCompleted(sender As Object, e As RunWorkerCompletedEventArgs) Handles BkDownload.RunWorkerCompleted
         On Error Resume Next
 
+        If LabOut Then Exit Sub
+
         LabOut = False
         PanelLoad.Height = 1
         LabLoad.Visible = False
@@ -469,9 +473,13 @@ Public Class Form90
             System.Threading.Thread.Sleep(1000)
 
             Me.Cursor = Cursors.Default
-            OpenDocumentSetupUpdate(IsUpdateExeSetup)
-            Me.Close()
-            Form1.Close()
+            If OpenDocumentSetupUpdate(IsUpdateExeSetup) Then
+                Me.Close()
+                Form1.Close()
+            Else
+                But_Update.Text = "Update konnte nicht gestartet werden. Versuchen Sie es bitte später erneut."
+                But_Update.Tag = 0
+            End If
 
         Else
 
