@@ -489,7 +489,7 @@ Partial Public Class Form99
             Else
                 If Form1.Width + FormMinWidth < Screen.PrimaryScreen.WorkingArea.Width Then
                     Debug.Print("ToolS_DockRight 2")
-                    Form1.Left = Screen.PrimaryScreen.WorkingArea.Width - Form1.Width - FormMinWidth - PX
+                    Form1.Left = Screen.PrimaryScreen.WorkingArea.Width - Form1.Width - FormMinWidth + PX
                     Me.Width = FormMinWidth
                     Me.Height = Form1.Height
                     Me.Left = Form1.Left + Form1.Width - PX
