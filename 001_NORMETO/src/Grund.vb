@@ -421,7 +421,8 @@ Module Grund
         'TTyp - 0 = Normal - NORMETO Ordner 
         'TTyp - 1 = Normal - NORMETO Ordner 
 
-        Dim oldBild As Image = Image.FromStream(New IO.MemoryStream(Normeto_Bild))
+        Dim msOld As New IO.MemoryStream(Normeto_Bild)
+        Dim oldBild As Image = Image.FromStream(msOld)
         Dim newW As Integer
         Dim newH As Integer
 
@@ -476,6 +477,7 @@ Module Grund
             Foto_ResizeAs_TYP = msBild.ToArray
             msBild.Close()
             msBild.Dispose()
+            bmPhoto.Dispose()
         Else
             ' A picture that already fits comes back as the same byte array, not re-encoded as
             ' JPEG.
@@ -483,6 +485,7 @@ Module Grund
         End If
 
         oldBild.Dispose()
+        msOld.Dispose()
         ' Err stays set after On Error Resume Next skipped the failing lines, so this replaces
         ' whatever partial result was assigned.
         If Err.Number > 0 Then
@@ -550,7 +553,7 @@ Module Grund
             End Using
             ImageResizeToIconSize = bmPhoto
         Else
-            ImageResizeToIconSize = My.Resources.null_256
+            ImageResizeToIconSize = PoBitmap
         End If
         On Error GoTo 0
     End Function
@@ -716,7 +719,7 @@ Module Grund
             Dim bmIco As New Bitmap(xSize, xSize)
             Using grIco As Graphics = Graphics.FromImage(bmIco)
                 grIco.InterpolationMode = Drawing2D.InterpolationMode.HighQualityBicubic
-                grIco.DrawImage(IcoImage, 0, 0, 31, 31)
+                grIco.DrawImage(IcoImage, 0, 0, xSize, xSize)
             End Using
             Set_IcoExportMenu = bmIco
         Else
@@ -1356,9 +1359,9 @@ Module Grund
         ' TodesTag goes through CDate and is therefore read in the current culture, unlike
         ' Geburtstag.
         If TodesTag <> "" Then EndDate = CDate(TodesTag)
-        ' Geburtstag must be exactly dd.MM.yyyy after trimming. If parsing fails, GebDate stays
-        ' Date.MinValue.
-        Date.TryParseExact(Geburtstag.Trim, DateFormat, Nothing, Globalization.DateTimeStyles.None, GebDate)
+        ' Geburtstag must be exactly dd.MM.yyyy after trimming. If parsing fails, the age is
+        ' 0.
+        If Not Date.TryParseExact(Geburtstag.Trim, DateFormat, Nothing, Globalization.DateTimeStyles.None, GebDate) Then Return 0
         ' DateDiff counts month boundaries crossed and ignores the day. Born on the 20th of May
         ' and ending on the 10th of May 30 years later gives 360 months, which is 30 years; the
         ' check below lowers this to 29.
@@ -1591,7 +1594,7 @@ Module Grund
                             sA = sA.PadRight(OverSize, "A"c)
                             OverBytes = Encoding.UTF8.GetBytes(sA)
                     End Select
-                    OverStream.Seek(1, IO.SeekOrigin.Begin)
+                    OverStream.Seek(0, IO.SeekOrigin.Begin)
                     OverStream.Write(OverBytes, 0, OverBytes.Length)
                     OverStream.Flush()
                 Next
@@ -1603,7 +1606,7 @@ Module Grund
                 Dim sNull As String = ""
                 sNull = sNull.PadRight(OverSize, "0"c)
                 OverBytes = Encoding.UTF8.GetBytes(sNull)
-                NullStream.Seek(1, IO.SeekOrigin.Begin)
+                NullStream.Seek(0, IO.SeekOrigin.Begin)
                 NullStream.Write(OverBytes, 0, OverBytes.Length)
                 NullStream.Flush()
                 NullStream.Close()
@@ -1836,7 +1839,7 @@ Module Grund
         Else
             ' Integer division truncates: 5,000,000 bytes gives 4882 KB.
             Dim kSize As Long = xSize \ 1024
-            Return String.Format("{0:0,0} KB", kSize)
+            Return String.Format("{0:#,0} KB", kSize)
         End If
     End Function
 
@@ -2172,8 +2175,8 @@ Module Grund
             If sDate = "28.03.2027" Then BezDayFest = "Ostersonntag" : BezDayFestOut = True
             If sDate = "29.03.2027" Then BezDayFest = "Ostermontag"
             If sDate = "06.05.2027" Then BezDayFest = "Christi Himmelfahrt"
-            If sDate = "17.05.2027" Then BezDayFest = "Pfingstsonntag" : BezDayFestOut = True
-            If sDate = "18.05.2027" Then BezDayFest = "Pfingstmontag"
+            If sDate = "16.05.2027" Then BezDayFest = "Pfingstsonntag" : BezDayFestOut = True
+            If sDate = "17.05.2027" Then BezDayFest = "Pfingstmontag"
             If sDate = "27.05.2027" Then BezDayFest = "(Fronleichnam)"
             If sDate = "08.02.2027" Then BezDayFest = "Rosenmontag" : BezDayFestOut = True
             If sDate = "28.03.2027" Then BezDayFest = "Zeitumstellung (+1Std.)" : BezDayFestOut = True
@@ -3166,9 +3169,9 @@ Module Grund
         Combo8Anz = 20
         ReDim Combo8(Combo8Anz)
         Dim i, i2, i3, iFound, iLnk, iAdd As Integer
+        iAdd = 0
         If DataSumme > 0 Then
             For i = 1 To Combo8Anz
-                iAdd = 0
                 Combo8(i) = ""
                 For i2 = 1 To DataSumme
                     For iLnk = 1 To DATA(i2).iLNK
@@ -3186,8 +3189,8 @@ Module Grund
                 Next
             Next
         End If
-        ' iAdd is reset at the start of each outer pass, so it reflects only the last pass when
-        ' this test runs.
+        ' iAdd counts the names added over all passes, so the defaults apply only when none was
+        ' found.
         If DataSumme = 0 Or iAdd = 0 Then
             Combo8(1) = "Bruder"
             Combo8(2) = "Schwester"
