@@ -168,8 +168,8 @@ Module IconLnk
             bmpHeaderStruct.biPlanes = 1
             bmpHeaderStruct.biBitCount = 32
             bmpHeaderStruct.biCompression = BI_RGB
-            bmpHeaderStruct.biSizeImage = (pngPixData.Length - 1) +
-                (pngMaskData.Length - 1)
+            bmpHeaderStruct.biSizeImage = pngPixData.Length +
+                pngMaskData.Length
             bmpHeaderStruct.biXPelsPerMeter = 0
             bmpHeaderStruct.biYPelsPerMeter = 0
             bmpHeaderStruct.biClrUsed = 0
