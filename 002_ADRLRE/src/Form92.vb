@@ -149,7 +149,7 @@ Dim AniGO As Boolean
         Me.ClientSize = ClAr
 
         ' With no visible parent, the dialog is centred on the screen's working area.
-        If MSG.Parent.Visible = False Or MSG.Parent Is Nothing Then
+        If MSG.Parent Is Nothing OrElse MSG.Parent.Visible = False Then
             Me.Left = (My.Computer.Screen.WorkingArea.Width / 2) - (Me.Width / 2)
             Me.Top = (My.Computer.Screen.WorkingArea.Height / 2) - (Me.Height / 2)
         Else
