@@ -63,6 +63,7 @@ Public Class FormRE
     Private DBUser As String
     Private ResRun As Boolean
     Private ResFolder As String
+    Private Restore_WriteFailed As Boolean
     Private Sub FormRE_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Debug.Print("FormRE_load -------------------------------------")
         ExeFolder = AddBackS(My.Application.Info.DirectoryPath)
@@ -202,7 +203,7 @@ Public Class FormRE
         Dim iKind As String = OpenID_STR()
         Dim iLen As Integer = OpenID_INT()
         Dim txtToWrite As Byte()
-        If iKind = "+" And iLen > 0 Then
+        If iKind = "+" And (iLen > 0 Or iLen = -1) Then
             Dim iDName As String = OpenID_STR()
             Dim iDLen As Integer = OpenID_INT()
             iDLen = OpenID_INT()
@@ -214,7 +215,7 @@ Public Class FormRE
             iDKey = OpenID_STR()
 
             txtToWrite = New Byte(iLen) {}
-            Stream_OPEN.Read(txtToWrite, 0, txtToWrite.Length)
+            If Stream_OPEN.Read(txtToWrite, 0, txtToWrite.Length) < txtToWrite.Length Then Err.Raise(62)
             Dim iDInside As Boolean = False
             Dim iDBase As String = ""
             Dim iDTarget As String = ""
@@ -233,6 +234,7 @@ Public Class FormRE
                 outStream.Close()
             End If
         End If
+        If Err.Number <> 0 And oWrite = True Then Restore_WriteFailed = True
         On Error GoTo 0
     End Sub
     Private Function ConvertStringToBytesUTF8(ByVal str As String) As Byte()
@@ -392,9 +394,9 @@ Public Class FormRE
                                         NoBackup = True
                                     End If
                                 End If
-                                regKey.Close()
                             End If
                         End If
+                        regKey.Close()
                     End If
                 End If
             Next
@@ -424,10 +426,11 @@ Public Class FormRE
     Private Function Reg_KeyExists(ByVal RegKey As String) As Boolean
         On Error Resume Next
         Dim xBESt As Boolean = True
-        Dim xKey As RegistryKey = Registry.CurrentUser.OpenSubKey(RegKey, True)
+        Dim xKey As RegistryKey = Registry.CurrentUser.OpenSubKey(RegKey, False)
         If xKey Is Nothing Or Err.Number > 0 Then
             xBESt = False
         End If
+        If Not xKey Is Nothing Then xKey.Close()
         On Error GoTo 0
         Return xBESt
     End Function
@@ -520,7 +523,7 @@ Public Class FormRE
                 If xASK = NEIN Then
                     BKPindex = 0
                     ResRun = False
-                    ButRun.Enabled = False
+                    ButRun.Visible = False
                     Exit Sub
                 End If
                 ResFolder = TempFolder & "restore\"
@@ -562,6 +565,7 @@ Public Class FormRE
             xtFileSNAME = OpenID_STR()
             xtFileSNAME = OpenID_STR()
             Form76KeyName = OpenID_STR()
+            Restore_WriteFailed = False
             OpenID_FilebyByte(True, ResFolder)
             OpenID_FilebyByte(True, ResFolder)
             OpenID_FilebyByte(True, ResFolder)
@@ -570,7 +574,7 @@ Public Class FormRE
             OpenID_FilebyByte(False, "")
             Stream_OPEN.Flush()
             Stream_OPEN.Close()
-            If Err.Number = 0 Then
+            If Err.Number = 0 And Restore_WriteFailed = False Then
                 Dim xfe As Integer
                 If Directory.Exists(Datafolder) = False Then xfe += 1
                 If Directory.Exists(SettingsFolder) = False Then xfe += 1
@@ -591,6 +595,7 @@ Public Class FormRE
     Private Sub Database_Restore_FormClose(ByVal BpFile As String)
         On Error Resume Next
         Dim normetoRun As Boolean
+        Dim xCopyErr As Integer
         Dim rprocesses As Process() = Process.GetProcesses()
         Dim rprocess As Process
         For Each rprocess In rprocesses
@@ -614,18 +619,21 @@ Public Class FormRE
             If File.Exists(ResFolder & DataFile) Then
                 SafeDelete(Datafolder & DataFile)
                 File.Copy(ResFolder & DataFile, Datafolder & DataFile)
+                If Err.Number <> 0 Then xCopyErr = Err.Number
             End If
             If File.Exists(ResFolder & CalFile) = True And Form76Cal = True Then
                 SafeDelete(Datafolder & CalFile)
                 File.Copy(ResFolder & CalFile, Datafolder & CalFile)
+                If Err.Number <> 0 Then xCopyErr = Err.Number
             End If
             If File.Exists(ResFolder & SettingsFile) = True And Form76SET = True Then
                 SafeDelete(SettingsFolder & SettingsFile)
                 File.Copy(ResFolder & SettingsFile, SettingsFolder & SettingsFile)
+                If Err.Number <> 0 Then xCopyErr = Err.Number
             End If
             SafeDelete_FolderInAll(ResFolder)
             Database_Restore_SaveBkpfile(BpFile)
-            If Err.Number = 0 Then
+            If Err.Number = 0 And xCopyErr = 0 Then
                 MSG_SHOW(Me, 1, 1, 1, "Die Wiederherstellung wurde erfolgreich abgeschlossen!", "")
                 ' Mono finds normeto.exe.config only beside a path with the system's separators.
                 OpenDocument((ExeFolder & ExeFile).Replace("\"c, Path.DirectorySeparatorChar), False)
