@@ -161,7 +161,7 @@ Public Class Form92
 
         ' Without a visible parent, the dialog is centred in the working area; otherwise it is
         ' centred over the parent.
-        If MSG.Parent.Visible = False Or MSG.Parent Is Nothing Then
+        If MSG.Parent Is Nothing OrElse MSG.Parent.Visible = False Then
             Me.Left = My.Computer.Screen.WorkingArea.Width / 2 - (Me.Width / 2)
             Me.Top = My.Computer.Screen.WorkingArea.Height / 2 - (Me.Height / 2)
         Else
