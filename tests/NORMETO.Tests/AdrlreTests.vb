@@ -131,11 +131,33 @@ Public Class AdrlreTests
         Assert.Equal(db, File.ReadAllBytes(Grund.DataFolder & Grund.DataFile))
     End Sub
 
+    ''' <summary>Cuts the backup's content short inside the database's block and encrypts it again, as a backup cut off while written.</summary>
+    Private Shared Sub CutShort(f As Form1, bkp As String)
+        Dim plain = bkp & ".plain"
+        UI(Sub() Invoke(f, "Database_Crypt", 40, Form1.DefaultAESPass, False, bkp, plain))
+        File.WriteAllBytes(plain, File.ReadAllBytes(plain).Take(400).ToArray())
+        File.Delete(bkp)
+        UI(Sub() Invoke(f, "Database_Crypt", 40, Form1.DefaultAESPass, True, plain, bkp))
+        File.Delete(plain)
+    End Sub
+
+    <Fact>
+    Public Sub AdrlreLeavesTheDatabaseAloneWhenTheBackupIsCutShort()
+        Dim f = Start()
+        NewRec(f, "Bleibt")
+        CutShort(f, Backup(f))
+        UI(Sub() f.Close())
+        Dim db = File.ReadAllBytes(Grund.DataFolder & Grund.DataFile)
+
+        Assert.Contains("fehlgeschlagen", Restore(ReadFrom(Grund.ExeFolder), "Normeto_20000101_0000"))
+        Assert.Equal(db, File.ReadAllBytes(Grund.DataFolder & Grund.DataFile))
+    End Sub
+
     ''' <summary>
     ''' NORMETO with one record, its settings and calendar files marked "vorher" in a backup and
     ''' "nachher" since; then the restore dialog with the backup picked and Form76 answered by choose.
     ''' </summary>
-    Private Shared Function RestoreWith(choose As Action(Of Form76), Optional keyName As String = "") As Form1
+    Private Shared Function RestoreWith(choose As Action(Of Form76), Optional keyName As String = "", Optional cut As Boolean = False) As Form1
         Dim f = Start()
         If keyName <> "" Then Microsoft.Win32.Registry.CurrentUser.CreateSubKey(Grund.RegistryKey_NORMETO).SetValue("DonateKey", keyName)
         NewRec(f, "Vorher")
@@ -143,6 +165,7 @@ Public Class AdrlreTests
         File.WriteAllText(Grund.SettingsFolder & Grund.SettingsFile, "vorher")
         File.WriteAllText(cal, "vorher")
         Dim bkp = Backup(f)
+        If cut Then CutShort(f, bkp)
         File.WriteAllText(cal, "nachher")
 
         Answer(Of Form76)(choose)
@@ -163,6 +186,12 @@ Public Class AdrlreTests
         Assert.False(Grund.Form76OK)
         Assert.True(UI(Function() f.Visible))
         Assert.Equal("nachher", Text(Grund.DataFolder & Grund.CalFile))
+    End Sub
+
+    <Fact>
+    Public Sub RestoreOfABackupCutShortKeepsTheProgramOpen()
+        Dim f = RestoreWith(Sub(d) d.But_OK.PerformClick(), cut:=True)
+        Assert.True(UI(Function() f.Visible))
     End Sub
 
     <Fact>
