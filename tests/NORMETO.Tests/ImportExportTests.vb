@@ -325,4 +325,35 @@ Public Class ImportExportTests
         UI(Sub() Invoke(f, "Intern_GebView"))
         Assert.Contains("Beispiel - Jürgen;Jürgen;Beispiel;03.04.1980;4;", File.ReadAllText(Path.Combine(Dir, "liste.csv")))
     End Sub
+
+    <Fact>
+    Public Sub VCardNoteAndBusinessStreetStayWithTheirCard()
+        Dim f = Restart()
+        Dim p = MakeFile("notiz.vcf", "BEGIN:VCARD" & vbCrLf & "VERSION:3.0" & vbCrLf & "N:Muster;Max;;;" & vbCrLf &
+                         "ADR;TYPE=WORK:;;Hauptstr. 1;Berlin;;10115;" & vbCrLf & "NOTE:Kunde seit 2010" & vbCrLf & "END:VCARD" & vbCrLf &
+                         "BEGIN:VCARD" & vbCrLf & "VERSION:3.0" & vbCrLf & "N:Beispiel;Jürgen;;;" & vbCrLf & "END:VCARD" & vbCrLf)
+        AnswerForm4(Sub(d) d.But_SET.PerformClick())
+        UI(Sub() Invoke(f, "VCard_ReadData", p))
+        Dim recs = NORMETO.Grund.DATA.Skip(1).Take(NORMETO.Grund.DataSumme)
+        Assert.Equal("Kunde seit 2010", recs.Single(Function(d) d.Nachname = "Muster").Bemerkung)
+        Assert.Equal("", recs.Single(Function(d) d.Nachname = "Beispiel").gStrasseNr)
+    End Sub
+
+    <Fact>
+    Public Sub VCardPhotoLinesAreFoldedWithALeadingSpace()
+        Dim f = WithTwoRecords()
+        Dim jpg As Byte()
+        Using b As New Bitmap(4, 4), ms As New MemoryStream
+            b.Save(ms, Imaging.ImageFormat.Jpeg) : jpg = ms.ToArray()
+        End Using
+        Dim p = Path.Combine(Dir, "foto.vcf")
+        UI(Sub()
+               NORMETO.Grund.DATA(1).FotoBytes = jpg
+               NORMETO.Grund.ASet.f4_VcfFoto = True
+               Invoke(f, "VCard_WriteFile", p, 1)
+           End Sub)
+        Dim folded = File.ReadAllLines(p).SkipWhile(Function(l) Not l.StartsWith("PHOTO")).Skip(1).TakeWhile(Function(l) l <> "").ToList()
+        Assert.NotEmpty(folded)
+        Assert.All(folded, Sub(l) Assert.StartsWith(" ", l))
+    End Sub
 End Class
