@@ -67,6 +67,8 @@ int GetDeviceCaps(void *hdc, int index)
         case 6: answer = (int)(size->length * 25.4f / 72 + 0.5f); break;  /* VERTSIZE, mm */
         case 88: answer = dpi; break;                                     /* LOGPIXELSX */
         case 112: answer = (int)(size->left * dpi / 72); break;           /* PHYSICALOFFSETX, dots */
+        case 90: answer = dpi; break;                                     /* LOGPIXELSY */
+        case 113: answer = (int)((size->length - size->top) * dpi / 72); break; /* PHYSICALOFFSETY, dots */
     }
     ppdClose(ppd);
     return answer;
