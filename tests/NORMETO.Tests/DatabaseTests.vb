@@ -325,6 +325,28 @@ Public Class DatabaseTests
     End Sub
 
     <Fact>
+    Public Sub EnterInTheDatabaseListOpensTheChosenDatabase()
+        Dim f = WithRecords("Anna Muster")
+        Dim other = Path.Combine(Home, "Zweite") & "/"
+        Directory.CreateDirectory(other & "adb")
+        File.WriteAllText(other & "adrlon.exe", "")
+        File.Copy(Grund.DataFolder & Grund.DataFile, other & "adb/" & Grund.DataFile, True)
+        Dim key = Microsoft.Win32.Registry.CurrentUser.CreateSubKey(Grund.RegistryKey_NORMETO & "dbopen\{zweite}\")
+        key.SetValue("App", other) : key.SetValue("Name", "Zweite") : key.SetValue("Date", "15.12.2026 10:00")
+        key.SetValue("AppDB", f.TextHide(other & "adb/", CStr(Field(f, "zDataRegistry")).Substring(4, 16)))
+        key.Close()
+        Answer(Of Form14)(Sub(d)
+                              d.ListView1.Items(0).Selected = True
+                              Invoke(d, "ListView1_KeyPress", d.ListView1, New KeyPressEventArgs(ChrW(13)))
+                          End Sub)
+        UI(Sub()
+               Invoke(f, "Registry_ListDatabases_DB")
+               Invoke(f, "Menu_Open_Click", f, EventArgs.Empty)
+           End Sub)
+        Assert.Equal(other, Grund.Form14Exe)
+    End Sub
+
+    <Fact>
     Public Sub PortableCopyTakesDatabaseCalendarAndSettings()
         Dim f = WithRecords("Anna Muster")
         UI(Sub() Invoke(f, "Menu_Save_Click", f, EventArgs.Empty))

@@ -94,6 +94,21 @@ Public Class FindTests
     End Sub
 
     <Fact>
+    Public Sub SearchHitInABusinessEmailMarksThatEmail()
+        Dim m = Start()
+        Answer(Of Form20)(Sub(f)
+                              f.TextEdit.Text = "anna@alt.example"
+                              f.But_Add.PerformClick()
+                              f.But_OK.PerformClick()
+                          End Sub)
+        NewRec(m, "Anna", Sub(f) Invoke(f, "But_GMail_Click", Nothing, EventArgs.Empty))
+        Dim f99 = Search(m, "anna@alt")
+        UI(Sub() f99.ListE.Items(0).Selected = True)
+        Assert.Equal({"gEANZ1"}, UI(Function() m.ListFile.SelectedItems.Cast(Of ListViewItem).Select(Function(i) CStr(i.Tag)).ToArray()))
+        UI(Sub() f99.Close())
+    End Sub
+
+    <Fact>
     Public Sub PrintOfTheHitsPreviewsTheFoundRecords()
         Dim m = ThreeRecords()
         Dim f = Search(m, "Musik")

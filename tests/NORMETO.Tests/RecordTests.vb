@@ -185,6 +185,24 @@ Public Class RecordTests
     End Sub
 
     <Fact>
+    Public Sub MoveDialogRefusesTheOwnGroupAndEnterKeepsToTheDisabledOK()
+        Dim m = Start()
+        NewRec(m, "Anna")
+        Dim ownGroupOffered As Boolean = True
+        Answer(Of Form19)(Sub(f)
+                              f.TreeView1.SelectedNode = f.TreeView1.Nodes(0)
+                              f.TextGRP.Text = "#Neu"
+                              ownGroupOffered = f.But_SET.Enabled
+                              f.TextGRP.Text = ""
+                              Invoke(f, "TextGRP_KeyPress", f.TextGRP, New KeyPressEventArgs(ChrW(13)))
+                              If f.Visible Then f.Close()
+                          End Sub)
+        UI(Sub() m.Menu_Move.PerformClick())
+        Assert.False(ownGroupOffered)
+        Assert.Equal("#Neu\", DATA(1).GRA)
+    End Sub
+
+    <Fact>
     Public Sub MoveTakesEverySelectedRecordOfTheGroupList()
         Dim m = Start()
         NewRec(m, "Anna")
