@@ -411,6 +411,38 @@ Public Class EditorTests
     End Sub
 
     <Fact>
+    Public Sub CapitalAfterASpaceReplacesTheSelectionAtTheCaret()
+        Dim m = Start()
+        Dim typed As String = Nothing
+        NewRec(m, "Anna", Sub(f)
+                              f.CheckUpper.Checked = True
+                              f.EditText4.Text = "Max xyz "
+                              f.EditText4.Select(4, 3)
+                              Invoke(f, "EditText4_KeyPress", f.EditText4, New KeyPressEventArgs("m"c))
+                              typed = f.EditText4.Text
+                          End Sub)
+        Assert.Equal("Max M ", typed)
+    End Sub
+
+    <Fact>
+    Public Sub ContactListRefusesAnEntryThatDiffersOnlyBySpaces()
+        Dim m = Start()
+        NewRec(m, "Anna")
+        Answer(Of Form20)(Sub(f)
+                              f.TextEdit.Text = "0228 123"
+                              f.But_Add.PerformClick()
+                              f.TextEdit.Text = "0228 123 "
+                              f.But_Add.PerformClick()
+                              f.But_OK.PerformClick()
+                          End Sub)
+        Editor(Sub() m.Menu_Edit.PerformClick(), Sub(f)
+                                                     f.TabControl1.SelectedTab = f.TabPrivat
+                                                     f.But_PTelefon.PerformClick()
+                                                 End Sub)
+        Assert.Equal(1, DATA(1).pTANZ)
+    End Sub
+
+    <Fact>
     Public Sub IbanFillsBankCodeAccountAndBankFromTheBicList()
         Dim m = Start()
         NewRec(m, "Anna", Sub(f)
