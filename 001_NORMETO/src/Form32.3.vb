@@ -129,9 +129,9 @@ Partial Public Class Form32
         If PanelStart.Visible Then
             ' The start panel is raised 40 pixels above centre. The Double results of "/" are
             ' rounded when assigned to Top.
-            PanelStart.Top = (ClientSize.Height / 2) - PanelFav.Height / 2
+            PanelStart.Top = (ClientSize.Height / 2) - PanelStart.Height / 2
             PanelStart.Top -= 40
-            PanelStart.Left = (ClientSize.Width / 2) - PanelFav.Width / 2
+            PanelStart.Left = (ClientSize.Width / 2) - PanelStart.Width / 2
         End If
 
         On Error GoTo 0
@@ -150,9 +150,9 @@ Partial Public Class Form32
         End If
 
         If PanelStart.Visible Then
-            PanelStart.Top = (ClientSize.Height / 2) - PanelFav.Height / 2
+            PanelStart.Top = (ClientSize.Height / 2) - PanelStart.Height / 2
             PanelStart.Top -= 40
-            PanelStart.Left = (ClientSize.Width / 2) - PanelFav.Width / 2
+            PanelStart.Left = (ClientSize.Width / 2) - PanelStart.Width / 2
         End If
 
         On Error GoTo 0
