@@ -251,6 +251,45 @@ Public Class LoginTests
     End Sub
 
     <Fact>
+    Public Sub EditKeepsSpacesAroundThePassword()
+        Dim m = WithLogins("Post", "Mail")
+        InLogins(m, Sub(f)
+                        SelectLogin(f, "Post")
+                        AnswerLogin(Sub(d) d.TB3.Text = " pw Post ")
+                        Invoke(f, "Intern_Edit")
+                    End Sub)
+        Assert.Equal(" pw Post ", SecureToString(Safe(1).sPass, 0))
+    End Sub
+
+    <Fact>
+    Public Sub ChromeExportQuotesValuesWithAComma()
+        Dim m = WithLogins("Bank, Geld", "A")
+        Dim chrome = Path.Combine(Home, "chrome.csv")
+        File.Delete(chrome)
+        InLogins(m, Sub(f)
+                        AnswerMsg(JA)
+                        ImportExportTests.AnswerFile(f.SaveDialog, chrome)
+                        Invoke(f, "Intern_Export", 1)
+                    End Sub)
+        Assert.Equal(String.Join(",", {"Bank, Geld", Site("Bank, Geld"), "bank, geld@mail.example", "pw-Bank, Geld"}.Select(Function(v) """" & v & """")),
+                     File.ReadAllLines(chrome)(1))
+    End Sub
+
+    <Fact>
+    Public Sub ImportKeepsTheLastRowOfAFileWithoutClosingLineBreak()
+        Dim m = ExtrasTests.StartWithSample()
+        Dim csv = Path.Combine(Home, "ohne-ende.csv")
+        File.WriteAllText(csv, "name,url,username,password" & vbCrLf & "Alpha,http://a.example,alpha,pw1" & vbCrLf & "Beta,http://b.example,beta,pw2")
+        InLogins(m, Sub(f)
+                        ImportExportTests.AnswerFile(f.OpenDialog, csv)
+                        Answer(Of Form41)(Sub(d) d.BeginInvoke(Sub() d.But_OK.PerformClick()))
+                        Invoke(f, "Intern_Import_Dialog")
+                    End Sub)
+        Assert.Equal({"Alpha", "Beta"}, Enumerable.Range(1, sAnz).Select(Function(i) Safe(i).sName).OrderBy(Function(n) n))
+        Assert.Equal("pw2", SecureToString(Safe(Login("Beta")).sPass, 0))
+    End Sub
+
+    <Fact>
     Public Sub FaviconsAreFetchedForOneThenAllAndSavedAsPng()
         Dim m = WithLogins("Alpha", "A", "Beta", "B")
         Using b As New Bitmap(16, 16)
