@@ -732,7 +732,7 @@ Partial Class Form7
         Me.Text70.ForeColor = System.Drawing.Color.Black
         Me.Text70.Location = New System.Drawing.Point(75, 33)
         Me.Text70.MaxLength = 256
-        Me.Text70.Multiline = True
+        Me.Text70.Multiline = False
         Me.Text70.Name = "Text70"
         Me.Text70.PasswordChar = Global.Microsoft.VisualBasic.ChrW(42)
         Me.Text70.Size = New System.Drawing.Size(381, 20)
@@ -747,7 +747,7 @@ Partial Class Form7
         Me.Text71.ForeColor = System.Drawing.Color.Black
         Me.Text71.Location = New System.Drawing.Point(75, 74)
         Me.Text71.MaxLength = 256
-        Me.Text71.Multiline = True
+        Me.Text71.Multiline = False
         Me.Text71.Name = "Text71"
         Me.Text71.PasswordChar = Global.Microsoft.VisualBasic.ChrW(42)
         Me.Text71.Size = New System.Drawing.Size(381, 20)
