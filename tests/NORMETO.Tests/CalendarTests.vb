@@ -311,6 +311,23 @@ Public Class CalendarTests
     End Sub
 
     <Fact>
+    Public Sub AllBirthdaysSortNeighbouringDaysByBirthDate()
+        Dim f = Cal()
+        UI(Sub()
+               DATA(Array.FindIndex(DATA, Function(x) x.BEZ = "Anna Muster")).Geburtstag = "04.01.1980"
+               DATA(Array.FindIndex(DATA, Function(x) x.BEZ = "Bert Beispiel")).Geburtstag = "03.01.1980"
+           End Sub)
+        Dim sorted As String = ""
+        Answer(Of Form51)(Sub(d)
+                              Invoke(d, "ListView1_ColumnClick", d.ListView1, New ColumnClickEventArgs(3))
+                              sorted = String.Join(",", d.ListView1.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
+                              d.Close()
+                          End Sub)
+        UI(Sub() Invoke(f, "Intern_GebView"))
+        Assert.Equal("Bert Beispiel,Anna Muster", sorted)
+    End Sub
+
+    <Fact>
     Public Sub BirthdayInTheCalendarOpensItsRecord()
         Dim f = Cal()
         DataIndex = 0

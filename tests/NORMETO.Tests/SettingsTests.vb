@@ -89,4 +89,24 @@ Public Class SettingsTests
            End Sub)
         Assert.Equal(2, Grund.ASet.f4_VcfArt)
     End Sub
+
+    <Fact>
+    Public Sub DialogOpensAgainAfterThePasswordIsCleared()
+        Dim f = WithRecords("Anna Muster")
+        UI(Sub()
+               Grund.DataPassPP = Grund.StringToSecure(Pass)
+               Grund.SecurePP = Grund.StringToSecure(Pass)
+           End Sub)
+        Settings(f, Sub(d)
+                        d.Text70.Text = "" : d.Text71.Text = ""
+                        Invoke(d, "Save_Passwort")
+                        d.Close()
+                    End Sub)
+        Dim shown As String = Nothing
+        Settings(f, Sub(d)
+                        shown = d.Text70.Text
+                        d.Close()
+                    End Sub)
+        Assert.Equal("", shown)
+    End Sub
 End Class
