@@ -104,9 +104,10 @@ Public Class SettingsTests
                     End Sub)
         Dim shown As String = Nothing
         Settings(f, Sub(d)
-                        shown = d.Text70.Text
+                        shown = d.Text70.Text & "|" & d.LabSaveLevel.Text
                         d.Close()
                     End Sub)
-        Assert.Equal("", shown)
+        ' No password is left, so the page shows level 5 (standard encryption).
+        Assert.Equal("|5", shown)
     End Sub
 End Class
