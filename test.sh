@@ -18,5 +18,5 @@ pgrep -x cupsd >/dev/null || $SUDO cupsd
 lpstat -p PDF >/dev/null 2>&1 || $SUDO lpadmin -p PDF -v cups-pdf:/ -P /usr/share/ppd/cups-pdf/CUPS-PDF_opt.ppd -E
 $SUDO lpoptions -d PDF >/dev/null
 rm -rf tests/NORMETO.Tests/bin/home
-dotnet build 002_ADRLRE/src/ADRLRE.vbproj
+dotnet build ADRLRE/src/ADRLRE.vbproj
 xvfb-run -a -s "-screen 0 1280x1024x24" dotnet test tests/NORMETO.Tests
