@@ -41,22 +41,22 @@ Partial Public Class Form1
 #End Region
 
     ''' <summary>
-    ''' The method returns to the caller at the Await, and the rename runs AES_ExportUser
+    ''' The method returns to the caller at the Await, and the rename runs 100
     ''' milliseconds later.
     ''' </summary>
     Private Async Sub Rename_DB(LL As String)
-        Await Task.Delay(AES_ExportUser)
+        Await Task.Delay(100)
         Intern_DB_Rename(LL)
     End Sub
 
 
     Private Async Sub Rename_GRP(LL As String)
-        Await Task.Delay(AES_ExportUser)
+        Await Task.Delay(100)
         Intern_GRP_Rename(LL)
     End Sub
 
     Private Async Sub Rename_File(LL As String)
-        Await Task.Delay(AES_ExportUser)
+        Await Task.Delay(100)
         Intern_Edit(LL)
     End Sub
 
@@ -114,7 +114,7 @@ Partial Public Class Form1
             Await Task.Delay(16)
             FotoBig_ZZ += 1
             ' FotoB_Run can be cleared from outside to cancel the preview while it is waiting.
-            If FotoBig_ZZ > OpenResult_OPENDB Or FotoBig_Run = False Then Exit Do
+            If FotoBig_ZZ > 30 Or FotoBig_Run = False Then Exit Do
         Loop
         ' The preview opens only after more than 24 waits of 16 ms each and if nobody cancelled
         ' it.
@@ -178,9 +178,9 @@ Partial Public Class Form1
 
 
             ' AniLegBB means the legend is currently shown. That call slides it up in steps of
-            ' OpenResult_NETDIR.
+            ' 50.
             If AniLegBB = True Then
-                myinterval = OpenResult_NETDIR
+                myinterval = 50
                 PanelLeg.Top = 0
                 PanelLeg.Left = 0
                 AniLegZZ = 0
@@ -245,8 +245,8 @@ Partial Public Class Form1
             Do
                 ' ZZ counts elapsed milliseconds. Icon 3 appears when ZZ reaches exactly 500, and
                 ' the last image in the list appears when it reaches exactly 1000.
-                ZZ += AES_ExportUser
-                Await Task.Delay(AES_ExportUser)
+                ZZ += 100
+                Await Task.Delay(100)
                 If HeuteAniESC = True Then Exit Do
                 If HeuteAniSet = True Then
                     If ZZ = 500 Then

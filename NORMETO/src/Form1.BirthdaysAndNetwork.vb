@@ -36,7 +36,7 @@ Partial Public Class Form1
             If Me.WindowState = FormWindowState.Minimized Then Me.WindowState = FormWindowState.Normal
             ' ANT5 is reset first so that only a record picked in Form5 counts afterwards. Setting
             ' Form5 to Nothing lets the next access create a fresh dialog.
-            ANT5 = 0 : Me.Refresh() : Threading.Thread.Sleep(AES_ExportUser) : Me.Cursor = Cursors.WaitCursor : Form5.ShowDialog() : Form5 = Nothing
+            ANT5 = 0 : Me.Refresh() : Threading.Thread.Sleep(100) : Me.Cursor = Cursors.WaitCursor : Form5.ShowDialog() : Form5 = Nothing
             If ANT5 > 0 Then DataIndex = ANT5 : Tree_Select()
         End If
     End Sub

@@ -327,8 +327,7 @@ Partial Public Class Form1
             Grund.SafeDelete(worksTemp2)
             '░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░
             Dim time As TimeSpan = Now.Subtract(dt)
-            ' OpenResult_OPENDB doubles as the 30-character label width here.
-            Debug.Print(" |Kalender geöffnet".PadRight(OpenResult_OPENDB, " "c) & CInt(time.TotalMilliseconds).ToString.PadLeft(4, " "c) & " ms")
+            Debug.Print(" |Kalender geöffnet".PadRight(30, " "c) & CInt(time.TotalMilliseconds).ToString.PadLeft(4, " "c) & " ms")
             '░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░
          End If
       End If
@@ -405,7 +404,7 @@ Partial Public Class Form1
          Grund.SafeDelete(worksTemp2)
          '░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░
          Dim time As TimeSpan = Now.Subtract(dt)
-         Debug.Print(" |Kalender gespeichert".PadRight(OpenResult_OPENDB, " "c) & CInt(time.TotalMilliseconds).ToString.PadLeft(4, " "c) & " ms")
+         Debug.Print(" |Kalender gespeichert".PadRight(30, " "c) & CInt(time.TotalMilliseconds).ToString.PadLeft(4, " "c) & " ms")
          '░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░░
       End If
 Raus:
@@ -419,12 +418,11 @@ Raus:
 
    Private Sub LabCalName_MouseEnter()
       If Grund.ASet.f1_DarkMode Then
-         ' OpenResult_OPENDB doubles as the gray level, giving RGB(30, 30, 30).
-         LabCalNameTop.BackColor = Color.FromArgb(OpenResult_OPENDB, OpenResult_OPENDB, OpenResult_OPENDB)
+         LabCalNameTop.BackColor = Color.FromArgb(30, 30, 30)
          LabCalNameTop.ForeColor = Color.Gainsboro
-         LabCalNameTopSize.BackColor = Color.FromArgb(OpenResult_OPENDB, OpenResult_OPENDB, OpenResult_OPENDB)
+         LabCalNameTopSize.BackColor = Color.FromArgb(30, 30, 30)
          LabCalNameTopSize.ForeColor = Color.Gainsboro
-         CalSplitter.BackColor = Color.FromArgb(OpenResult_OPENDB, OpenResult_OPENDB, OpenResult_OPENDB)
+         CalSplitter.BackColor = Color.FromArgb(30, 30, 30)
       Else
          LabCalNameTop.BackColor = Color.Gray
          LabCalNameTop.ForeColor = Color.White

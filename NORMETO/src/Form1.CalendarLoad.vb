@@ -547,7 +547,7 @@ Partial Public Class Form1
 									.SubItems(1).ForeColor = Color.RoyalBlue
 									.SubItems(2).ForeColor = Color.Green
 
-									.SubItems(3).ForeColor = Color.FromArgb(AES_USB_DB, AES_USB_DB, AES_USB_DB)
+									.SubItems(3).ForeColor = Color.FromArgb(200, 200, 200)
 
 								End If
 							Case 20
@@ -561,7 +561,7 @@ Partial Public Class Form1
 										.SubItems(0).ForeColor = Color.RoyalBlue
 										.SubItems(1).ForeColor = Color.RoyalBlue
 										.SubItems(2).ForeColor = Color.Green
-										.SubItems(3).ForeColor = Color.FromArgb(AES_USB_DB, AES_USB_DB, AES_USB_DB)
+										.SubItems(3).ForeColor = Color.FromArgb(200, 200, 200)
 									End If
 								Else
 									If ASet.f1_DarkMode Then
@@ -573,7 +573,7 @@ Partial Public Class Form1
 										.SubItems(0).ForeColor = Color.Black
 										.SubItems(1).ForeColor = Color.Black
 										.SubItems(2).ForeColor = Color.Green
-										.SubItems(3).ForeColor = Color.FromArgb(AES_USB_DB, AES_USB_DB, AES_USB_DB)
+										.SubItems(3).ForeColor = Color.FromArgb(200, 200, 200)
 
 									End If
 								End If
@@ -587,7 +587,7 @@ Partial Public Class Form1
 									.SubItems(0).ForeColor = Color.Black
 									.SubItems(1).ForeColor = Color.Black
 									.SubItems(2).ForeColor = Color.Green
-									.SubItems(3).ForeColor = Color.FromArgb(AES_USB_DB, AES_USB_DB, AES_USB_DB)
+									.SubItems(3).ForeColor = Color.FromArgb(200, 200, 200)
 								End If
 						End Select
 
@@ -662,7 +662,7 @@ Partial Public Class Form1
 						If ASet.f1_DarkMode Then
 							ColX = Drawing.Color.FromArgb(216, 169, 0)
 						Else
-							ColX = Drawing.Color.FromArgb(255, AES_USB_DB, 0)
+							ColX = Drawing.Color.FromArgb(255, 200, 0)
 						End If
 						LI.SubItems(0).BackColor = ColX
 						LI.SubItems(1).BackColor = ColX
@@ -953,7 +953,7 @@ Partial Public Class Form1
 		PanelCal.Visible = ASet.f7_CalView
 		' Debug.Print runs only in debug builds, so this load timing never appears in release
 		' builds.
-		Debug.Print(" |Kalender gelistet".PadRight(OpenResult_OPENDB, " "c) & CStr(CInt(Date.Now.Subtract(Start).TotalMilliseconds)).PadLeft(4, " "c) & " ms")
+		Debug.Print(" |Kalender gelistet".PadRight(30, " "c) & CStr(CInt(Date.Now.Subtract(Start).TotalMilliseconds)).PadLeft(4, " "c) & " ms")
 
 		If CalOpenERR = True Then ListCal.Items.Clear() : MSG_SHOW(Me, 1, 4, 1, "Beim Laden des Kalenders ist ein Fehler aufgetreten. Errorcode " & Err.Number.ToString & vbCrLf & "Bitte starten Sie Adress Little neu.", "")
 

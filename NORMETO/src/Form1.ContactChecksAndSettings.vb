@@ -580,8 +580,7 @@ Partial Public Class Form1
                         Else
 
                             Status_PanelInfo("Datensätze exportieren ...", 0)
-                            ' Waits AES_ExportUser, 100 ms, before Form42 opens.
-                            Threading.Thread.Sleep(AES_ExportUser)
+                            Threading.Thread.Sleep(100)
 
                             Form42.ShowDialog()
                             Form42 = Nothing

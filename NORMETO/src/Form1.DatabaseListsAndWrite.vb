@@ -630,10 +630,9 @@ Partial Public Class Form1
                 Stream_WRITE.Close()
                 If Silent = False Then
                     If DataNetDrive Then
-                        ' AES_ExportUser is 100, so this shows "100.0% gespeichert".
-                        Status1_Info.Text = Format(AES_ExportUser, "#0.0") & "% gespeichert ... Warte auf Netzlaufwerk ..."
+                        Status1_Info.Text = Format(100, "#0.0") & "% gespeichert ... Warte auf Netzlaufwerk ..."
                     Else
-                        Status1_Info.Text = Format(AES_ExportUser, "#0.0") & "% gespeichert ... Warte auf Laufwerk ..."
+                        Status1_Info.Text = Format(100, "#0.0") & "% gespeichert ... Warte auf Laufwerk ..."
                     End If
                     Status1.Refresh()
                 End If
@@ -726,7 +725,7 @@ Partial Public Class Form1
             End If
 
             Debug.Print("           ")
-            Debug.Print(" |DB-Datei gespeichert".PadRight(OpenResult_OPENDB, " "c) & CInt(DateTime.Now.Subtract(StartZeit).TotalMilliseconds).ToString.PadLeft(4, " "c) & " ms")
+            Debug.Print(" |DB-Datei gespeichert".PadRight(30, " "c) & CInt(DateTime.Now.Subtract(StartZeit).TotalMilliseconds).ToString.PadLeft(4, " "c) & " ms")
 
             On Error GoTo 0
             Stream_NoOpenWrite = False

@@ -184,8 +184,7 @@ Partial Public Class Form1
 
                         Me.Messung_StartZeit(0, False)
 
-                        ' AES_ExportUser is used here as a 100 ms pause on the UI thread.
-                        Thread.Sleep(AES_ExportUser)
+                        Thread.Sleep(100)
 
                         Me.Status_PanelInfo_Off(0, False)
 
@@ -332,7 +331,7 @@ Partial Public Class Form1
 
                             Status_SetInfo("Bitte geben Sie Ihr Passwort ein ...", "")
                             Me.Refresh()
-                            Thread.Sleep(AES_ExportUser)
+                            Thread.Sleep(100)
                             ' Setting the default instance to Nothing makes the next use of Form60
                             ' create a fresh dialog.
                             Form60.ShowDialog() : Form60 = Nothing
@@ -366,7 +365,7 @@ Partial Public Class Form1
                                 Status_PanelInfo("Passworteingabe erfoderlich ...", 0)
                                 Status_SetInfo("Bitte geben Sie Ihr Passwort ein ...", "")
                                 Me.Refresh()
-                                Thread.Sleep(AES_ExportUser)
+                                Thread.Sleep(100)
                                 Form60.ShowDialog()
 
                                 Form60 = Nothing
@@ -386,7 +385,7 @@ Partial Public Class Form1
                             Status_SetInfo("Bitte geben Sie Ihr Passwort ein ...", "")
 
                             Me.Refresh()
-                            Thread.Sleep(AES_ExportUser)
+                            Thread.Sleep(100)
                             Form60.ShowDialog() : Form60 = Nothing
                             ' When the dialog sets SchreibschutzForm6, no password is compared and
                             ' the session opens read-only.

@@ -477,9 +477,9 @@ Partial Public Class Form1
 
         'StartZeit berechnen
         Debug.Print("       ")
-        ' The label is padded to 30 columns (OpenResult_OPENDB) and the milliseconds to 4, so the
+        ' The label is padded to 30 columns and the milliseconds to 4, so the
         ' debug lines stay aligned.
-        Debug.Print(" |DB-Datei geöffnet".PadRight(OpenResult_OPENDB, " "c) & CStr(CInt(Date.Now.Subtract(StartZeit).TotalMilliseconds)).PadLeft(4, " "c) & " ms")
+        Debug.Print(" |DB-Datei geöffnet".PadRight(30, " "c) & CStr(CInt(Date.Now.Subtract(StartZeit).TotalMilliseconds)).PadLeft(4, " "c) & " ms")
 
     End Function
 

@@ -735,9 +735,7 @@ Partial Public Class Form1
                     Me.Split1.BackColor = Color.FromArgb(45, 45, 45)
                     Me.Split2.BackColor = Color.FromArgb(45, 45, 45)
                     Me.ListGrpAll.BackColor = Color.FromArgb(38, 38, 38)
-                    ' OpenResult_OPENDB is used for all three channels, so it must lie between 0
-                    ' and 255 or FromArgb throws.
-                    TreeView1.BackColor = Color.FromArgb(OpenResult_OPENDB, OpenResult_OPENDB, OpenResult_OPENDB)
+                    TreeView1.BackColor = Color.FromArgb(30, 30, 30)
                     Me.LineBottom.BackColor = Color.FromArgb(25, 25, 25)
                     ' This copies Split2's colour and so must come after Split2 is set, as must
                     ' LineBottom and LineTop below.

@@ -105,9 +105,9 @@ Partial Public Class Form1
             Else
                 ASet.f7_chkTreeRight = True : End If
             Call Intern_TreeRight()
-            ' This blocks the UI thread for OpenResult_NETDIR milliseconds after the tree is
+            ' This blocks the UI thread for 50 milliseconds after the tree is
             ' rebuilt, while NoItemSelect is still True and the wait cursor is still showing.
-            Thread.Sleep(OpenResult_NETDIR)
+            Thread.Sleep(50)
             NoItemSelect = False
             Call Status_PanelInfo_Off(0, False)
             Me.Cursor = Cursors.Default

@@ -99,9 +99,9 @@ Partial Public Class Form1
         If Not Directory.Exists(Grund.TempFolder) Then
             Directory.CreateDirectory(Grund.TempFolder)
         End If
-        ' Waits OpenResult_NETDIR milliseconds (50). If the folder still does not exist, it is
+        ' Waits 50 milliseconds. If the folder still does not exist, it is
         ' created again.
-        Thread.Sleep(OpenResult_NETDIR)
+        Thread.Sleep(50)
         If Not Directory.Exists(Grund.TempFolder) Then
             Directory.CreateDirectory(Grund.TempFolder)
         End If

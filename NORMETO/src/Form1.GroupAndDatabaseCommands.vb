@@ -630,7 +630,7 @@ Partial Public Class Form1
 
 				Using g = Graphics.FromImage(newBMP)
 					If ASet.f1_DarkMode Then
-						g.Clear(Color.FromArgb(110, 110, AES_ExportUser))
+						g.Clear(Color.FromArgb(110, 110, 100))
 					Else
 						g.Clear(Color.WhiteSmoke)
 					End If

@@ -58,7 +58,7 @@ Partial Public Class Form1
         strMessage &= " |Gruppe Anzahl " & InputIndex
         ' The debug line pads the message to 30 characters, then shows the elapsed milliseconds
         ' right-aligned in 4 characters.
-        System.Diagnostics.Debug.Print(strMessage.PadRight(OpenResult_OPENDB, " "c) & CInt(DateTime.Now.Subtract(DauerSt).TotalMilliseconds).ToString.PadLeft(4, " "c) & " ms")
+        System.Diagnostics.Debug.Print(strMessage.PadRight(30, " "c) & CInt(DateTime.Now.Subtract(DauerSt).TotalMilliseconds).ToString.PadLeft(4, " "c) & " ms")
 
         On Error GoTo 0
 

@@ -88,10 +88,10 @@ Partial Public Class Form1
             MerkView = Grund.ASet.f1_GrpAllView
             If Grund.ASet.f7_SetDetail Then
                 If MerkView = 0 Or MerkView = 4 Then
-                    ' In the photo or tile view, a group with more records than AES_ExportUser is
+                    ' In the photo or tile view, a group with more than 100 records is
                     ' shown in detail view (View 1) instead. TestFilterON passes this on to
                     ' ToolV_View at the end.
-                    If ListGrpAll_Anz(StringGRA, GrpBreak) > AES_ExportUser Then
+                    If ListGrpAll_Anz(StringGRA, GrpBreak) > 100 Then
                         MerkView = 1 : TestFilterON = True
                     End If
                 End If
@@ -747,7 +747,7 @@ Partial Public Class Form1
             End If
 
         End If
-        Debug.Print(" |Gruppe geladen".PadRight(OpenResult_OPENDB, " "c) & CInt(Now.Subtract(T0).TotalMilliseconds).ToString.PadLeft(4, " "c) & " ms")
+        Debug.Print(" |Gruppe geladen".PadRight(30, " "c) & CInt(Now.Subtract(T0).TotalMilliseconds).ToString.PadLeft(4, " "c) & " ms")
         ' Ends the skip-on-error mode started at the top.
         On Error GoTo 0
     End Sub

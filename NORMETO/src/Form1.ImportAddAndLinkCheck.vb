@@ -148,7 +148,7 @@ Partial Public Class Form1
         ' sort.
         Call Data_Sort()
         Call Database_Progress(-1, 0, "importiert ... ")
-        Call System.Threading.Thread.Sleep(AES_ExportUser)
+        Call System.Threading.Thread.Sleep(100)
         Call Status_SetInfo("Datensätze übernehmen ... Dies kann einen Moment dauern ...", "")
 
         On Error GoTo 0

@@ -71,9 +71,9 @@ Partial Public Class Form1
                 If ASet.f1_DarkMode = True Then
                     ' Dark mode header background is grey 90,90,90. Without f7_chkColorReg the
                     ' header blends into the list background.
-                    lvi.SubItems(0).BackColor = Color.FromArgb(LOGPIXELSY, LOGPIXELSY, LOGPIXELSY)
-                    lvi.SubItems(1).BackColor = Color.FromArgb(LOGPIXELSY, LOGPIXELSY, LOGPIXELSY)
-                    lvi.SubItems(2).BackColor = Color.FromArgb(LOGPIXELSY, LOGPIXELSY, LOGPIXELSY)
+                    lvi.SubItems(0).BackColor = Color.FromArgb(90, 90, 90)
+                    lvi.SubItems(1).BackColor = Color.FromArgb(90, 90, 90)
+                    lvi.SubItems(2).BackColor = Color.FromArgb(90, 90, 90)
                 Else
                     lvi.SubItems(0).BackColor = Color.WhiteSmoke
                     lvi.SubItems(1).BackColor = Color.WhiteSmoke

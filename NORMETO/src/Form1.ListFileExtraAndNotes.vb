@@ -34,11 +34,10 @@ Partial Public Class Form1
                 With item
                     If ASet.f7_chkColorReg = True Then
                         If ASet.f1_DarkMode = True Then
-                            ' In dark mode the heading background is the grey (90, 90, 90), built
-                            ' from the constant as it stands.
-                            .SubItems(0).BackColor = Color.FromArgb(LOGPIXELSY, LOGPIXELSY, LOGPIXELSY)
-                            .SubItems(1).BackColor = Color.FromArgb(LOGPIXELSY, LOGPIXELSY, LOGPIXELSY)
-                            .SubItems(2).BackColor = Color.FromArgb(LOGPIXELSY, LOGPIXELSY, LOGPIXELSY)
+                            ' In dark mode the heading background is the grey (90, 90, 90).
+                            .SubItems(0).BackColor = Color.FromArgb(90, 90, 90)
+                            .SubItems(1).BackColor = Color.FromArgb(90, 90, 90)
+                            .SubItems(2).BackColor = Color.FromArgb(90, 90, 90)
                         Else
                             .SubItems(0).BackColor = Color.WhiteSmoke
                             .SubItems(1).BackColor = Color.WhiteSmoke
@@ -202,9 +201,9 @@ Partial Public Class Form1
                 With item
                     If ASet.f7_chkColorReg = True Then
                         If ASet.f1_DarkMode = True Then
-                            .SubItems(0).BackColor = Color.FromArgb(LOGPIXELSY, LOGPIXELSY, LOGPIXELSY)
-                            .SubItems(1).BackColor = Color.FromArgb(LOGPIXELSY, LOGPIXELSY, LOGPIXELSY)
-                            .SubItems(2).BackColor = Color.FromArgb(LOGPIXELSY, LOGPIXELSY, LOGPIXELSY)
+                            .SubItems(0).BackColor = Color.FromArgb(90, 90, 90)
+                            .SubItems(1).BackColor = Color.FromArgb(90, 90, 90)
+                            .SubItems(2).BackColor = Color.FromArgb(90, 90, 90)
                         Else
                             .SubItems(0).BackColor = Color.WhiteSmoke
                             .SubItems(1).BackColor = Color.WhiteSmoke

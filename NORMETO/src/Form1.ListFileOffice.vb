@@ -63,11 +63,9 @@ Partial Public Class Form1
                 LI.UseItemStyleForSubItems = False
                 If ASet.f7_chkColorReg = True Then
                     If ASet.f1_DarkMode = True Then
-                        ' LOGPIXELSY's value 90 is used here as each colour channel, giving a dark
-                        ' grey header.
-                        LI.SubItems(0).BackColor = Color.FromArgb(LOGPIXELSY, LOGPIXELSY, LOGPIXELSY)
-                        LI.SubItems(1).BackColor = Color.FromArgb(LOGPIXELSY, LOGPIXELSY, LOGPIXELSY)
-                        LI.SubItems(2).BackColor = Color.FromArgb(LOGPIXELSY, LOGPIXELSY, LOGPIXELSY)
+                        LI.SubItems(0).BackColor = Color.FromArgb(90, 90, 90)
+                        LI.SubItems(1).BackColor = Color.FromArgb(90, 90, 90)
+                        LI.SubItems(2).BackColor = Color.FromArgb(90, 90, 90)
                     Else
                         LI.SubItems(0).BackColor = Color.WhiteSmoke
                         LI.SubItems(1).BackColor = Color.WhiteSmoke
@@ -253,10 +251,10 @@ Partial Public Class Form1
                 For X = 1 To DATA(ID).gWANZ
                     Dim URL As String = DATA(ID).gGWEB(X).Whois
                     ' The AndAlso keeps Length from being read when there is no address. Longer
-                    ' than OpenResult_NETDIR (50) characters shows the first 46 plus " ...", so an
+                    ' than 50 characters shows the first 46 plus " ...", so an
                     ' 80-character address displays as exactly 50. Only the shown text is cut, not
                     ' the stored address.
-                    If DATA(ID).gGWEB(X).Whois <> "" And ASet.f7_chkUrlShort = True AndAlso DATA(ID).gGWEB(X).Whois.Length > OpenResult_NETDIR Then
+                    If DATA(ID).gGWEB(X).Whois <> "" And ASet.f7_chkUrlShort = True AndAlso DATA(ID).gGWEB(X).Whois.Length > 50 Then
                         URL = DATA(ID).gGWEB(X).Whois.Substring(0, 46) & " ..."
                     End If
                     LI = New ListViewItem(New String() {"Geschäftlich:", "Webseite:", URL}, 0)

@@ -79,11 +79,9 @@ Partial Public Class Form1
                 With lvi
                     If ASet.f7_chkColorReg Then
                         If ASet.f1_DarkMode Then
-                            ' The grey comes from LOGPIXELSY, giving FromArgb(90, 90, 90).
-                            ' Changing that constant changes this colour too.
-                            .SubItems(0).BackColor = Color.FromArgb(LOGPIXELSY, LOGPIXELSY, LOGPIXELSY)
-                            .SubItems(1).BackColor = Color.FromArgb(LOGPIXELSY, LOGPIXELSY, LOGPIXELSY)
-                            .SubItems(2).BackColor = Color.FromArgb(LOGPIXELSY, LOGPIXELSY, LOGPIXELSY)
+                            .SubItems(0).BackColor = Color.FromArgb(90, 90, 90)
+                            .SubItems(1).BackColor = Color.FromArgb(90, 90, 90)
+                            .SubItems(2).BackColor = Color.FromArgb(90, 90, 90)
                         Else
                             .SubItems(0).BackColor = System.Drawing.Color.WhiteSmoke
                             .SubItems(1).BackColor = System.Drawing.Color.WhiteSmoke
@@ -362,9 +360,9 @@ Partial Public Class Form1
                 With lvi
                     If ASet.f7_chkColorReg Then
                         If ASet.f1_DarkMode Then
-                            .SubItems(0).BackColor = Color.FromArgb(LOGPIXELSY, LOGPIXELSY, LOGPIXELSY)
-                            .SubItems(1).BackColor = Color.FromArgb(LOGPIXELSY, LOGPIXELSY, LOGPIXELSY)
-                            .SubItems(2).BackColor = Color.FromArgb(LOGPIXELSY, LOGPIXELSY, LOGPIXELSY)
+                            .SubItems(0).BackColor = Color.FromArgb(90, 90, 90)
+                            .SubItems(1).BackColor = Color.FromArgb(90, 90, 90)
+                            .SubItems(2).BackColor = Color.FromArgb(90, 90, 90)
                         Else
                             .SubItems(0).BackColor = System.Drawing.Color.WhiteSmoke
                             .SubItems(1).BackColor = System.Drawing.Color.WhiteSmoke

@@ -49,9 +49,9 @@ Partial Public Class Form1
                 If ASet.f7_chkColorReg = True Then
                     If ASet.f1_DarkMode = True Then
                         ' Dark mode uses a dark grey of 90, 90, 90 for the header background.
-                        lvSub.SubItems(0).BackColor = Color.FromArgb(LOGPIXELSY, LOGPIXELSY, LOGPIXELSY)
-                        lvSub.SubItems(1).BackColor = Color.FromArgb(LOGPIXELSY, LOGPIXELSY, LOGPIXELSY)
-                        lvSub.SubItems(2).BackColor = Color.FromArgb(LOGPIXELSY, LOGPIXELSY, LOGPIXELSY)
+                        lvSub.SubItems(0).BackColor = Color.FromArgb(90, 90, 90)
+                        lvSub.SubItems(1).BackColor = Color.FromArgb(90, 90, 90)
+                        lvSub.SubItems(2).BackColor = Color.FromArgb(90, 90, 90)
                     Else
                         lvSub.SubItems(0).BackColor = Color.WhiteSmoke
                         lvSub.SubItems(1).BackColor = Color.WhiteSmoke
@@ -184,7 +184,7 @@ Partial Public Class Form1
                     ' Shortening needs both a non-empty address and the URL-shortening option.
                     If DATA(ID).pPWeb(v).Whois <> "" And ASet.f7_chkUrlShort = True Then
                         ' Only addresses longer than 50 characters are cut.
-                        If DATA(ID).pPWeb(v).Whois.Length > OpenResult_NETDIR Then
+                        If DATA(ID).pPWeb(v).Whois.Length > 50 Then
                             ' 46 characters plus " ..." gives 50, e.g. an 80-character address
                             ' shows as its first 46 characters followed by " ...".
                             whois = DATA(ID).pPWeb(v).Whois.Substring(0, 46) & " ..."

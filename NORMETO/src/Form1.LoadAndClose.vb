@@ -219,16 +219,16 @@ Partial Public Class Form1
             Me.Refresh()
             Threading.Thread.Sleep(1000)
             Status_PanelInfo("Datensätze importieren ...", 0)
-            Threading.Thread.Sleep(AES_ExportUser)
+            Threading.Thread.Sleep(100)
             ImportAlrx(S)
             Status_PanelInfo_Off(0, False)
         End If
         Safe_Menu()
         PicL_Visible = True
         isFullStart = True
-        ' OpenResult_OPENDB (30) serves here only as the pad width of the label. Elapsed
+        ' The label is padded to 30 characters. Elapsed
         ' milliseconds are right-aligned in 4 characters.
-        Debug.Print(" |Datenbank komplett".PadRight(OpenResult_OPENDB, " ") & CStr(CInt(DateTime.Now.Subtract(timerStart).TotalMilliseconds)).PadLeft(4, " ") & " ms")
+        Debug.Print(" |Datenbank komplett".PadRight(30, " ") & CStr(CInt(DateTime.Now.Subtract(timerStart).TotalMilliseconds)).PadLeft(4, " ") & " ms")
         Debug.Print("            ")
 
         If NormetoDebug = False Then Status1_Sec.Visible = False

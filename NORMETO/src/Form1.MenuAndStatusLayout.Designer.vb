@@ -522,7 +522,7 @@ Partial Class Form1
         Me.MenuExtras.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Text
         Me.MenuExtras.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.Menu_HelpMore, Me.Menu_Kontakt, Me.MenuSep24, Me.Menu_Data, Me.Menu_Back, Me.MenuSep26, Me.Menu_Modus, Me.Menu_Flip, Me.MenuSep21, Me.Menu_Login_Open, Me.Menu_PassGen, Me.MenuSep41, Me.Menu_Win, Me.MenuSep20, Me.Menu_Info, Me.Menu_KeySep, Me.Menu_Key, Me.Menu_KeyGreate})
         Me.MenuExtras.Name = "MenuExtras"
-        Me.MenuExtras.Size = New System.Drawing.Size(OpenResult_NETDIR, 20)
+        Me.MenuExtras.Size = New System.Drawing.Size(50, 20)
         Me.MenuExtras.Text = "&Extras"
         Me.MenuExtras.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
@@ -1021,7 +1021,7 @@ Partial Class Form1
         '
         Me.ToolTippN.AutoPopDelay = 6000
         Me.ToolTippN.InitialDelay = 500
-        Me.ToolTippN.ReshowDelay = AES_ExportUser
+        Me.ToolTippN.ReshowDelay = 100
         '
         'CalSplitter
         '
@@ -1266,7 +1266,7 @@ Partial Class Form1
         Me.ToolPrint_ESC.Image = CType(resources.GetObject("ToolPrint_ESC.Image"), System.Drawing.Image)
         Me.ToolPrint_ESC.ImageTransparentColor = System.Drawing.Color.Magenta
         Me.ToolPrint_ESC.Name = "ToolPrint_ESC"
-        Me.ToolPrint_ESC.Size = New System.Drawing.Size(PHYSICALOFFSETX, 22)
+        Me.ToolPrint_ESC.Size = New System.Drawing.Size(112, 22)
         Me.ToolPrint_ESC.Text = "Vorschau &schließen"
         Me.ToolPrint_ESC.ToolTipText = "Druckvorschau schließen ..."
         '
@@ -1291,7 +1291,7 @@ Partial Class Form1
         '
         Me.ToolPrintCO_Printer.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.ToolPrintCO_Printer.Name = "ToolPrintCO_Printer"
-        Me.ToolPrintCO_Printer.Size = New System.Drawing.Size(AES_USB_DB, 25)
+        Me.ToolPrintCO_Printer.Size = New System.Drawing.Size(200, 25)
         Me.ToolPrintCO_Printer.ToolTipText = "Drucker auswählen ..."
         '
         'ToolPrint_Settings

@@ -48,8 +48,7 @@ Partial Public Class Form1
 
                 Case "alrx"
                     Status_PanelInfo("Datensätze importieren ...", 0)
-                    ' Pauses AES_ExportUser (100 ms) after the status text is set.
-                    Thread.Sleep(AES_ExportUser)
+                    Thread.Sleep(100)
                     ImportAlrx(OpenDialog.FileName)
                     Status_PanelInfo_Off(0, False)
 
@@ -61,7 +60,7 @@ Partial Public Class Form1
                         MSG_SHOW(Me, 1, 3, 1, "Der Zugriff auf die Datei " & ANF & OpenDialog.FileName & ANF & " wurde verweigert! Der Zugriff wird durch ein anderes Programm gesperrt.", "")
                     Else
                         Status_PanelInfo("Datensätze importieren ...", 0)
-                        Thread.Sleep(AES_ExportUser)
+                        Thread.Sleep(100)
                         ' Zero_Database is called only when there are no records before the
                         ' import.
                         If DataSumme = 0 Then Call Zero_Database()
@@ -89,7 +88,7 @@ Partial Public Class Form1
                                 MSG_SHOW(Me, 1, 1, 1, "Der Import der Datensätze wurde erfolgreich abgeschlossen.", "")
                             End If
                         End If
-                        Status_PanelInfo_Off(AES_USB_DB, False)
+                        Status_PanelInfo_Off(200, False)
                     End If
                     ' This runs even when the import was cancelled or the file was locked. It acts
                     ' only if the count grew.

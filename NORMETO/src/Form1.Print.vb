@@ -119,7 +119,7 @@ Partial Public Class Form1
       PanelPrint.Visible = True
       Status_PanelInfo("Druckvorschau erstellen ...", 0)
       Status_SetInfo("", "")
-      Threading.Thread.Sleep(OpenResult_NETDIR)
+      Threading.Thread.Sleep(50)
       PrintPri.PrinterSettings.Copies = CShort(1)
       PrintCon.Zoom = 1
       PrintCon.AutoZoom = False

@@ -38,7 +38,7 @@ Partial Public Class Form1
 		ListTab(LAnz).Row1 = DataP(ID).BEZ
 		ListTab(LAnz).Row2 = ""
 		ListTab(LAnz).Row3 = ""
-		ListTab(LAnz).Art = AES_ExportUser
+		ListTab(LAnz).Art = 100
 		If ASet.f26_Grp = True Then
 			LAnz += 1
 			ReDim Preserve ListTab(LAnz)
@@ -127,7 +127,7 @@ Partial Public Class Form1
 					ListTab(LAnz).Row1 = DT
 					ListTab(LAnz).Row2 = ""
 					ListTab(LAnz).Row3 = ""
-					ListTab(LAnz).Art = AES_USB_DB
+					ListTab(LAnz).Art = 200
 
 				Case "Links"
 					' Both the tab's check mark and the print setting must be on.
@@ -237,10 +237,9 @@ Partial Public Class Form1
 								For i = 1 To a
 									E1 = DataP(ID).pPWeb(i).Whois
 									' Shortening applies only with f7_chkUrlShort on. A longer URL
-									' keeps its first 46 characters plus " ...", whatever limit
-									' OpenResult_NETDIR sets.
+									' keeps its first 46 characters plus " ...".
 									If DataP(ID).pPWeb(i).Whois <> "" And ASet.f7_chkUrlShort = True Then
-										If DataP(ID).pPWeb(i).Whois.Length > OpenResult_NETDIR Then
+										If DataP(ID).pPWeb(i).Whois.Length > 50 Then
 											'Kuerzen der Karten-Anzeige
 											E1 = DataP(ID).pPWeb(i).Whois.Substring(0, 46) & " ..."
 										End If
@@ -377,7 +376,7 @@ Partial Public Class Form1
 								For i = 1 To Z
 									E1 = DataP(ID).gGWEB(i).Whois
 									If DataP(ID).gGWEB(i).Whois <> "" And ASet.f7_chkUrlShort = True Then
-										If DataP(ID).gGWEB(i).Whois.Length > OpenResult_NETDIR Then
+										If DataP(ID).gGWEB(i).Whois.Length > 50 Then
 											'Kuerzen der Karten-Anzeige
 											E1 = DataP(ID).gGWEB(i).Whois.Substring(0, 46) & " ..."
 										End If

@@ -470,11 +470,11 @@ Partial Public Class Form1
             DataBase_Write6400(False)
             Form99.Show()
             Form99.WindowState = FormWindowState.Normal
-            ' TopMost is held for AES_ExportUser milliseconds to bring the window to the front,
+            ' TopMost is held for 100 milliseconds to bring the window to the front,
             ' then released so it does not stay above other windows. The UI thread is blocked
             ' meanwhile.
             Form99.TopMost = True
-            Thread.Sleep(AES_ExportUser)
+            Thread.Sleep(100)
             Form99.TopMost = False
         Else
             Form99.Close()
@@ -555,7 +555,7 @@ Partial Public Class Form1
             Split1.Visible = True
             Split2.Visible = True
 
-            Split2.Panel2MinSize = AES_ExportUser
+            Split2.Panel2MinSize = 100
 
             Split1.SplitterDistance = ASet.f1_Split1
 

@@ -751,7 +751,7 @@ Partial Public Class Form1
         PanelKurz.Visible = False
         If ASet.f1_DarkMode = True Then
             ' Restores the tree background to match the current dark or light mode.
-            TreeView1.BackColor = Color.FromArgb(OpenResult_OPENDB, OpenResult_OPENDB, OpenResult_OPENDB)
+            TreeView1.BackColor = Color.FromArgb(30, 30, 30)
         Else
             TreeView1.BackColor = Color.White
         End If

@@ -359,7 +359,7 @@ ALLES:
         If Schreibschutz = True Then Exit Sub
         Status_SetInfo("Datenbank wird gespeichert ...")
         Status_PanelInfo("Datenbank speichern ...")
-        System.Threading.Thread.Sleep(AES_ExportUser)
+        System.Threading.Thread.Sleep(100)
         DataSave = True
         DataBase_Write6400()
         If ASet.f7_chkWav = True Then
@@ -410,7 +410,7 @@ ALLES:
                 Menu_Set()
                 Status_Set()
                 Me.Refresh()
-                System.Threading.Thread.Sleep(AES_ExportUser)
+                System.Threading.Thread.Sleep(100)
                 If ANT21 = True Then
                     DataTag = TAGX
                     Intern_Edit()

@@ -77,7 +77,7 @@ Partial Class Form1
         Me.SymbolBlatt_File.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.SymbolBlatt_File.ImageTransparentColor = System.Drawing.Color.Magenta
         Me.SymbolBlatt_File.Name = "SymbolBlatt_File"
-        Me.SymbolBlatt_File.Size = New System.Drawing.Size(OpenResult_OPENDB, 22)
+        Me.SymbolBlatt_File.Size = New System.Drawing.Size(30, 22)
         Me.SymbolBlatt_File.Text = " "
         Me.SymbolBlatt_File.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         Me.SymbolBlatt_File.ToolTipText = "Datensatz bearbeiten ..."
@@ -777,7 +777,7 @@ Partial Class Form1
         Me.RtfCSV.DetectUrls = False
         Me.RtfCSV.Location = New System.Drawing.Point(189, 0)
         Me.RtfCSV.Name = "RtfCSV"
-        Me.RtfCSV.Size = New System.Drawing.Size(AES_ExportUser, 96)
+        Me.RtfCSV.Size = New System.Drawing.Size(100, 96)
         Me.RtfCSV.TabIndex = 11
         Me.RtfCSV.TabStop = False
         Me.RtfCSV.Text = ""
@@ -969,7 +969,7 @@ Partial Class Form1
         Me.KurzFind.Font = New System.Drawing.Font("Segoe UI", 9.0!)
         Me.KurzFind.ForeColor = System.Drawing.Color.Gray
         Me.KurzFind.Name = "KurzFind"
-        Me.KurzFind.Size = New System.Drawing.Size(AES_ExportUser, 25)
+        Me.KurzFind.Size = New System.Drawing.Size(100, 25)
         Me.KurzFind.Text = "Schnellsuche"
         Me.KurzFind.ToolTipText = "Start der Suche erfolgt mit der Eingabetaste." & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "Der Datensatzname wird mit dem" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "angegebenen Suchbe" &
     "griff durchsucht."

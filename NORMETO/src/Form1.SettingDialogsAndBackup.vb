@@ -66,9 +66,7 @@ Partial Public Class Form1
             .f1_ImportFolder = ""
             .f1_NormetoStringDate = ""
             .f1_LastFileSet = ""
-            ' Takes 200 from AES_USB_DB, so changing that constant also moves this splitter
-            ' default.
-            .f1_Split1 = AES_USB_DB
+            .f1_Split1 = 200
             .f1_Split2 = 500
             .f1_TreeDetails = False
 
@@ -302,8 +300,7 @@ Partial Public Class Form1
             .f8_CalHeute = True
             .f8_CalErster = False
             .f8_CalUserStartDate = False
-            ' Takes 90 from LOGPIXELSY, so changing that constant also changes this day count.
-            .f8_CalAnzDays = LOGPIXELSY
+            .f8_CalAnzDays = 90
             .f8_CalAnzHeute = 0
             .f8_CalSymbol = True
             .f8_CalWidth = "Standard"

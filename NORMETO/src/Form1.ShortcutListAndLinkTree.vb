@@ -485,7 +485,7 @@ Partial Public Class Form1
         TreekeysLnk.Clear()
 
         If ASet.f1_DarkMode = True Then
-            TreeView1.BackColor = Color.FromArgb(OpenResult_OPENDB, OpenResult_OPENDB, OpenResult_OPENDB)
+            TreeView1.BackColor = Color.FromArgb(30, 30, 30)
         Else
             TreeView1.BackColor = Color.White
         End If

@@ -29,7 +29,7 @@ Partial Public Class Form1
       Foto_AniESC = True
       HeuteAniESC = True
 
-      System.Threading.Thread.Sleep(AES_USB_DB)
+      System.Threading.Thread.Sleep(200)
 
       ' The window is hidden only when nothing unsaved is pending, so a pending database save
       ' stays visible to the user.
@@ -55,7 +55,7 @@ Partial Public Class Form1
          Else
             Status_PanelInfo("Wird beendet ...", 0)
             Status_SetInfo("Adress Little wird beendet ...", "")
-            System.Threading.Thread.Sleep(AES_ExportUser)
+            System.Threading.Thread.Sleep(100)
          End If
 
          ' FormWindowState.Normal is 0. Bounds are stored only in that state, so a maximized or
@@ -234,7 +234,7 @@ Partial Public Class Form1
                   Intern_DataBaseFolder()
                   Status_PanelInfo_STARTNULL()
 
-               Case AES_ExportUser
+               Case 100
                   ' The bundled MusterDB is written only while no data file exists, so
                   ' FileMode.Create never replaces a real database here.
                   If File.Exists(Grund.DataFolder & Grund.DataFile) = False Then

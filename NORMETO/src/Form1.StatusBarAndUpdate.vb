@@ -90,9 +90,7 @@ Partial Public Class Form1
             ' The panel covers the whole client area except the status strip, so the status bar
             ' stays visible under the start panel.
             PanelStart.Height = Me.ClientSize.Height - Status1.Height
-            ' AES_USB_DB is used here as the label width in pixels and below as the sleep time in
-            ' milliseconds.
-            PanelStartLab.Width = AES_USB_DB
+            PanelStartLab.Width = 200
             ' "/" divides as floating point, and assigning to Left rounds the result. A width of
             ' 1000 with a 180-pixel picture gives 410.
             PanelStartPic.Left = PanelStart.Width / 2 - PanelStartPic.Width / 2
@@ -111,7 +109,7 @@ Partial Public Class Form1
             ' Refresh paints at once because the next line blocks the UI thread. Without it the
             ' panel would not appear until the sleep ends.
             PanelStart.Refresh()
-            Thread.Sleep(AES_USB_DB)
+            Thread.Sleep(200)
 
         End If
         On Error GoTo 0

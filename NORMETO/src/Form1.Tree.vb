@@ -215,7 +215,7 @@ Partial Public Class Form1
         Else
             Zero_ListData()
         End If
-        Debug.Print(" |Struktur geladen".PadRight(OpenResult_OPENDB, " "c) & CStr(CInt(DateTime.Now.Subtract(startTime).TotalMilliseconds)).PadLeft(4, " "c) & " ms")
+        Debug.Print(" |Struktur geladen".PadRight(30, " "c) & CStr(CInt(DateTime.Now.Subtract(startTime).TotalMilliseconds)).PadLeft(4, " "c) & " ms")
 
         If Err.Number > 0 Then
             Zero_ListData()

@@ -722,7 +722,7 @@ Partial Public Class Form1
                 On Error GoTo 0
             End If
             ' Load time in milliseconds, measured from the start of the call.
-            Debug.Print(" |Datensatz geladen".PadRight(OpenResult_OPENDB, " ") & CStr(CInt(Date.Now.Subtract(T1).TotalMilliseconds)).PadLeft(4, " ") & " ms")
+            Debug.Print(" |Datensatz geladen".PadRight(30, " ") & CStr(CInt(Date.Now.Subtract(T1).TotalMilliseconds)).PadLeft(4, " ") & " ms")
         End If
         ' Runs on every call except when NoTreeRight leaves early.
         If Not Spender Then Zufall_DonateZZZ()   ' ** 09,05,23 **

@@ -1,7 +1,7 @@
 Public Class Form11
 
     ' Form11Ant is read by Database_Greeting after the dialog closes: 1 first record, 2 import,
-    ' 3 restore a backup, 4 database folder, 100 (AES_ExportUser) sample database, 0 nothing.
+    ' 3 restore a backup, 4 database folder, 100 sample database, 0 nothing.
 
     Private Sub Form11_Load(sender As Object, e As EventArgs) Handles Me.Load
         Grund.InWork = True
