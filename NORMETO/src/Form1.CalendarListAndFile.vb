@@ -242,8 +242,8 @@ Partial Public Class Form1
             ' All work is done on copies with GUID names; the data file itself is only read here.
             IO.File.Copy(Grund.DataFolder & Grund.CalFile, worksTemp1)
             ' Only an AES file is loaded. Otherwise TER keeps its previous contents.
-            If Database_Crypt_IsAESFile(10, Grund.DataFolder & Grund.CalFile) Then
-               If Database_Crypt(10, DefaultAESPass, False, worksTemp1, worksTemp2) Then
+            If Database_Crypt_IsAESFile(AES_Calender, Grund.DataFolder & Grund.CalFile) Then
+               If Database_Crypt(AES_Calender, DefaultAESPass, False, worksTemp1, worksTemp2) Then
                   If IO.File.Exists(worksTemp2) Then
                      Stream_OPEN = New IO.FileStream(worksTemp2, IO.FileMode.Open, IO.FileAccess.Read)
                      Dim right As String = OpenID_STR_KENN(HeaderCalender.Length)
@@ -388,7 +388,7 @@ Partial Public Class Form1
          Stream_WRITE.Flush()
          Stream_WRITE.Close()
 
-         If Database_Crypt(10, DefaultAESPass, True, worksTemp1, worksTemp2) Then
+         If Database_Crypt(AES_Calender, DefaultAESPass, True, worksTemp1, worksTemp2) Then
             If IO.File.Exists(worksTemp2) Then
                If IO.File.Exists(Grund.DataFolder & Grund.CalFile) Then
                   ' File.Move does not overwrite, so the old file has to be removed first.

@@ -305,7 +305,7 @@ Partial Public Class Form1
                             ' function returns False.
                             If SecurePP IsNot Nothing Then
                                 Status_SetInfo("Einen Moment bitte ...", "")
-                                If Database_Crypt(0, SecureToString(SecurePP, 0), False, DataFolder & DataFile, tOpen) = True Then
+                                If Database_Crypt(AES_User, SecureToString(SecurePP, 0), False, DataFolder & DataFile, tOpen) = True Then
                                     Database_Open6400_UserPassQuestion = True
                                 End If
                             End If
@@ -665,7 +665,7 @@ Partial Public Class Form1
                                     FeErrCode = True
                                 End If
                             Else
-                                If Database_Crypt(0, SecureToString(SecurePP, 0), True, sTempDataName, sTempALLName) Then
+                                If Database_Crypt(AES_User, SecureToString(SecurePP, 0), True, sTempDataName, sTempALLName) Then
                                     If File.Exists(sTempALLName) Then
                                         If File.Exists(DataFolder & DataFile) Then File.Delete(DataFolder & DataFile)
                                         File.Move(sTempALLName, DataFolder & DataFile)
@@ -678,7 +678,7 @@ Partial Public Class Form1
                                 End If
                             End If
                         Else
-                            If Database_Crypt(1, DefaultAESPass, True, sTempDataName, sTempALLName) Then
+                            If Database_Crypt(AES_Default, DefaultAESPass, True, sTempDataName, sTempALLName) Then
                                 If File.Exists(sTempALLName) Then
                                     If File.Exists(DataFolder & DataFile) Then File.Delete(DataFolder & DataFile)
                                     File.Move(sTempALLName, DataFolder & DataFile)

@@ -58,15 +58,15 @@ Partial Public Class Form1
 
                 ' Type 1 files are decrypted with the built-in password. Otherwise a user-header
                 ' or USB-header file asks for a password, and each failure records code 20.
-                If Database_Crypt_IsAESFile(1, PFAD_DateiEntschluesselt) Then
-                    If Not Database_Crypt(1, DefaultAESPass, False, PFAD_DateiEntschluesselt, PFAD_DateiEntschluesselt_Anhang) Then
+                If Database_Crypt_IsAESFile(AES_Default, PFAD_DateiEntschluesselt) Then
+                    If Not Database_Crypt(AES_Default, DefaultAESPass, False, PFAD_DateiEntschluesselt, PFAD_DateiEntschluesselt_Anhang) Then
                         If Database_OpenRESULT = 0 Then Database_OpenRESULT = 20
                     End If
                     'nicht AES DB.dat verschlüsselt
                 Else
                     ASet.f7_chkAES256 = True
 
-                    If Database_Crypt_IsAESFile(0, PFAD_DateiEntschluesselt) Then
+                    If Database_Crypt_IsAESFile(AES_User, PFAD_DateiEntschluesselt) Then
                         If Not Database_Open6400_UserPassQuestion(HeaderUser, PFAD_DateiEntschluesselt_Anhang, False) Then
                             If Database_OpenRESULT = 0 Then Database_OpenRESULT = 20
                         End If

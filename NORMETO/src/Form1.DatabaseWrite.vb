@@ -499,19 +499,19 @@ Partial Public Class Form1
 
         Select Case FileKenn
 
-            Case 0
+            Case AES_User
                 name_data = HeaderUser
-            Case 1
+            Case AES_Default
                 name_data = HeaderDefault
-            Case 2
+            Case AES_Export
                 name_data = HeaderExport
             Case AES_ExportUser
                 name_data = HeaderExportUser
-            Case 10
+            Case AES_Calender
                 name_data = HeaderCalender
-            Case 40
+            Case AES_Backup
                 name_data = HeaderBackup
-            Case 20
+            Case AES_Setting
                 name_data = HeaderSettings
             Case AES_USB_DB
                 name_data = HeaderUSB_DB
@@ -575,19 +575,19 @@ Partial Public Class Form1
             'Header Kennung
             Dim HeadString() As Byte = Nothing
             Select Case FileKenn
-                Case 0
+                Case AES_User
                     HeadString = StringToBytes(HeaderUser)
-                Case 1
+                Case AES_Default
                     HeadString = StringToBytes(HeaderDefault)
-                Case 2
+                Case AES_Export
                     HeadString = StringToBytes(HeaderExport)
                 Case AES_ExportUser
                     HeadString = StringToBytes(HeaderExportUser)
-                Case 10
+                Case AES_Calender
                     HeadString = StringToBytes(HeaderCalender)
-                Case 20
+                Case AES_Setting
                     HeadString = StringToBytes(HeaderSettings)
-                Case 40
+                Case AES_Backup
                     HeadString = StringToBytes(HeaderBackup)
                 Case AES_USB_DB
                     HeadString = StringToBytes(HeaderUSB_DB)

@@ -483,7 +483,7 @@ Partial Public Class Form1
                     ExportAlrx_File = False
                 End If
             Else
-                If Database_Crypt(2, DefaultAESPass, True, DBF30000, DBF30099) = True Then
+                If Database_Crypt(AES_Export, DefaultAESPass, True, DBF30000, DBF30099) = True Then
                     If System.IO.File.Exists(DBF30099) = True Then
                         SafeDelete(SaveAlrxFile)
                         File.Copy(DBF30099, SaveAlrxFile)

@@ -35,8 +35,8 @@ Partial Public Class Form1
 
                 ' The default key with mode 2 is tried first, then the user passphrase. A file
                 ' that matches neither is parsed as the plain copy.
-                If Database_Crypt_IsAESFile(2, TempDes) Then
-                    If Not Database_Crypt(2, DefaultAESPass, False, TempDes, TempDB) Then
+                If Database_Crypt_IsAESFile(AES_Export, TempDes) Then
+                    If Not Database_Crypt(AES_Export, DefaultAESPass, False, TempDes, TempDB) Then
                         ImportAlrx_File = False
                     End If
                 Else

@@ -124,7 +124,7 @@ Partial Public Class Form1
         If UserCommand <> "" And DataPortable = False Then
             Dim autoImport As String = UserCommand.Replace(ANF, "")
             If File.Exists(autoImport) Then
-                If Database_Crypt_IsAESFile(20, autoImport) Then
+                If Database_Crypt_IsAESFile(AES_Setting, autoImport) Then
                     If File.Exists(SettingsFolder & SettingsFile) Then
                         SafeDelete(SettingsFolder & SettingsFile)
                         File.Copy(autoImport, SettingsFolder & SettingsFile)
@@ -141,7 +141,7 @@ Partial Public Class Form1
             Dim Source_AlrxImport As String = UserCommand.Replace(ANF, "")
 
             If File.Exists(Source_AlrxImport) Then
-                If Database_Crypt_IsAESFile(2, Source_AlrxImport) Then
+                If Database_Crypt_IsAESFile(AES_Export, Source_AlrxImport) Then
                     S = Source_AlrxImport
                     UserCommand = ""
                 End If

@@ -23,7 +23,7 @@ Partial Public Class Form1
         ' triggers Intern_KeyDialog on close.
         Form76KeyName = "" ' geändert am 30.06.2014
         '
-        If Database_Crypt(40, DefaultAESPass, False, BpFile, TmpFileName) = False Then
+        If Database_Crypt(AES_Backup, DefaultAESPass, False, BpFile, TmpFileName) = False Then
             Cursor = Cursors.Default
             MSG_SHOW(Me, 1, 3, 1, "Das Backup " & ANF & GetFileNameOfPath(BpFile) & ANF & " konnte nicht wiederhergestellt werden." & vbNewLine & "Das Format der Datei ist nicht bekannt oder das verwendete Passwort ist nicht korrekt." & vbNewLine & "An Ihrer Datenbank wurden keine Änderungen vorgenommen.", "")
         Else
@@ -419,7 +419,7 @@ Partial Public Class Form1
         ' Form60 puts the file's passphrase into SecurePP; the database's is put back once read.
         Dim DbPP = SecurePP
         ' geändert am 28.06.2014
-        If Database_Crypt_IsAESFile(2, AlrxFile) = True Then
+        If Database_Crypt_IsAESFile(AES_Export, AlrxFile) = True Then
             Aes = True
         Else
             If Database_Crypt_IsAESFile(AES_ExportUser, AlrxFile) = True Then

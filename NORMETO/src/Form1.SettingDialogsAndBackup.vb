@@ -395,7 +395,7 @@ Partial Public Class Form1
 
             ' Files failing this check never reach Setting_OpenAsByte and only produce the error
             ' message.
-            If Database_Crypt_IsAESFile(20, temp1) Then
+            If Database_Crypt_IsAESFile(AES_Setting, temp1) Then
                 If Setting_OpenAsByte(temp1, True) = True Then ' Achtung Split.Visible = True wird auf True gesetzt
 
                     ' Vorher unten wird True/False Wert geändert
@@ -800,7 +800,7 @@ Partial Public Class Form1
                     ' match ".txt" below and would be deleted.
                     If fi.Name.EndsWith(Grund.BackupFileTyp) Then
 
-                        If Database_Crypt_IsAESFile(40, fi.FullName) Then
+                        If Database_Crypt_IsAESFile(AES_Backup, fi.FullName) Then
 
                             ' Das ist eine nichtgelöschte Backupdatei
                             ' Kein Folder, Keine Programmdatei, nur *.zbp Datei und zur Zeit auch verschlüsselt , sonst Datei in alter Version
@@ -945,7 +945,7 @@ Partial Public Class Form1
 
                 ' Files of either filter extension must pass the same AES check used for new
                 ' backups.
-                If Database_Crypt_IsAESFile(40, OpenDialog.FileName) Then
+                If Database_Crypt_IsAESFile(AES_Backup, OpenDialog.FileName) Then
 
                     Dim myFile As New FileInfo(OpenDialog.FileName)
                     Dim myTime = myFile.LastWriteTime

@@ -24,7 +24,7 @@ Partial Public Class Form1
 
             ' A settings file that is missing or not recognised here changes nothing and the
             ' method returns False.
-            If Database_Crypt_IsAESFile(20, SetOpen) = True Then  ' 20= Settingdatei ist verschlüsselt
+            If Database_Crypt_IsAESFile(AES_Setting, SetOpen) = True Then  ' 20= Settingdatei ist verschlüsselt
                 Setting_Reset()
 
                 ' Fresh GUID names keep this load from sharing temporary files with any other.
@@ -35,7 +35,7 @@ Partial Public Class Form1
                 ' Decryption works on a copy, so SetOpen itself is never written.
                 FileCopy(SetOpen, filein)
 
-                If Database_Crypt(20, DefaultAESPass, False, filein, fileout) Then
+                If Database_Crypt(AES_Setting, DefaultAESPass, False, filein, fileout) Then
                     If File.Exists(fileout) Then
 
 

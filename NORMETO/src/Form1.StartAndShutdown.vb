@@ -492,7 +492,7 @@ Partial Public Class Form1
             End If
 
             Dim td As String = Grund.OpenFileNextInstanz
-            If Database_Crypt_IsAESFile(20, td) = True Then
+            If Database_Crypt_IsAESFile(AES_Setting, td) = True Then
 
                Grund.Form6_Shutdown()
                Me.TopMost = True
@@ -512,7 +512,7 @@ Partial Public Class Form1
             End If
 
             Dim ts As String = Grund.OpenFileNextInstanz
-            If Database_Crypt_IsAESFile(2, ts) = True Then
+            If Database_Crypt_IsAESFile(AES_Export, ts) = True Then
 
                Grund.Form6_Shutdown()
                Me.TopMost = True
