@@ -323,7 +323,7 @@ Partial Public Class Form1
                             ' Database_OpenRESULT is set to 20 before the attempt and reset to 0
                             ' only after Database_Crypt succeeds, so a failed attempt leaves a
                             ' nonzero value for the caller.
-                            If Database_OpenRESULT = 0 Then Database_OpenRESULT = 20
+                            If Database_OpenRESULT = OpenResult_READOK Then Database_OpenRESULT = OpenResult_NOPASS
                             Debug.Print(" |ASet.f7_DataUSBFile " & ASet.f7_DataUSBFile)
                             If FileUSB_Open(ASet.f7_DataUSBFile) Then
                                 Debug.Print(" |DataPassUSB " & (DataPassUSB IsNot Nothing).ToString)
@@ -333,7 +333,7 @@ Partial Public Class Form1
                                     ASet.f7_chkAES256 = True
                                     Status_SetInfo("Einen Moment bitte ...", "")
                                     If Database_Crypt(AES_USB_DB, SecureToString(DataPassUSB, 0), False, DataFolder & DataFile, tOpen) = True Then
-                                        Database_OpenRESULT = 0
+                                        Database_OpenRESULT = OpenResult_READOK
                                         Database_Open6400_UserPassQuestion = True
                                     End If
                                 End If

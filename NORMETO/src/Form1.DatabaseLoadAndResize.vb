@@ -265,8 +265,8 @@ Partial Public Class Form1
                     Else
                         ' A result still at 0 is set to 20, so a refused access never leaves the
                         ' result at 0.
-                        If Grund.Database_OpenRESULT = 0 Then
-                            Grund.Database_OpenRESULT = 20
+                        If Grund.Database_OpenRESULT = OpenResult_READOK Then
+                            Grund.Database_OpenRESULT = OpenResult_NOPASS
                         End If
                         Me.Messung_StartZeit(99, False)
                     End If

@@ -60,7 +60,7 @@ Partial Public Class Form1
                 ' or USB-header file asks for a password, and each failure records code 20.
                 If Database_Crypt_IsAESFile(AES_Default, PFAD_DateiEntschluesselt) Then
                     If Not Database_Crypt(AES_Default, DefaultAESPass, False, PFAD_DateiEntschluesselt, PFAD_DateiEntschluesselt_Anhang) Then
-                        If Database_OpenRESULT = 0 Then Database_OpenRESULT = 20
+                        If Database_OpenRESULT = OpenResult_READOK Then Database_OpenRESULT = OpenResult_NOPASS
                     End If
                     'nicht AES DB.dat verschlüsselt
                 Else
@@ -68,13 +68,13 @@ Partial Public Class Form1
 
                     If Database_Crypt_IsAESFile(AES_User, PFAD_DateiEntschluesselt) Then
                         If Not Database_Open6400_UserPassQuestion(HeaderUser, PFAD_DateiEntschluesselt_Anhang, False) Then
-                            If Database_OpenRESULT = 0 Then Database_OpenRESULT = 20
+                            If Database_OpenRESULT = OpenResult_READOK Then Database_OpenRESULT = OpenResult_NOPASS
                         End If
                     End If
 
                     If Database_Crypt_IsAESFile(AES_USB_DB, PFAD_DateiEntschluesselt) Then
                         If Not Database_Open6400_UserPassQuestion(HeaderUSB_DB, PFAD_DateiEntschluesselt_Anhang, False) Then
-                            If Database_OpenRESULT = 0 Then Database_OpenRESULT = 20
+                            If Database_OpenRESULT = OpenResult_READOK Then Database_OpenRESULT = OpenResult_NOPASS
                         End If
                     End If
                 End If
@@ -425,9 +425,9 @@ Partial Public Class Form1
 
                     ' More than 8192 records gives code 40, unless an earlier code is already set.
                     If DataSumme > 8192 Then
-                        If Database_OpenRESULT = 0 Then
+                        If Database_OpenRESULT = OpenResult_READOK Then
                             DataBase_Open6400 = False
-                            Database_OpenRESULT = 40
+                            Database_OpenRESULT = OpenResult_OPENAZ
                         End If
                     End If
 
@@ -450,11 +450,11 @@ Partial Public Class Form1
                         ' tighter than &. For example, runtime error 5 with Result False shows
                         ' R-10005, and a structure error alone shows R-10000.
                         MSG_SHOW(Me, 1, 4, 1, "Die Datenbank " & ANF & DataFolder & DataFile & ANF & " konnte nicht geöffnet werden." & vbNewLine & vbNewLine & "Errorcode R-" & ErrNum + i, "")
-                        If Database_OpenRESULT = 0 Then Database_OpenRESULT = 10
+                        If Database_OpenRESULT = OpenResult_READOK Then Database_OpenRESULT = OpenResult_FORMAT
                     End If
                 Else
                     DataBase_Open6400 = False
-                    If Database_OpenRESULT = 0 Then Database_OpenRESULT = 20
+                    If Database_OpenRESULT = OpenResult_READOK Then Database_OpenRESULT = OpenResult_NOPASS
                 End If
 
                 ' Time for the whole open in milliseconds, measured from StartZeit2.

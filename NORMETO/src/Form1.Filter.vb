@@ -164,7 +164,7 @@ Partial Public Class Form1
         CoFilterNoSelect = True
 
         ' Nothing runs while a reset is in progress or when Database_OpenRESULT is not 0.
-        If CoFilterNoChange = False And Database_OpenRESULT = 0 Then
+        If CoFilterNoChange = False And Database_OpenRESULT = OpenResult_READOK Then
 
             ' Only the tag filter goes through the dialog. Every other filter sets Form12OK
             ' itself, and a negative dialog result takes the reset branch below.

@@ -177,7 +177,7 @@ Partial Public Class Form1
 
         ' Reset before Database_Start. TimerForm6Close_Tick reads the result, and 0 takes the
         ' normal path there.
-        Database_OpenRESULT = 0
+        Database_OpenRESULT = OpenResult_READOK
         Database_Start()
 
         isStart = True
@@ -277,42 +277,42 @@ Partial Public Class Form1
         ' for 10, 30, 40 and 50, never for 20 or 60.
         Select Case Database_OpenRESULT
 
-            Case 10
+            Case OpenResult_FORMAT
                 isStart = True
                 Me.Text = "Adress Little - Dateiformat unbekannt ... " & DataFolder & DataFile
                 Status_SetInfo("Die Datei " & ANF & DataFile & ANF & " besitzt ein unbekanntes Format oder ist beschädigt!", "")
                 Status_PanelInfo("Fehler Dateiformat!", 0)
                 Set_SplitterColor_WhiteOrDark(0)
                 DialogBKP = True
-            Case 20
+            Case OpenResult_NOPASS
                 isStart = True
                 Me.Text = "Adress Little - Zugriff verweigert ... " & DataFolder & DataFile
                 Status_SetInfo("Der Zugriff auf die Datenbank wurde aus Sicherheitsgründen verweigert! Falsches Passwort oder Schlüsseldatei?", "")
                 Status_PanelInfo("Zugriff verweigert!", 0)
                 Set_SplitterColor_WhiteOrDark(0)
                 DialogBKP = False
-            Case 30
+            Case OpenResult_OPENDB
                 isStart = True
                 Me.Text = "Adress Little - Öffnen der Datenbank fehlgeschlagen ... " & DataFolder & DataFile
                 Status_SetInfo("Die Datenbank konnte nicht korrekt geöffnet werden!", "")
                 Status_PanelInfo("Öffnen der Datenbank!", 0)
                 Set_SplitterColor_WhiteOrDark(0)
                 DialogBKP = True
-            Case 40
+            Case OpenResult_OPENAZ
                 isStart = True
                 Me.Text = "Adress Little - Öffnen der Datenbank fehlgeschlagen ... " & DataFolder & DataFile
                 Status_SetInfo("Die Anzahl der Datensätze überschreitet die Grenze von 8.192 Stück!", "")
                 Status_PanelInfo("Anzahl überschritten!", 0)
                 Set_SplitterColor_WhiteOrDark(0)
                 DialogBKP = True
-            Case 50
+            Case OpenResult_NETDIR
                 isStart = True
                 Me.Text = "Adress Little - Netzwerkadresse erkannt ... " & DataFolder
                 Status_SetInfo("Der Programmordner und Datenbankordner dürfen keine Netzwerkadresse enthalten.", "")
                 Status_PanelInfo("Netzwerkadresse erkannt!", 0)
                 Set_SplitterColor_WhiteOrDark(0)
                 DialogBKP = True
-            Case 60
+            Case OpenResult_ESC
                 isStart = True
                 Me.Text = "Adress Little - Zugriff verweigert ... " & DataFolder & DataFile
                 Status_SetInfo("Der Zugriff auf die Datenbank wurde aus Sicherheitsgründen verweigert! Abbruch durch Nutzer.", "")

@@ -17,7 +17,7 @@ Partial Public Class Form1
                 ' a fresh form. The result is read from Form12OK afterwards, not from the form.
                 My.Forms.Form12 = Nothing
 
-                If Form12OK And Database_OpenRESULT = 0 Then
+                If Form12OK And Database_OpenRESULT = OpenResult_READOK Then
                     ' The flag is raised only around the text change made by code. Readers of
                     ' CoFilterNoChange can then tell it apart from a user choice, so the flag must
                     ' enclose the assignment.

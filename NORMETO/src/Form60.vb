@@ -160,7 +160,7 @@ Public Class Form60
     Private Sub But_ESC_Click(sender As Object, e As EventArgs) Handles But_ESC.Click
         Grund.ASet.f7_DataUSBFile = ""
         Grund.DataZugriff = ""
-        Grund.Database_OpenRESULT = 60
+        Grund.Database_OpenRESULT = Grund.OpenResult_ESC
         Me.Close()
     End Sub
     Private Sub But_Write_Click(sender As Object, e As EventArgs) Handles But_Write.Click
