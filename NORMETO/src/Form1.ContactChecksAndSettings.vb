@@ -318,7 +318,7 @@ Partial Public Class Form1
                 Else
                     PanelCal.Visible = False
                 End If
-                Form1_WindowTitle(0)
+                Form1_WindowTitle(WindowsTitleNormal)
 
                 ' The settings are written before the restart checks below, so they are kept when
                 ' Close ends the program.

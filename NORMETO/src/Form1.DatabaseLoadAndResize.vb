@@ -14,7 +14,7 @@ Partial Public Class Form1
 
         Dim PassChange As Boolean
         If System.IO.File.Exists(DataFolder & DataFile) Then
-            Form1_WindowTitle(1)
+            Form1_WindowTitle(WindowsTitleLaden)
 
             PanelColor.Visible = ASet.f7_RgbBar
             PanelColor.Height = 8

@@ -199,7 +199,7 @@ Partial Public Class Form1
 		ROOTDB = FileExactName(LabelEdit)
 		ROOTBEZ = AddBackS(ROOTDB)
 		Tree_Load()
-		Form1_WindowTitle(0)
+		Form1_WindowTitle(WindowsTitleNormal)
 		TreeView1.SelectedNode = TreeView1.Nodes.Item(0)
 
 	End Sub

@@ -626,7 +626,7 @@ Partial Public Class Form1
         Dim SA2 As String = "» "
         Dim SDB As String = SVZ & SA2 & ASet.f1_NameBezDB & SA1
         Select Case nInfo
-            Case 0
+            Case WindowsTitleNormal
                 Dim cInfo As Integer = 0
                 If ASet.f1_TitleDB = True Then
                     cInfo += 1
@@ -687,13 +687,13 @@ Partial Public Class Form1
                 If Schreibschutz = True Then
                     S = "Adress Little - " & SR
                 End If
-            Case 1
+            Case WindowsTitleLaden
                 If DataFolder.Contains(WinDocFolder) Then
                     S = "Adress Little - Datenbank " & ANF & "Dokumente\" & RemBackS(Replace(DataFolder, WinDocFolder, "")) & ANF & " wird geladen ..."
                 Else
                     S = "Adress Little - Datenbank " & ANF & RemBackS(DataFolder) & ANF & " wird geladen ..."
                 End If
-            Case 9
+            Case WindowsTitleBeenden
                 If Neustart = True Then
                     S = "Adress Little wird neu gestartet ... Einen Moment bitte ..."
                 Else

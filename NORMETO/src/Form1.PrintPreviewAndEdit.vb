@@ -541,7 +541,7 @@ Partial Public Class Form1
                 ROOTDB = FileExactName(ASet.f1_NameBezDB) : ROOTBEZ = AddBackS(ROOTDB)
                 TreeView1.Visible = True
                 Intern_Setting_Views()
-                Form1_WindowTitle(0)
+                Form1_WindowTitle(WindowsTitleNormal)
                 Zero_Combo()
             End If
 

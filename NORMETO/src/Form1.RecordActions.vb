@@ -371,7 +371,7 @@ ALLES:
         '############################################################
         Status_Set()
         Status_PanelInfo_Off()
-        Form1_WindowTitle(0)
+        Form1_WindowTitle(WindowsTitleNormal)
     End Sub
 
     Private Sub Intern_Details_Base()

@@ -575,7 +575,7 @@ Partial Public Class Form1
         TempFolder_END_LOCK()
         ' The temp folder lock is released and taken again right away.
         TempFolder_START_LOCK() ' geändert am 29.06.2014
-        Form1_WindowTitle(0)
+        Form1_WindowTitle(WindowsTitleNormal)
         On Error GoTo 0
     End Sub
 #End Region

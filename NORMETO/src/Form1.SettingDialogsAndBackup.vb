@@ -656,7 +656,7 @@ Partial Public Class Form1
         End If
 
         If Err().Number = 0 And File.Exists(hFolder & hShortFile) Then Grund.Form99Backupname = hShortFile
-        Form1_WindowTitle(0)
+        Form1_WindowTitle(WindowsTitleNormal)
 
         On Error GoTo 0
 

@@ -14,7 +14,7 @@ Partial Public Class Form1
       On Error Resume Next
 
       Dim SD1 As Date = Date.Now
-      Form1_WindowTitle(9)
+      Form1_WindowTitle(WindowsTitleBeenden)
       If Grund.Form99ON = True Then
          Form99.Close()
          Form99 = Nothing
@@ -732,7 +732,7 @@ Partial Public Class Form1
       Database_Load()
       AutoStartRegistry_OpenAllVersion()
 
-      Form1_WindowTitle(0)
+      Form1_WindowTitle(WindowsTitleNormal)
       Desktop_IconResource_INI()
       If Grund.Spender = False Then
          Grund.Zufall_DonateRND()
