@@ -627,14 +627,14 @@ Partial Public Class Form1
         Dim FileOp As SHFILEOPSTRUCT
         'Preparing for the use of the function SHFileOperation
         With FileOp
-            .wFunc = 2     'Action copy
+            .wFunc = FN_COPY     'Action copy
             ' SHFileOperation expects the source list to end in two nulls. Trailing nulls are
             ' trimmed first so exactly two follow, for example "a\0b\0" becomes "a\0b\0\0".
             .pFrom = SourceFile.TrimEnd(ControlChars.NullChar) + vbNullChar + vbNullChar     'Source folder
             .pTo = DestPath.TrimEnd(ControlChars.NullChar) + vbNullChar + vbNullChar   'Destination folder
             ' Flag 1 is set only when the given string already contains two adjacent nulls.
             If SourceFile.Contains(vbNullChar + vbNullChar) Then
-                .fFlags = .fFlags Or 1     'MultiDestFiles
+                .fFlags = .fFlags Or FnF_MULTIDESTFILES     'MultiDestFiles
             End If
         End With
         ' Returns True only when SHFileOperation returns 0.

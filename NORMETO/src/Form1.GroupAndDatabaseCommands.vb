@@ -348,7 +348,7 @@ Partial Public Class Form1
 		' Copies from the form's screen device context with SRCCOPY. The source is offset by a
 		' 1-pixel border and by the SymbolBlatt height, so the capture lines up with the panel
 		' below the toolbar.
-		Win32Api.BitBlt(dc2, 0, 0, oPanel.Width - 2, oPanel.Height - 2, dc1, oPanel.Location.X + 1, oPanel.Location.Y + 1 + SymbolBlatt.Height, &HCC0020)
+		Win32Api.BitBlt(dc2, 0, 0, oPanel.Width - 2, oPanel.Height - 2, dc1, oPanel.Location.X + 1, oPanel.Location.Y + 1 + SymbolBlatt.Height, Win32Api.SRCCOPY)
 		graphics1.ReleaseHdc(dc1)
 		graphics1.Dispose()
 		memoryGraphics.ReleaseHdc(dc2)

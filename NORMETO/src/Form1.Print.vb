@@ -174,9 +174,8 @@ Partial Public Class Form1
       ' units at 600 dpi gives 4.23, which rounds to 4 mm.
       PageSZ.Left = CInt(Win32Api.GetDeviceCaps(DCA, PHYSICALOFFSETX) * 25.4 / Win32Api.GetDeviceCaps(DCA, LOGPIXELSX))
       PageSZ.Top = CInt(Win32Api.GetDeviceCaps(DCA, PHYSICALOFFSETY) * 25.4 / Win32Api.GetDeviceCaps(DCA, LOGPIXELSY))
-      ' Indexes 4 and 6 are HORZSIZE and VERTSIZE, the physical page size in millimetres.
-      PageSZ.Width = Win32Api.GetDeviceCaps(DCA, 4)
-      PageSZ.Height = Win32Api.GetDeviceCaps(DCA, 6)
+      PageSZ.Width = Win32Api.GetDeviceCaps(DCA, HORZSIZE)
+      PageSZ.Height = Win32Api.GetDeviceCaps(DCA, VERTSIZE)
       ' The handle must be released before the Graphics object can be used again.
       DC.ReleaseHdc(DCA)
       DC.Dispose()
