@@ -313,7 +313,7 @@ Partial Public Class Form2
             If TabControl1.SelectedTab Is Nothing Then
             Else
                 LabelInfo.Text = "Die Schaltfläche " & ANF & "OK" & ANF & " wird erst aktiviert, nachdem ein Datensatzname und das Datenfeld " & ANF & "Name" & ANF & " in der Registerkarte " & ANF & "Anschrift" & ANF & " ausgefüllt wurde."
-                PanelReg.Text = TabControl1.TabPages.Item(TabControl1.SelectedIndex).Text.ToString
+                PanelReg.Text = TabControl1.TabPages.Item(TabControl1.SelectedIndex).Text
 
                 Select Case TabControl1.TabPages.Item(TabControl1.SelectedIndex).Name.ToString
                     Case "TabPost", "TabPrivat", "TabZA", "TabZB", "TabZC", "TabBank"

@@ -50,7 +50,7 @@ Partial Public Class Form2
     ''' </summary>
     Private Sub TabRegIcon_ColorNoImage()
         If Me.TabControl1.SelectedTab Is Nothing Then Exit Sub
-        PanelReg.Text = Me.TabControl1.TabPages.Item(Me.TabControl1.SelectedIndex).Text.ToString
+        PanelReg.Text = Me.TabControl1.TabPages.Item(Me.TabControl1.SelectedIndex).Text
         Select Case Me.TabControl1.TabPages.Item(Me.TabControl1.SelectedIndex).Name.ToString
             Case "TabPost" : PanelReg.BackColor = RegColor_Post
             Case "TabLnk" : PanelReg.BackColor = RegColor_Lnk

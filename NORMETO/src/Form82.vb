@@ -194,7 +194,7 @@ Public Class Form82
         '.
         If TERMINFEST <> "" Then
             ' A holiday row uses image 0 and the tag "?", so selecting it sets Form81_KEY to "?".
-            Dim FP_MyList As New ListViewItem(New String() {CStr("   ----"), CStr(TERMINFEST)}, 0)
+            Dim FP_MyList As New ListViewItem(New String() {"   ----", TERMINFEST}, 0)
             FP_MyList.Tag = "?"
             FP_MyList.UseItemStyleForSubItems = False
             FP_MyList.ToolTipText = TERMINFEST
@@ -226,7 +226,7 @@ Public Class Form82
                 End Select
                 ' Whole-day entries show dashes instead of a time and do not count towards
                 ' TMinShow.
-                TERMINFEST = CStr("   -----")
+                TERMINFEST = "   -----"
                 If Not TER(i).OneDay Then
                     TERMINFEST = "   " & CStr(TER(i).Time)
                     TMinShow += 1
@@ -268,7 +268,7 @@ Public Class Form82
                         TerminZZ += 1
                         TMinShow += 1
                         ' Image 11 is imgcal26b, the last picture added in Load.
-                        Dim MyList As New ListViewItem(New String() {CStr("   " & vglAlter), vglName}, 11)
+                        Dim MyList As New ListViewItem(New String() {"   " & vglAlter, vglName}, 11)
                         MyList.Tag = "#" & CStr(j)
                         MyList.UseItemStyleForSubItems = False
                         Dim Item As ListViewItem = MyList
