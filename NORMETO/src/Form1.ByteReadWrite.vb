@@ -134,8 +134,7 @@ Partial Public Class Form1
     Private Function OpenID_INT() As Integer
         Dim daB2() As Byte = New Byte(3) {}
         Stream_OPEN.Read(daB2, 0, daB2.Length)
-        Dim ITe As Integer = BytesToInt(daB2)
-        Return ITe
+        Return BytesToInt(daB2)
     End Function
 
     Private Function SaveID_INT(ITe As Integer) As Boolean
