@@ -33,8 +33,8 @@ Public Class Form18
     End Sub
 
     Private Sub Form18_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
-        ' 27 is the Escape key code. KeyPreview lets the form see it even when a button has focus.
-        If e.KeyCode = 27 Then Me.Close() 'Exit Form
+        ' KeyPreview lets the form see Escape even when a button has focus.
+        If e.KeyCode = Keys.Escape Then Me.Close() 'Exit Form
     End Sub
     Private Sub Form18_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         AniEnd = True   'Stoppt die Animation Logo

@@ -511,8 +511,7 @@ Partial Public Class Form32
         On Error GoTo 0
     End Sub
     Private Sub ListSafe_KeyDown(sender As Object, e As KeyEventArgs) Handles ListSafe.KeyDown
-        ' Key code 13 is Enter.
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Enter Then
             Intern_Edit()
         End If
     End Sub
