@@ -367,9 +367,7 @@ Partial Public Class Form2
                         Select Case Asc(e.KeyChar)
                             Case 97 To 122, 252, 228, 246
                                 e.Handled = True
-                                Dim iPos As Integer = FileText.SelectionStart
-                                FileText.Text = FileText.Text.Remove(iPos, FileText.SelectionLength).Insert(iPos, e.KeyChar.ToString.ToUpper)
-                                FileText.SelectionStart = iPos + 1
+                                FileText.SelectedText = e.KeyChar.ToString.ToUpper
 
                         End Select
                     End If
@@ -448,9 +446,7 @@ Partial Public Class Form2
                         Select Case Asc(e.KeyChar)
                             Case 97 To 122, 252, 228, 246
                                 e.Handled = True
-                                Dim iPos As Integer = ComboBox1.SelectionStart
-                                ComboBox1.Text = ComboBox1.Text.Remove(iPos, ComboBox1.SelectionLength).Insert(iPos, e.KeyChar.ToString.ToUpper)
-                                ComboBox1.SelectionStart = iPos + 1
+                                ComboBox1.SelectedText = e.KeyChar.ToString.ToUpper
 
                         End Select
                     End If
@@ -497,9 +493,7 @@ Partial Public Class Form2
                         Select Case Asc(e.KeyChar)
                             Case 97 To 122, 252, 228, 246
                                 e.Handled = True
-                                Dim iPos As Integer = Text01.SelectionStart
-                                Text01.Text = Text01.Text.Remove(iPos, Text01.SelectionLength).Insert(iPos, e.KeyChar.ToString.ToUpper)
-                                Text01.SelectionStart = iPos + 1
+                                Text01.SelectedText = e.KeyChar.ToString.ToUpper
 
                         End Select
                     End If
@@ -549,9 +543,7 @@ Partial Public Class Form2
                         Select Case Asc(e.KeyChar)
                             Case 97 To 122, 252, 228, 246
                                 e.Handled = True
-                                Dim iPos As Integer = Text02.SelectionStart
-                                Text02.Text = Text02.Text.Remove(iPos, Text02.SelectionLength).Insert(iPos, e.KeyChar.ToString.ToUpper)
-                                Text02.SelectionStart = iPos + 1
+                                Text02.SelectedText = e.KeyChar.ToString.ToUpper
 
                         End Select
                     End If
@@ -598,9 +590,7 @@ Partial Public Class Form2
                         Select Case Asc(e.KeyChar)
                             Case 97 To 122, 252, 228, 246
                                 e.Handled = True
-                                Dim iPos As Integer = Text03.SelectionStart
-                                Text03.Text = Text03.Text.Remove(iPos, Text03.SelectionLength).Insert(iPos, e.KeyChar.ToString.ToUpper)
-                                Text03.SelectionStart = iPos + 1
+                                Text03.SelectedText = e.KeyChar.ToString.ToUpper
 
                         End Select
                     End If
@@ -647,9 +637,7 @@ Partial Public Class Form2
                         Select Case Asc(e.KeyChar)
                             Case 97 To 122, 252, 228, 246
                                 e.Handled = True
-                                Dim iPos As Integer = Text04.SelectionStart
-                                Text04.Text = Text04.Text.Remove(iPos, Text04.SelectionLength).Insert(iPos, e.KeyChar.ToString.ToUpper)
-                                Text04.SelectionStart = iPos + 1
+                                Text04.SelectedText = e.KeyChar.ToString.ToUpper
 
                         End Select
                     End If
@@ -697,9 +685,7 @@ Partial Public Class Form2
                         Select Case Asc(e.KeyChar)
                             Case 97 To 122, 252, 228, 246
                                 e.Handled = True
-                                Dim iPos As Integer = Text06.SelectionStart
-                                Text06.Text = Text06.Text.Remove(iPos, Text06.SelectionLength).Insert(iPos, e.KeyChar.ToString.ToUpper)
-                                Text06.SelectionStart = iPos + 1
+                                Text06.SelectedText = e.KeyChar.ToString.ToUpper
 
                         End Select
                     End If
@@ -747,9 +733,7 @@ Partial Public Class Form2
                         Select Case Asc(e.KeyChar)
                             Case 97 To 122, 252, 228, 246
                                 e.Handled = True
-                                Dim iPos As Integer = Text07.SelectionStart
-                                Text07.Text = Text07.Text.Remove(iPos, Text07.SelectionLength).Insert(iPos, e.KeyChar.ToString.ToUpper)
-                                Text07.SelectionStart = iPos + 1
+                                Text07.SelectedText = e.KeyChar.ToString.ToUpper
 
                         End Select
                     End If
@@ -811,9 +795,7 @@ Partial Public Class Form2
                         Select Case Asc(e.KeyChar)
                             Case 97 To 122, 252, 228, 246
                                 e.Handled = True
-                                Dim iPos As Integer = ComboBox4.SelectionStart
-                                ComboBox4.Text = ComboBox4.Text.Remove(iPos, ComboBox4.SelectionLength).Insert(iPos, e.KeyChar.ToString.ToUpper)
-                                ComboBox4.SelectionStart = iPos + 1
+                                ComboBox4.SelectedText = e.KeyChar.ToString.ToUpper
 
                         End Select
                     End If

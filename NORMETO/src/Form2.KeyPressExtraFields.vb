@@ -49,9 +49,7 @@ Partial Public Class Form2
                         Select Case Asc(e.KeyChar)
                             Case 97 To 122, 228, 246, 252 'a-z,ä,ö,ü
                                 e.Handled = True
-                                Dim iPos As Integer = EditText4.SelectionStart
-                                EditText4.Text = EditText4.Text.Remove(iPos, EditText4.SelectionLength).Insert(iPos, e.KeyChar.ToString.ToUpper)
-                                EditText4.SelectionStart = iPos + 1
+                                EditText4.SelectedText = e.KeyChar.ToString.ToUpper
                             Case Else
                         End Select
                     End If
@@ -85,9 +83,7 @@ Partial Public Class Form2
                         Select Case Asc(e.KeyChar)
                             Case 97 To 122, 228, 246, 252 'a-z,ä,ö,ü
                                 e.Handled = True
-                                Dim iPos As Integer = EditText5.SelectionStart
-                                EditText5.Text = EditText5.Text.Remove(iPos, EditText5.SelectionLength).Insert(iPos, e.KeyChar.ToString.ToUpper)
-                                EditText5.SelectionStart = iPos + 1
+                                EditText5.SelectedText = e.KeyChar.ToString.ToUpper
                             Case Else
                         End Select
                     End If
@@ -122,9 +118,7 @@ Partial Public Class Form2
                         Select Case Asc(e.KeyChar)
                             Case 97 To 122, 228, 246, 252 'a-z,ä,ö,ü
                                 e.Handled = True
-                                Dim iPos As Integer = EditText6.SelectionStart
-                                EditText6.Text = EditText6.Text.Remove(iPos, EditText6.SelectionLength).Insert(iPos, e.KeyChar.ToString.ToUpper)
-                                EditText6.SelectionStart = iPos + 1
+                                EditText6.SelectedText = e.KeyChar.ToString.ToUpper
                             Case Else
                         End Select
                     End If
@@ -159,9 +153,7 @@ Partial Public Class Form2
                         Select Case Asc(e.KeyChar)
                             Case 97 To 122, 228, 246, 252 'a-z,ä,ö,ü
                                 e.Handled = True
-                                Dim iPos As Integer = Text80.SelectionStart
-                                Text80.Text = Text80.Text.Remove(iPos, Text80.SelectionLength).Insert(iPos, e.KeyChar.ToString.ToUpper)
-                                Text80.SelectionStart = iPos + 1
+                                Text80.SelectedText = e.KeyChar.ToString.ToUpper
                             Case Else
                         End Select
                     End If
@@ -195,9 +187,7 @@ Partial Public Class Form2
                         Select Case Asc(e.KeyChar)
                             Case 97 To 122, 228, 246, 252 'a-z,ä,ö,ü
                                 e.Handled = True
-                                Dim iPos As Integer = Text81.SelectionStart
-                                Text81.Text = Text81.Text.Remove(iPos, Text81.SelectionLength).Insert(iPos, e.KeyChar.ToString.ToUpper)
-                                Text81.SelectionStart = iPos + 1
+                                Text81.SelectedText = e.KeyChar.ToString.ToUpper
                             Case Else
                         End Select
                     End If
@@ -231,9 +221,7 @@ Partial Public Class Form2
                         Select Case Asc(e.KeyChar)
                             Case 97 To 122, 228, 246, 252 'a-z,ä,ö,ü
                                 e.Handled = True
-                                Dim iPos As Integer = Text82.SelectionStart
-                                Text82.Text = Text82.Text.Remove(iPos, Text82.SelectionLength).Insert(iPos, e.KeyChar.ToString.ToUpper)
-                                Text82.SelectionStart = iPos + 1
+                                Text82.SelectedText = e.KeyChar.ToString.ToUpper
                             Case Else
                         End Select
                     End If
@@ -267,9 +255,7 @@ Partial Public Class Form2
                         Select Case Asc(e.KeyChar)
                             Case 97 To 122, 228, 246, 252 'a-z,ä,ö,ü
                                 e.Handled = True
-                                Dim iPos As Integer = Text83.SelectionStart
-                                Text83.Text = Text83.Text.Remove(iPos, Text83.SelectionLength).Insert(iPos, e.KeyChar.ToString.ToUpper)
-                                Text83.SelectionStart = iPos + 1
+                                Text83.SelectedText = e.KeyChar.ToString.ToUpper
                             Case Else
                         End Select
                     End If
@@ -303,9 +289,7 @@ Partial Public Class Form2
                         Select Case Asc(e.KeyChar)
                             Case 97 To 122, 228, 246, 252 'a-z,ä,ö,ü
                                 e.Handled = True
-                                Dim iPos As Integer = Text84.SelectionStart
-                                Text84.Text = Text84.Text.Remove(iPos, Text84.SelectionLength).Insert(iPos, e.KeyChar.ToString.ToUpper)
-                                Text84.SelectionStart = iPos + 1
+                                Text84.SelectedText = e.KeyChar.ToString.ToUpper
                             Case Else
                         End Select
                     End If
@@ -340,9 +324,7 @@ Partial Public Class Form2
                         Select Case Asc(e.KeyChar)
                             Case 97 To 122, 228, 246, 252 'a-z,ä,ö,ü
                                 e.Handled = True
-                                Dim iPos As Integer = Text85.SelectionStart
-                                Text85.Text = Text85.Text.Remove(iPos, Text85.SelectionLength).Insert(iPos, e.KeyChar.ToString.ToUpper)
-                                Text85.SelectionStart = iPos + 1
+                                Text85.SelectedText = e.KeyChar.ToString.ToUpper
                             Case Else
                         End Select
                     End If
@@ -377,9 +359,7 @@ Partial Public Class Form2
                         Select Case Asc(e.KeyChar)
                             Case 97 To 122, 228, 246, 252 'a-z,ä,ö,ü
                                 e.Handled = True
-                                Dim iPos As Integer = Text90.SelectionStart
-                                Text90.Text = Text90.Text.Remove(iPos, Text90.SelectionLength).Insert(iPos, e.KeyChar.ToString.ToUpper)
-                                Text90.SelectionStart = iPos + 1
+                                Text90.SelectedText = e.KeyChar.ToString.ToUpper
                             Case Else
                         End Select
                     End If
@@ -413,9 +393,7 @@ Partial Public Class Form2
                         Select Case Asc(e.KeyChar)
                             Case 97 To 122, 228, 246, 252 'a-z,ä,ö,ü
                                 e.Handled = True
-                                Dim iPos As Integer = Text91.SelectionStart
-                                Text91.Text = Text91.Text.Remove(iPos, Text91.SelectionLength).Insert(iPos, e.KeyChar.ToString.ToUpper)
-                                Text91.SelectionStart = iPos + 1
+                                Text91.SelectedText = e.KeyChar.ToString.ToUpper
                             Case Else
                         End Select
                     End If
@@ -449,9 +427,7 @@ Partial Public Class Form2
                         Select Case Asc(e.KeyChar)
                             Case 97 To 122, 228, 246, 252 'a-z,ä,ö,ü
                                 e.Handled = True
-                                Dim iPos As Integer = Text92.SelectionStart
-                                Text92.Text = Text92.Text.Remove(iPos, Text92.SelectionLength).Insert(iPos, e.KeyChar.ToString.ToUpper)
-                                Text92.SelectionStart = iPos + 1
+                                Text92.SelectedText = e.KeyChar.ToString.ToUpper
                             Case Else
                         End Select
                     End If
@@ -485,9 +461,7 @@ Partial Public Class Form2
                         Select Case Asc(e.KeyChar)
                             Case 97 To 122, 228, 246, 252 'a-z,ä,ö,ü
                                 e.Handled = True
-                                Dim iPos As Integer = Text93.SelectionStart
-                                Text93.Text = Text93.Text.Remove(iPos, Text93.SelectionLength).Insert(iPos, e.KeyChar.ToString.ToUpper)
-                                Text93.SelectionStart = iPos + 1
+                                Text93.SelectedText = e.KeyChar.ToString.ToUpper
                             Case Else
                         End Select
                     End If
@@ -521,9 +495,7 @@ Partial Public Class Form2
                         Select Case Asc(e.KeyChar)
                             Case 97 To 122, 228, 246, 252 'a-z,ä,ö,ü
                                 e.Handled = True
-                                Dim iPos As Integer = Text94.SelectionStart
-                                Text94.Text = Text94.Text.Remove(iPos, Text94.SelectionLength).Insert(iPos, e.KeyChar.ToString.ToUpper)
-                                Text94.SelectionStart = iPos + 1
+                                Text94.SelectedText = e.KeyChar.ToString.ToUpper
                             Case Else
                         End Select
                     End If
@@ -558,9 +530,7 @@ Partial Public Class Form2
                         Select Case Asc(e.KeyChar)
                             Case 97 To 122, 228, 246, 252 'a-z,ä,ö,ü
                                 e.Handled = True
-                                Dim iPos As Integer = Text95.SelectionStart
-                                Text95.Text = Text95.Text.Remove(iPos, Text95.SelectionLength).Insert(iPos, e.KeyChar.ToString.ToUpper)
-                                Text95.SelectionStart = iPos + 1
+                                Text95.SelectedText = e.KeyChar.ToString.ToUpper
                             Case Else
                         End Select
                     End If

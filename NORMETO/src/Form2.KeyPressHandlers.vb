@@ -64,9 +64,7 @@ Partial Public Class Form2
                         Select Case Asc(e.KeyChar)
                             Case 97 To 122, 252, 228, 246
                                 e.Handled = True
-                                Dim iPos As Integer = Text40.SelectionStart
-                                Text40.Text = Text40.Text.Remove(iPos, Text40.SelectionLength).Insert(iPos, e.KeyChar.ToString.ToUpper)
-                                Text40.SelectionStart = iPos + 1
+                                Text40.SelectedText = e.KeyChar.ToString.ToUpper
                         End Select
                     End If
                 End If
@@ -96,9 +94,7 @@ Partial Public Class Form2
                         Select Case Asc(e.KeyChar)
                             Case 97 To 122, 252, 228, 246
                                 e.Handled = True
-                                Dim iPos As Integer = Text41.SelectionStart
-                                Text41.Text = Text41.Text.Remove(iPos, Text41.SelectionLength).Insert(iPos, e.KeyChar.ToString.ToUpper)
-                                Text41.SelectionStart = iPos + 1
+                                Text41.SelectedText = e.KeyChar.ToString.ToUpper
                         End Select
                     End If
                 End If
@@ -175,9 +171,7 @@ Partial Public Class Form2
                         Select Case Asc(e.KeyChar)
                             Case 97 To 122, 252, 228, 246
                                 e.Handled = True
-                                Dim iPos As Integer = Text45.SelectionStart
-                                Text45.Text = Text45.Text.Remove(iPos, Text45.SelectionLength).Insert(iPos, e.KeyChar.ToString.ToUpper)
-                                Text45.SelectionStart = iPos + 1
+                                Text45.SelectedText = e.KeyChar.ToString.ToUpper
                         End Select
                     End If
                 End If
@@ -224,9 +218,7 @@ Partial Public Class Form2
                         Select Case Asc(e.KeyChar)
                             Case 97 To 122, 252, 228, 246
                                 e.Handled = True
-                                Dim iPos As Integer = Text48.SelectionStart
-                                Text48.Text = Text48.Text.Remove(iPos, Text48.SelectionLength).Insert(iPos, e.KeyChar.ToString.ToUpper)
-                                Text48.SelectionStart = iPos + 1
+                                Text48.SelectedText = e.KeyChar.ToString.ToUpper
                         End Select
                     End If
                 End If
@@ -280,9 +272,7 @@ Partial Public Class Form2
                         Select Case Asc(e.KeyChar)
                             Case 97 To 122, 252, 228, 246
                                 e.Handled = True
-                                Dim iPos As Integer = Text70.SelectionStart
-                                Text70.Text = Text70.Text.Remove(iPos, Text70.SelectionLength).Insert(iPos, e.KeyChar.ToString.ToUpper)
-                                Text70.SelectionStart = iPos + 1
+                                Text70.SelectedText = e.KeyChar.ToString.ToUpper
                         End Select
                     End If
                 End If
@@ -344,9 +334,7 @@ Partial Public Class Form2
                         Select Case Asc(e.KeyChar)
                             Case 97 To 122, 252, 228, 246
                                 e.Handled = True
-                                Dim iPos As Integer = Text65.SelectionStart
-                                Text65.Text = Text65.Text.Remove(iPos, Text65.SelectionLength).Insert(iPos, e.KeyChar.ToString.ToUpper)
-                                Text65.SelectionStart = iPos + 1
+                                Text65.SelectedText = e.KeyChar.ToString.ToUpper
                         End Select
                     End If
                 End If
@@ -375,9 +363,7 @@ Partial Public Class Form2
                         Select Case Asc(e.KeyChar)
                             Case 97 To 122, 252, 228, 246
                                 e.Handled = True
-                                Dim iPos As Integer = Text62.SelectionStart
-                                Text62.Text = Text62.Text.Remove(iPos, Text62.SelectionLength).Insert(iPos, e.KeyChar.ToString.ToUpper)
-                                Text62.SelectionStart = iPos + 1
+                                Text62.SelectedText = e.KeyChar.ToString.ToUpper
                         End Select
                     End If
                 End If
@@ -513,9 +499,7 @@ Partial Public Class Form2
                         Select Case Asc(e.KeyChar)
                             Case 97 To 122, 252, 228, 246
                                 e.Handled = True
-                                Dim iPos As Integer = EditText1.SelectionStart
-                                EditText1.Text = EditText1.Text.Remove(iPos, EditText1.SelectionLength).Insert(iPos, e.KeyChar.ToString.ToUpper)
-                                EditText1.SelectionStart = iPos + 1
+                                EditText1.SelectedText = e.KeyChar.ToString.ToUpper
                         End Select
                     End If
                 End If
@@ -547,9 +531,7 @@ Partial Public Class Form2
                         Select Case Asc(e.KeyChar)
                             Case 97 To 122, 252, 228, 246
                                 e.Handled = True
-                                Dim iPos As Integer = EditText2.SelectionStart
-                                EditText2.Text = EditText2.Text.Remove(iPos, EditText2.SelectionLength).Insert(iPos, e.KeyChar.ToString.ToUpper)
-                                EditText2.SelectionStart = iPos + 1
+                                EditText2.SelectedText = e.KeyChar.ToString.ToUpper
                         End Select
                     End If
                 End If
@@ -581,9 +563,7 @@ Partial Public Class Form2
                         Select Case Asc(e.KeyChar)
                             Case 97 To 122, 252, 228, 246
                                 e.Handled = True
-                                Dim iPos As Integer = EditText3.SelectionStart
-                                EditText3.Text = EditText3.Text.Remove(iPos, EditText3.SelectionLength).Insert(iPos, e.KeyChar.ToString.ToUpper)
-                                EditText3.SelectionStart = iPos + 1
+                                EditText3.SelectedText = e.KeyChar.ToString.ToUpper
                         End Select
                     End If
                 End If
