@@ -300,13 +300,13 @@ Partial Public Class Form1
                                  Grund.TPAnz += 1
                                  ReDim Preserve Grund.TER(Grund.TPAnz)
                                  Grund.TER(Grund.TPAnz) = tem
-                              End If
 
-                              ' Entries without an interval that are more than 365 days old enable
-                              ' the delete-old command.
-                              Dim TagDifferenz As Long = DateDiff("d", CDate(tem.Datum), Now)
-                              If TagDifferenz > 365 And Grund.TER(i).Interval = 0 Then
-                                 TerDeleteOld += 1
+                                 ' Entries without an interval that are more than 365 days old enable
+                                 ' the delete-old command.
+                                 Dim TagDifferenz As Long = DateDiff("d", CDate(tem.Datum), Now)
+                                 If TagDifferenz > 365 And tem.Interval = 0 Then
+                                    TerDeleteOld += 1
+                                 End If
                               End If
 
                            Next

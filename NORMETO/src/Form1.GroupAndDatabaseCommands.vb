@@ -31,6 +31,9 @@ Partial Public Class Form1
 		'--- Papierkorb offen ---
 		If ASet.f7_chkTrashNO Or DeleteDirect Then
 			If MSG_SHOW(Me, 3, 3, 4, "Möchten Sie wirklich die Gruppe " & ANF & TreeGRP & ANF & " mit dem kompletten Inhalt endgültig löschen?", "") = NEIN Then Exit Sub
+			' The database keeps at least one record, so a group that holds every record stays,
+			' and so do the favourites and safe slots naming its records.
+			If DATA.Skip(1).Take(DataSumme).All(Function(d) d.GRA.StartsWith(TreeGRA)) Then Exit Sub
 		End If
 
 		Dim TreeSort As String

@@ -386,9 +386,9 @@ Partial Public Class Form1
                     Next f
                     If k > 0 Then
                         nNodes = GetNodeLnk(AddBackS(BETA(i).BEZ)).Nodes
-                        ' The 1000 offset lets AfterSelect tell a link entry from the record's own
+                        ' The negative tag lets AfterSelect tell a link entry from the record's own
                         ' node. The tooltip carries the link's Whois text.
-                        AddNodeLnk(BETA(k).BEZ, AddBackS(BETA(i).BEZ) & AddBackS(BETA(k).BEZ), BETA(k).lID + 1000, DataImages.Images.Count - 2, BETA(i).ILINK(aa).Whois, nNodes)
+                        AddNodeLnk(BETA(k).BEZ, AddBackS(BETA(i).BEZ) & AddBackS(BETA(k).BEZ), -BETA(k).lID, DataImages.Images.Count - 2, BETA(i).ILINK(aa).Whois, nNodes)
                     End If
                 Next aa
             Next i
@@ -409,20 +409,19 @@ Partial Public Class Form1
         Select Case g
             Case 20000
                 e.Node.SelectedImageIndex = 9
-            ' Tags 1000 to 4000 mark link nodes whose record is the tag minus 1000, and tag 20000
-            ' is the root. This holds only while plain node indices stay below 1000 and link
-            ' targets stay at or below 3000.
-            Case 1000 To 4000
+            ' Negative tags mark link nodes whose record is the tag without its sign, and tag 20000
+            ' is the root, above the largest record index.
+            Case Is < 0
                 e.Node.SelectedImageIndex = DataImages.Images.Count - 2
             Case Else
                 e.Node.SelectedImageIndex = DATA(g).ART
         End Select
         Select Case g
             Case 20000
-            Case 1000 To 4000
+            Case Is < 0
                 DataFeld = 0
                 DataTag = "Anrede"
-                DataIndex = g - 1000
+                DataIndex = -g
                 If DataIndex > 0 And DataIndex <= DataSumme Then
                     Dim aN As TreeNode
                     Dim g1 As String = AddBackS(DATA(DataIndex).GRA & DATA(DataIndex).BEZ)
@@ -452,7 +451,7 @@ Partial Public Class Form1
         Select Case g
             Case 20000
                 e.Node.SelectedImageIndex = 9
-            Case 1000 To 4000
+            Case Is < 0
                 e.Node.SelectedImageIndex = DataImages.Images.Count - 2
             Case Else
                 e.Node.SelectedImageIndex = DATA(g).ART

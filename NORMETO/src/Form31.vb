@@ -141,7 +141,7 @@ Public Class Form31
         txtPassEx.Font = NewFont
 
         txtPassEx.Text = GetPassString(CInt(Co_PassEX.Text))
-        If txtPassEx.Text <> "" Then ButOK.Enabled = True Else ButOK.Enabled = False
+        If txtPassEx.Text.Length = CInt(Co_PassEX.Text) Then ButOK.Enabled = True Else ButOK.Enabled = False
 
     End Sub
 

@@ -56,8 +56,9 @@ Partial Public Class Form99
         DataSave = True
     End Sub
     Private Sub ButE_Enabled()
-        ' The button state is changed only when the list has rows, at least one is checked and the
-        ' replacement text is not empty. In all other cases it keeps its previous state.
+        ' The button is enabled only when the list has rows, at least one is checked, the
+        ' replacement text is not empty and backups are on.
+        ButE.Enabled = False
         If ListE.Items.Count > 0 And ListE.CheckedItems.Count > 0 And ComboE.Text <> "" Then
             If ASet.f7_BackNO = True Then
                 ButE.Enabled = False

@@ -225,6 +225,19 @@ Public Class CalendarTests
     End Sub
 
     <Fact>
+    Public Sub AStoredEntryWithoutDateIsDroppedAndMarksNoEntryOld()
+        Dim f = Cal()
+        NewEntry(f, Now, Sub(d) d.TB1.Text = "Neu")
+        TER = {TER(0), New TERM With {.GKEY = "leer", .Name = "Leer", .Datum = ""}}.Concat(TER.Skip(1)).ToArray()
+        TPAnz += 1
+        UI(Sub() Invoke(f, "Calender_Save"))
+        TPAnz = 0 : TER = Nothing
+        UI(Sub() Invoke(f, "Calender_Open"))
+        Assert.Equal({"Neu"}, Stored().Select(Function(t) t.Name))
+        Assert.False(UI(Function() f.ContextC_CalTerDeleteOld.Available))
+    End Sub
+
+    <Fact>
     Public Sub HolidaysStandInTheCalendar()
         Dim f = Cal()
         Assert.Contains(" Neujahr", Rows(f, "?"))

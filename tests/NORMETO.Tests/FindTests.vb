@@ -157,6 +157,22 @@ Public Class FindTests
         Assert.Equal({"www.neu.example", "alt.example.org"}, {DATA(1).pPWeb(1).Whois, DATA(1).pPWeb(2).Whois})
     End Sub
 
+    <Fact>
+    Public Sub ReplaceButtonGoesOffWhenTheTextIsClearedOrNoHitTicked()
+        Dim m = Start()
+        NewRec(m, "Anna")
+        ASet.f7_BackNO = False
+        Dim f99 = Search(m, "Anna")
+        UI(Sub() f99.ComboE.Text = "Berta")
+        Assert.True(UI(Function() f99.ButE.Enabled))
+        UI(Sub() f99.ComboE.Text = "")
+        Assert.False(UI(Function() f99.ButE.Enabled))
+        UI(Sub() f99.ComboE.Text = "Berta")
+        UI(Sub() f99.ListE.Items(0).Checked = False)
+        Assert.False(UI(Function() f99.ButE.Enabled))
+        UI(Sub() f99.Close())
+    End Sub
+
     ''' <summary>Replaces the ticked hits of f99 by text, with the backup a replace needs, and closes f99.</summary>
     Private Shared Sub ReplaceHits(f99 As Form99, text As String)
         Directory.CreateDirectory(Path.Combine(Home, "bkp"))

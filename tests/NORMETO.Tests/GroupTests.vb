@@ -67,6 +67,18 @@ Public Class GroupTests
     End Sub
 
     <Fact>
+    Public Sub DeletingForGoodTheGroupOfEveryRecordKeepsTheRecordsAndTheirFavourite()
+        Dim m = Start()
+        NewRec(m, "Anna")
+        ASet.f1_fav1 = "Anna"
+        PickGroup(m, "#Neu\")
+        AnswerMsg(JA)
+        UI(Sub() m.ContextG_GRP_Delete.PerformClick())
+        Assert.Equal("Anna", DATA(DataSumme).BEZ)
+        Assert.Equal("Anna", ASet.f1_fav1)
+    End Sub
+
+    <Fact>
     Public Sub GroupColourIsStoredAndCleared()
         Dim m = TwoGroups()
         UI(Sub() m.ContextG_GRP_Red.PerformClick())

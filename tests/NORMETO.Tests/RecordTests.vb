@@ -135,6 +135,32 @@ Public Class RecordTests
     End Sub
 
     <Fact>
+    Public Sub LinkTreeSelectsARecordPastTheThousandth()
+        Dim m = Start()
+        NewRec(m, "Anna")
+        NewRec(m, "Bernd")
+        ' 999 other records stand before them, so Anna is record 1000 and Bernd 1001.
+        Dim a = DATA(Idx("Anna")), b = DATA(Idx("Bernd"))
+        DataSumme = 1001
+        ReDim DATA(DataSumme)
+        For i = 1 To 999
+            DATA(i) = a
+            DATA(i).BEZ = "A" & i.ToString("000")
+        Next
+        DATA(1000) = a : DATA(1001) = b
+        DATA(1000).iLNK = 1 : ReDim DATA(1000).ILINK(1) : DATA(1000).ILINK(1).Name = "Bernd"
+        DATA(1001).iLNK = 1 : ReDim DATA(1001).ILINK(1) : DATA(1001).ILINK(1).Name = "Anna"
+        UI(Sub()
+               Invoke(m, "Tree_Load")
+               Invoke(m, "KurzLnk_Click", Nothing, EventArgs.Empty)
+               m.TreeLnk.SelectedNode = m.TreeLnk.Nodes(0).Nodes.Cast(Of TreeNode).First(Function(n) n.Text = "Bernd")
+           End Sub)
+        Assert.Equal("Bernd", UI(Function() m.TreeView1.SelectedNode.Text))
+        UI(Sub() m.TreeLnk.SelectedNode = m.TreeLnk.Nodes(0).Nodes.Cast(Of TreeNode).First(Function(n) n.Text = "Bernd").Nodes(0))
+        Assert.Equal("Anna", UI(Function() m.TreeView1.SelectedNode.Text))
+    End Sub
+
+    <Fact>
     Public Sub RenameCarriesTheNewNameIntoLinksOfOtherRecords()
         Dim m = Start()
         NewRec(m, "Anna")
