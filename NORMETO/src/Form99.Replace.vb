@@ -58,7 +58,6 @@ Partial Public Class Form99
     Private Sub ButE_Enabled()
         ' The button is enabled only when the list has rows, at least one is checked, the
         ' replacement text is not empty and backups are on.
-        ButE.Enabled = False
         If ListE.Items.Count > 0 And ListE.CheckedItems.Count > 0 And ComboE.Text <> "" Then
             If ASet.f7_BackNO = True Then
                 ButE.Enabled = False
@@ -67,6 +66,8 @@ Partial Public Class Form99
                 ButE.Enabled = True
                 LabEBkp.Text = "Vor dem Ersetzen wird immer ein Backup der Datenbank erstellt."
             End If
+        Else
+            ButE.Enabled = False
         End If
         ToolS_Print_Visible()
     End Sub
